@@ -1,0 +1,431 @@
+Imports System.IO
+Imports System.Text.RegularExpressions
+Imports System.Timers
+Imports Microsoft.Win32
+Imports DevComponents
+Imports DevComponents.DotNetBar
+Imports DevComponents.Editors
+Imports DevComponents.DotNetBar.Editors
+Imports System.Data.SqlServerCe
+Imports System.Xml.Serialization
+Imports Skybound.Gecko
+Imports Lyquidity.UtilityLibrary.Controls
+Imports System.Drawing.Drawing2D
+
+Partial Public Class frm_main
+    Inherits Office2007Form
+
+    Private Sub ClearDefaultProject(sender As Object, e As BarClosingEventArgs)
+        ' Runs while the bar closes: the button is unchecked and "False" is written to loadwin
+        ' together.
+        Me.ThirtiethButton.Checked = False
+        Dim xmlDoc As XElement
+        ' The settings file is loaded from disk and saved whole on each change. A value
+        ' written by another handler since the last load is kept.
+        xmlDoc = XElement.Load(_settingsFilePath)
+        Dim valueCollection = From data In xmlDoc.Elements("loadwin") Select data
+        ' Writes go to the first direct child of the root with this name. If the element is
+        ' missing, this line throws and the file is not saved.
+        valueCollection(0).SetValue("False")
+        xmlDoc.Save(_settingsFilePath)
+    End Sub
+
+    Private Sub ChooseProjectFile2(sender As Object, e As EventArgs)
+
+        Dim xmlDoc As XElement
+        xmlDoc = XElement.Load(_settingsFilePath)
+        ' Uses the first child node of the first dbpath element found at any depth. An empty
+        ' dbpath element makes this index throw.
+        If File.Exists(xmlDoc.Descendants("dbpath").Nodes()(0).ToString) Then
+            cbe_select_project.Enabled = False
+            settings_create_project()
+        Else
+            If MessageBoxEx.Show(nof1, titf1, MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = DialogResult.OK Then
+                With GetOpenDialog
+                    .Title = titf2
+                    .FileName = FileName
+                    .Filter = extbf1
+                    If .ShowDialog() = DialogResult.OK Then
+                        Dim xmlDoc2 As XElement = XElement.Load(_settingsFilePath)
+                        Dim valueCollection = From data In xmlDoc2.Elements("dbpath") Select data
+                        ' The path is lowercased and wrapped in spc2 on both sides. This
+                        ' stored text is what File.Exists and the Data Source connection
+                        ' strings later read back.
+                        valueCollection(0).SetValue(spc2 & Path.GetFullPath(.FileName.ToLower.ToString) & spc2)
+                        xmlDoc2.Save(_settingsFilePath)
+                        ' Projects and snippets reload only after the new dbpath has been
+                        ' saved.
+                        load_projects()
+                        load_snippets()
+                        MessageBoxEx.Show(fileload, titf1, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    End If
+                End With
+            End If
+        End If
+    End Sub
+
+    Private Sub ReadSelectedTable(sender As Object, e As EventArgs)
+        With cbe_select_project
+            If .Text = String.Empty Then
+                MessageBoxEx.Show(missname, prof1, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            ElseIf .Items.Count = 0 Then
+                MessageBoxEx.Show(missprofile, prof1, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Else
+                btndockprojprop.AutoHide = False
+                btndockprojprop.Visible = True
+                dockbarprojprop.Visible = True
+                btndockfiles.Visible = True
+                ' Project settings are saved before the database read, so they are saved even
+                ' when the query fails.
+                settings_save_project()
+
+                Dim xmlDoc As XElement
+                xmlDoc = XElement.Load(_settingsFilePath)
+                Dim sqlconn As New SqlCeConnection("Data Source = " + xmlDoc.Descendants("dbpath").Nodes()(0).ToString)
+                Try
+                    sqlconn.Open()
+                    Dim sqlcomm As New SqlCeCommand("SELECT Name, Desc FROM Project WHERE Name=@Name", sqlconn)
+                    sqlcomm.Parameters.AddWithValue("@Name", cbe_select_project.Text)
+                    _dataReader = sqlcomm.ExecuteReader
+                    ' If several rows share the name, the last one read wins. With no match,
+                    ' both text boxes keep their previous text.
+                    While _dataReader.Read
+                        txb_file_path.Text = _dataReader("Desc").ToString
+                        txb_file_name.Text = _dataReader("Name").ToString
+                    End While
+                    sqlconn.Close()
+                Catch ex As Exception
+                    MessageBoxEx.Show(Err.Number & errsplit & ex.Message.ToString, prof1, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    sqlconn.Close()
+                End Try
+
+            End If
+        End With
+    End Sub
+
+    Private Sub ShowSelectedRecord(sender As Object, e As EventArgs)
+        color_lbl_labels_white()
+        Try
+            ' Needs the combo to be bound to rows with all the columns read below. With
+            ' nothing selected, drv is Nothing, and the first read throws into the Catch.
+            Dim drv As DataRowView = cbe_select_project.SelectedItem
+            With cbe_select_project
+                txb_ftpacc.Text = drv("Face").ToString
+                txb_thecac.Text = drv("Tool").ToString
+                txb_notifs.Text = drv("Cyan").ToString
+                txb_lineh.Text = drv("Yellow").ToString
+                txb_anchors.Text = drv("Orange").ToString
+                txb_links.Text = drv("Red").ToString
+                txb_texts.Text = drv("Blue").ToString
+                txb_tools.Text = drv("Green").ToString
+                txb_functions.Text = drv("Turquois").ToString
+                txb_snippets.Text = drv("Brown").ToString
+                txb_file_path.Text = drv("Desc").ToString
+                txb_file_name.Text = drv("Name").ToString
+
+            End With
+
+            ' Cleared only after every field has been copied out of drv.
+            cbe_select_project.Text = String.Empty
+            load_files_explorer_tree()
+
+            ' Each stored value is prefixed with hashs and parsed by ColorTranslator.FromHtml.
+            ' A value it cannot parse throws, and that button and every later one keep their
+            ' old colour. The file tree is already loaded by then.
+            btn_color_face.BackColor = ColorTranslator.FromHtml(hashs & txb_ftpacc.Text)
+            btn_color_tool.BackColor = ColorTranslator.FromHtml(hashs & txb_thecac.Text)
+            btn_color_cyan.BackColor = ColorTranslator.FromHtml(hashs & txb_notifs.Text)
+            btn_color_yellow.BackColor = ColorTranslator.FromHtml(hashs & txb_lineh.Text)
+            btn_color_orange.BackColor = ColorTranslator.FromHtml(hashs & txb_anchors.Text)
+            btn_color_red.BackColor = ColorTranslator.FromHtml(hashs & txb_links.Text)
+            btn_color_blue.BackColor = ColorTranslator.FromHtml(hashs & txb_texts.Text)
+            btn_color_green.BackColor = ColorTranslator.FromHtml(hashs & txb_tools.Text)
+            btn_color_turquois.BackColor = ColorTranslator.FromHtml(hashs & txb_functions.Text)
+            btn_color_brown.BackColor = ColorTranslator.FromHtml(hashs & txb_snippets.Text)
+
+        Catch ex As Exception
+            MessageBoxEx.Show(Err.Number & errsplit & ex.Message.ToString, prof1, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+    Private Sub BrowseFolder(sender As Object, e As EventArgs)
+        Dim pat As FolderBrowserDialog = BrowserDialog
+        If pat.ShowDialog() = DialogResult.OK Then
+            txb_file_path.Text = pat.SelectedPath
+        End If
+        ' This clears only the local reference; BrowserDialog itself is kept. Cancelling
+        ' leaves the path text unchanged.
+        pat = Nothing
+    End Sub
+
+    Private Sub SaveRecord(sender As Object, e As EventArgs)
+        ' And evaluates both sides; both are plain text checks, so nothing runs twice.
+        If (txb_file_name.Text <> String.Empty) And (txb_file_path.Text <> String.Empty) Then
+            Dim xmlDoc As XElement
+            xmlDoc = XElement.Load(_settingsFilePath)
+            Dim ssqlconn = New SqlCeConnection("Data Source = " + xmlDoc.Descendants("dbpath").Nodes()(0).ToString)
+            ' Only pr1 (insert) and pr2 (update) do anything; any other mode text leaves the
+            ' record unsaved.
+            Select Case colb_select_file_mode.Text
+                Case pr1 'NEW FILE
+                    Try
+                        color_lbl_labels_white()
+                        Dim sqlsave As String = "INSERT INTO Project (Name, Path) VALUES (@Name, @Path)"
+                        Try
+                            ssqlconn.Open()
+                            Dim save_cmd As New SqlCeCommand(sqlsave, ssqlconn)
+                            save_cmd.Parameters.AddWithValue("@Name", txb_file_name.Text)
+                            save_cmd.Parameters.AddWithValue("@Path", txb_file_path.Text)
+                            ' From here on, a failure still shows the error box, although the
+                            ' row is already inserted.
+                            save_cmd.ExecuteNonQuery()
+                            ssqlconn.Close()
+                            MessageBoxEx.Show(profadded, prof2, MessageBoxButtons.OK, MessageBoxIcon.Information)
+
+                            Dim xmlDoc2 As XElement
+                            xmlDoc2 = XElement.Load(_settingsFilePath)
+                            Dim valueCollection = From data In xmlDoc2.Elements("settings") Select data
+                            valueCollection(0).SetValue(txb_file_name.Text)
+                            xmlDoc2.Save(_settingsFilePath)
+
+                            settings_cancel_project()
+                            load_projects()
+                            ' Reads back the name just written to "settings", from the same
+                            ' in-memory document.
+                            cbe_select_project.Text = xmlDoc2.Descendants("settings").Nodes()(0).ToString
+                            load_files_explorer_tree()
+
+
+                        Catch ex As Exception
+                            Dim merr As Int32 : merr = Err.Number
+                            MessageBoxEx.Show(merr.ToString & errsplit & ex.Message.ToString, prof1, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                            ssqlconn.Close()
+
+                        End Try
+
+                    Catch ex As Exception
+                        Dim merr As Int32 : merr = Err.Number
+                        MessageBoxEx.Show(merr.ToString & errsplit & ex.Message.ToString, prof1, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    End Try
+
+                Case pr2 ' UPDATE PROJECT
+                    Try
+                        Dim sqlbup As String = "UPDATE Project SET Path=@Path WHERE Name=@Name"
+                        ssqlconn.Open()
+                        Dim sqlcomm As New SqlCeCommand(sqlbup, ssqlconn)
+                        sqlcomm.Parameters.AddWithValue("@Path", txb_file_path.Text)
+                        ' The update finds the row by the combo text, not by txb_file_name.
+                        sqlcomm.Parameters.AddWithValue("@Name", cbe_select_project.Text)
+                        sqlcomm.ExecuteNonQuery()
+                        ssqlconn.Close()
+
+                        MessageBoxEx.Show(updated, titf1, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        settings_cancel_project()
+                        load_files_explorer_tree()
+                    Catch ex As Exception
+                        ssqlconn.Close()
+                        MessageBoxEx.Show(ex.Message.ToString, prof1, MessageBoxButtons.OK, MessageBoxIcon.Error)
+
+                    End Try
+
+            End Select
+
+
+        Else
+            MessageBoxEx.Show(missdetails, prof1, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If txb_new_doc_name.Text = String.Empty Then
+                txb_new_doc_name.Focus()
+            Else
+                txb_file_path.Focus()
+            End If
+        End If
+    End Sub
+
+    Private Sub CancelProjectSettings(sender As Object, e As EventArgs)
+        settings_cancel_project()
+
+    End Sub
+
+    Private Sub OnExpandedChanged(sender As Object, e As ExpandedChangeEventArgs)
+        If dock_box_web_docs_filesexpl.Expanded = False Then
+            ' On collapse, Enter no longer clicks any button on the form.
+            Me.AcceptButton = Nothing
+        End If
+    End Sub
+
+    Private Sub ToggleEnabledForSelection(sender As Object, e As EventArgs)
+        ' Only the html1 and php1 entries enable the button; every other choice disables it.
+        If (cbe_select_project_file.Text = html1) Or (cbe_select_project_file.Text = php1) Then
+            btn_new_web_doc_nbrowser.Enabled = True
+        Else
+            btn_new_web_doc_nbrowser.Enabled = False
+        End If
+    End Sub
+
+    Private Sub CreateDocumentEntry(sender As Object, e As EventArgs)
+        If txb_new_doc_name.Text <> String.Empty Then
+            cbe_select_project.Enabled = False
+            add_new_document()
+            Dim xmlDoc As XElement = XElement.Load(_settingsFilePath)
+            Dim valueCollection = From data In xmlDoc.Elements("docname") Select data
+            ' The document name stored is the button's text, and the type is the combo's text.
+            ' Both are written after add_new_document has run.
+            valueCollection(0).SetValue(btn_new_web_doc_nbrowser.Text)
+            Dim valueCollection1 = From data In xmlDoc.Elements("doctype") Select data
+            valueCollection1(0).SetValue(cbe_select_project_file.Text)
+            xmlDoc.Save(_settingsFilePath)
+        Else
+            MessageBoxEx.Show("Please enter a name for the document.", prof1, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            txb_new_doc_name.Focus()
+        End If
+    End Sub
+
+    Private Sub CancelFileSettings(sender As Object, e As EventArgs)
+        settings_cancel_file()
+    End Sub
+
+    Private Sub ResetDefaultSnippet(sender As Object, e As BarClosingEventArgs)
+        GetNewTabButton.Checked = False
+        Dim xmlDoc As XElement
+        xmlDoc = XElement.Load(_settingsFilePath)
+        Dim valueCollection = From data In xmlDoc.Elements("loadtab") Select data
+        valueCollection(0).SetValue("False")
+        xmlDoc.Save(_settingsFilePath)
+    End Sub
+
+    Private Function FindMatches(ByVal pattern As String, ByVal input As String) As List(Of String)
+        Dim matches As New List(Of String)()
+        ' The pattern goes into the regex unescaped, so regex metacharacters in it act as
+        ' regex. A match needs '>' directly before the closing tag. With pattern "div", "<div
+        ' id=""a""></div>" and "<div><p>x</p></div>" match, but "<div>x</div>" does not. The
+        ' match is case-insensitive and may span lines.
+        Dim given_pattern As New Regex("<" + pattern + "([|\s\t\n\r])*(.)*?>" + "<\/" + pattern + ">", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+        For Each m As Match In given_pattern.Matches(input)
+            matches.Add(m.Value)
+        Next
+        Return matches
+    End Function
+
+    Private Sub ShowCurrentUrl(sender As Object, e As EventArgs)
+        txb_web_doc_url.Text = web_doc.Document.Url.ToString
+    End Sub
+
+    Private Sub UpdateGeckoProgress(ByVal sender As Object, ByVal e As GeckoProgressEventArgs)
+        Dim progressBar As ProgressBarItem = progess_web_doc
+        progressBar.Visible = True
+        ' Relayout after making the bar visible, so the toolstrip makes room for it.
+        toolstrip_web_doc.RecalcLayout()
+
+        ' Maximum is assigned before Value, so the value is set against the new range.
+        progressBar.Maximum = e.MaximumProgress
+
+        progressBar.Value = e.CurrentProgress
+
+        ' The bar hides whenever the reported maximum is 100, whatever the current value. The
+        ' WebBrowser handler below hides it only when Value reaches Maximum.
+        If e.MaximumProgress = 100 Then progressBar.Visible = False
+        progressBar = Nothing
+
+
+    End Sub
+
+    Private Sub UpdateWebProgress(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserProgressChangedEventArgs)
+        Dim progressBar As ProgressBarItem = progress_web_doc2
+        progressBar.Visible = True
+        toolstrip_web_doc.RecalcLayout()
+
+        progressBar.Maximum = e.MaximumProgress
+
+        progressBar.Value = e.CurrentProgress
+
+        ' Hides only once the value equals the maximum; any other report leaves the bar shown.
+        If progressBar.Value = progressBar.Maximum Then progressBar.Visible = False
+        progressBar = Nothing
+    End Sub
+
+    Private Sub UpdateUrlAfterLoad(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs)
+        txb_web_doc_url2.Text = GetPageBrowser.Document.Url.ToString
+    End Sub
+
+    Private Sub NavigateWebBrowser(sender As Object, e As EventArgs)
+        GetPageBrowser.Navigate(txb_web_doc_url2.Text)
+    End Sub
+
+    Private Sub NavigateGecko(sender As Object, e As EventArgs)
+        web_doc.Navigate(txb_web_doc_url.Text)
+    End Sub
+
+    Private Sub SetDefaultAcceptButton(sender As Object, e As EventArgs)
+        Me.AcceptButton = btn_project_go
+    End Sub
+
+    Private Sub ClearDefaultAcceptButton(sender As Object, e As EventArgs)
+        Me.AcceptButton = Nothing
+    End Sub
+
+    Private Sub SetAlternateAcceptButton(sender As Object, e As EventArgs)
+        Me.AcceptButton = btn_new_web_doc_OK
+    End Sub
+
+    Private Sub ClearAlternateAcceptButton(sender As Object, e As EventArgs)
+        Me.AcceptButton = Nothing
+    End Sub
+
+    Private Sub EnableHorizontalRulerTracking(sender As Object, e As EventArgs)
+        ruler_web_doc.MouseTrackingOn = True
+    End Sub
+
+    Private Sub EnableVerticalRulerTracking(sender As Object, e As EventArgs)
+        ruler_web_doc_v.MouseTrackingOn = True
+    End Sub
+
+    Private Sub ShowRulerHoverText(sender As Object, e As RulerControl.HooverValueEventArgs)
+        ' "0000" pads to four digits: 37 shows as "0037", -5 as "-0005", and 12345 stays
+        ' "12345". Both hover handlers read the mouse location from the horizontal ruler.
+        lblRulerValue_doc.Text = "px : " + e.Value.ToString("0000") + " - X,Y : " + ruler_web_doc.MouseLocation.ToString
+    End Sub
+
+    Private Sub ShowRulerHoverLabel(sender As Object, e As RulerControl.HooverValueEventArgs)
+        lblRulerValue_doc.Text = "px : " + e.Value.ToString("0000") + " - X,Y : " + ruler_web_doc.MouseLocation.ToString
+    End Sub
+
+    Private Sub EnableBothRulerTracking(sender As Object, e As EventArgs)
+        ruler_web_doc.MouseTrackingOn = True
+        ruler_web_doc_v.MouseTrackingOn = True
+    End Sub
+
+    Private Sub DisableBothRulerTracking(sender As Object, e As EventArgs)
+        ruler_web_doc.MouseTrackingOn = False
+        ruler_web_doc_v.MouseTrackingOn = False
+        ' Clears the readout so no stale value is left once tracking stops.
+        lblRulerValue_doc.Text = String.Empty
+    End Sub
+
+    Private Sub SetRulerScaleSmall(sender As Object, e As EventArgs)
+        clear_ruler_conmnu()
+        conmnu_px_web_docs.Checked = True
+        ' The same scale mode goes to both rulers so they stay in step.
+        ruler_web_doc.ScaleMode = CType(2, enumScaleMode)
+        ruler_web_doc_v.ScaleMode = CType(2, enumScaleMode)
+
+        Dim xmlDoc As XElement
+        xmlDoc = XElement.Load(_settingsFilePath)
+        Dim valueCollection = From data In xmlDoc.Elements("ruler") Select data
+        ' The name of the checked menu item is stored, not the scale number.
+        valueCollection(0).SetValue("conmnu_px_web_docs")
+        xmlDoc.Save(_settingsFilePath)
+    End Sub
+
+    Private Sub SetRulerScaleLarge(sender As Object, e As EventArgs)
+        clear_ruler_conmnu()
+        conmnu_mm_wdocs.Checked = True
+        ruler_web_doc.ScaleMode = CType(3, enumScaleMode)
+        ruler_web_doc_v.ScaleMode = CType(3, enumScaleMode)
+
+        Dim xmlDoc As XElement
+        xmlDoc = XElement.Load(_settingsFilePath)
+        Dim valueCollection = From data In xmlDoc.Elements("ruler") Select data
+        valueCollection(0).SetValue("conmnu_mm_wdocs")
+        xmlDoc.Save(_settingsFilePath)
+    End Sub
+End Class

@@ -1,0 +1,511 @@
+Imports ActiproSoftware.SyntaxEditor
+Imports DevComponents.DotNetBar
+
+Partial Public Class frm_main
+    Inherits Office2007Form
+
+#Region "options menu"
+
+    Private Sub ToggleWordWrap2(sender As Object, e As EventArgs)
+        ' The settings file is loaded fresh on each click and written back whole, so values
+        ' saved by other handlers are kept.
+        Dim doc As XElement = XElement.Load(_settingsFilePath)
+        Dim xXMLdata = From data As XElement In doc.Elements(StringLookup.ln(-1050529675))
+                       Select data
+        Dim toolbarCheck = GetSaveButton.Checked
+        ' Only when GetSaveButton is checked does anything change. Otherwise only a message is
+        ' shown, and neither the menu state nor the settings file is touched.
+        If toolbarCheck = False Then
+            MessageBoxEx.Show(StringLookup.ln(-1050529722), StringLookup.ln(-1050506557), MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Else
+            Dim objMenuItem = GetForwardButton
+            Dim objAdded As Boolean = objMenuItem.Checked
+            If objAdded = True Then
+                objMenuItem.Checked = False
+                ' xXMLdata(0) yields Nothing when the settings file lacks this element.
+                ' SetValue then throws, and the file is not saved. The same holds in every
+                ' handler here.
+                xXMLdata(0).SetValue(StringLookup.ln(-1050527102))
+                For Each tab As SuperTabItem In TabStrip.Tabs
+                    Dim tabPanel As SuperTabControlPanel = TryCast(tab.AttachedControl, SuperTabControlPanel)
+                    If tabPanel IsNot Nothing Then
+                        ' The loop casts each child control to SyntaxEditor, so any other
+                        ' control placed in a tab panel raises InvalidCastException and stops
+                        ' the loop.
+                        For Each myControl As SyntaxEditor In tabPanel.Controls
+                            myControl.WordWrapGlyphVisible = False
+                        Next
+                    End If
+                Next
+            Else
+                objMenuItem.Checked = True
+                xXMLdata(0).SetValue(StringLookup.ln(-1050492643))
+                For Each tab As SuperTabItem In TabStrip.Tabs
+                    Dim tabPanel As SuperTabControlPanel = TryCast(tab.AttachedControl, SuperTabControlPanel)
+                    If tabPanel IsNot Nothing Then
+                        For Each myControl As SyntaxEditor In tabPanel.Controls
+                            myControl.WordWrapGlyphVisible = True
+                        Next
+                    End If
+                Next
+
+            End If
+            ' Clearing the local only drops this reference. The menu item itself is not
+            ' affected.
+            objMenuItem = Nothing
+            doc.Save(_settingsFilePath)
+        End If
+
+    End Sub
+
+    Private Sub ToggleItemEnabled(sender As Object, e As EventArgs)
+        Dim doc As XElement = XElement.Load(_settingsFilePath)
+        Dim xXMLdata = From data As XElement In doc.Elements(StringLookup.ln(-1050529777))
+                       Select data
+        Dim objMenuItem = mnuOptions_clock
+        Dim objAdded As Boolean = objMenuItem.Checked
+        If objAdded = True Then
+            objMenuItem.Checked = False
+            ' The menu item and the toolbar button are kept in step. Both are set from the
+            ' menu item's previous state.
+            toolStrip_clock.Checked = False
+            ' The first value is written on the branch that turns the option off. Every toggle
+            ' handler uses the same pair.
+            xXMLdata(0).SetValue(StringLookup.ln(-1050527102))
+            clockLabel.Enabled = False
+        Else
+            objMenuItem.Checked = True
+            toolStrip_clock.Checked = True
+            xXMLdata(0).SetValue(StringLookup.ln(-1050492643))
+            clockLabel.Enabled = True
+        End If
+        objMenuItem = Nothing
+        doc.Save(_settingsFilePath)
+    End Sub
+
+    Private Sub ApplyEditorFontWithErrorHandling(sender As Object, e As EventArgs)
+        For Each tab As SuperTabItem In TabStrip.Tabs
+            Dim tabPanel As SuperTabControlPanel = TryCast(tab.AttachedControl, SuperTabControlPanel)
+            If tabPanel IsNot Nothing Then
+                ' The Try wraps one tab at a time. A bad font name or size shows the error
+                ' once per tab and moves on to the next tab.
+                Try
+                    For Each myControl As SyntaxEditor In tabPanel.Controls
+                        ' CSng follows the current culture, so "10.5" becomes 10.5 only where
+                        ' "." is the decimal mark. Non-numeric text throws.
+                        myControl.Font = New Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
+
+                    Next
+                Catch ex As Exception
+                    MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End Try
+            End If
+        Next
+        ' The family name is saved even if every tab failed above, so an unusable name can
+        ' still reach the settings file.
+        Dim doc As XElement = XElement.Load(_settingsFilePath)
+        Dim xXMLdata = From data As XElement In doc.Elements(StringLookup.ln(-1050529294))
+                       Select data
+        xXMLdata(0).SetValue(FirstComboBox.Text)
+        doc.Save(_settingsFilePath)
+
+    End Sub
+
+    Private Sub ApplyEditorFont(sender As Object, e As EventArgs)
+        For Each tab As SuperTabItem In TabStrip.Tabs
+            Dim tabPanel As SuperTabControlPanel = TryCast(tab.AttachedControl, SuperTabControlPanel)
+            If tabPanel IsNot Nothing Then
+                For Each myControl As SyntaxEditor In tabPanel.Controls
+
+                    ' There is no Try here, so a non-numeric size throws before the size is
+                    ' saved. The settings file keeps its old value.
+                    myControl.Font = New Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
+
+                Next
+            End If
+        Next
+        Dim doc As XElement = XElement.Load(_settingsFilePath)
+        Dim xXMLdata = _
+            From data As XElement In doc.Elements(StringLookup.ln(-1050529342))
+            Select data
+        ' This handler stores only the size text. The family is stored by
+        ' ApplyEditorFontWithErrorHandling under a different element.
+        xXMLdata(0).SetValue(SecondComboBox.Text)
+        doc.Save(_settingsFilePath)
+    End Sub
+
+    Private Sub ToggleNavigationPanel(sender As Object, e As EventArgs)
+        Dim doc As XElement = XElement.Load(_settingsFilePath)
+        Dim xXMLdata = _
+            From data As XElement In doc.Elements(StringLookup.ln(-1050529326))
+            Select data
+
+        ' AutoHide is cleared before the visibility change, on both branches.
+        GetToolBar.AutoHide = False
+
+        Dim objMenuItem = GetNewTabButton
+        Dim objAdded As Boolean = objMenuItem.Checked
+        If objAdded = True Then
+            objMenuItem.Checked = False
+            ' Bar, dock item and container are switched together so they never disagree.
+            Me.GetToolBar.Visible = False
+            Me.GetDockItem.Visible = False
+            Me.GetDockContainer.Visible = False
+            xXMLdata(0).SetValue(StringLookup.ln(-1050527102))
+        Else
+            objMenuItem.Checked = True
+            Me.GetToolBar.Visible = True
+            Me.GetDockItem.Visible = True
+            Me.GetDockContainer.Visible = True
+            xXMLdata(0).SetValue(StringLookup.ln(-1050492643))
+        End If
+        objMenuItem = Nothing
+        ' The relayout runs before the save, so a failed save still leaves the new layout on
+        ' screen.
+        RecalcAllLayouts()
+        doc.Save(_settingsFilePath)
+    End Sub
+
+    Private Sub ToggleOutlinePanel(sender As Object, e As EventArgs)
+        Dim doc As XElement = XElement.Load(_settingsFilePath)
+
+        Dim xXMLdata = _
+            From data As XElement In doc.Elements(StringLookup.ln(-1050529369))
+            Select data
+
+        outlineBar.AutoHide = False
+
+        Dim objMenuItem = TwentyNinthButton
+        Dim objAdded As Boolean = objMenuItem.Checked
+        If objAdded = True Then
+            objMenuItem.Checked = False
+            Me.outlineBar.Visible = False
+            Me.outlineDockItem.Visible = False
+            Me.outlineDockContainer.Visible = False
+            xXMLdata(0).SetValue(StringLookup.ln(-1050527102))
+        Else
+            objMenuItem.Checked = True
+            Me.outlineBar.Visible = True
+            Me.outlineDockItem.Visible = True
+            Me.outlineDockContainer.Visible = True
+            xXMLdata(0).SetValue(StringLookup.ln(-1050492643))
+        End If
+        objMenuItem = Nothing
+        RecalcAllLayouts()
+        doc.Save(_settingsFilePath)
+    End Sub
+
+    Private Sub ToggleToolboxPanel(sender As Object, e As EventArgs)
+        Dim doc As XElement = XElement.Load(_settingsFilePath)
+
+        Dim xXMLdata = _
+            From data As XElement In doc.Elements(StringLookup.ln(-1050492664))
+            Select data
+
+        toolboxBar.AutoHide = False
+
+        Dim objMenuItem = ThirtiethButton
+        Dim objAdded As Boolean = objMenuItem.Checked
+        If objAdded = True Then
+            objMenuItem.Checked = False
+            Me.toolboxBar.Visible = False
+            Me.toolboxDockItem.Visible = False
+            Me.toolboxDockContainer.Visible = False
+            xXMLdata(0).SetValue(StringLookup.ln(-1050527102))
+        Else
+            objMenuItem.Checked = True
+            Me.toolboxBar.Visible = True
+            Me.toolboxDockItem.Visible = True
+            Me.toolboxDockContainer.Visible = True
+            xXMLdata(0).SetValue(StringLookup.ln(-1050492643))
+        End If
+        objMenuItem = Nothing
+        RecalcAllLayouts()
+        doc.Save(_settingsFilePath)
+    End Sub
+
+    Private Sub ToggleSnippetsPanel(sender As Object, e As EventArgs)
+        Dim doc As XElement = XElement.Load(_settingsFilePath)
+
+        Dim xXMLdata = _
+            From data As XElement In doc.Elements(StringLookup.ln(-1050529398))
+            Select data
+
+        snippetsBar.AutoHide = False
+
+        Dim objMenuItem = snippetsButton
+        Dim objAdded As Boolean = objMenuItem.Checked
+        If objAdded = True Then
+            objMenuItem.Checked = False
+            Me.snippetsBar.Visible = False
+            Me.snippetsDockItem.Visible = False
+            Me.snippetsDockContainer.Visible = False
+            xXMLdata(0).SetValue(StringLookup.ln(-1050527102))
+        Else
+            objMenuItem.Checked = True
+            Me.snippetsBar.Visible = True
+            Me.snippetsDockItem.Visible = True
+            Me.snippetsDockContainer.Visible = True
+            xXMLdata(0).SetValue(StringLookup.ln(-1050492643))
+        End If
+        objMenuItem = Nothing
+        RecalcAllLayouts()
+        doc.Save(_settingsFilePath)
+    End Sub
+
+    Private Sub ToggleProjectsPanel(sender As Object, e As EventArgs)
+        Dim doc As XElement = XElement.Load(_settingsFilePath)
+
+        Dim xXMLdata = _
+            From data As XElement In doc.Elements(StringLookup.ln(-1050529377))
+            Select data
+
+        Dim objMenuItem = projectsButton
+        Dim objAdded As Boolean = objMenuItem.Checked
+        If objAdded = True Then
+            objMenuItem.Checked = False
+            ' Hiding only calls Hide on the bar, while showing sets the bar, dock item and
+            ' container visible and relays out the container before the shared relayout.
+            Me.projectsBar.Hide()
+            xXMLdata(0).SetValue(StringLookup.ln(-1050527102))
+        Else
+            objMenuItem.Checked = True
+            Me.projectsBar.Visible = True
+            Me.projectsDockItem.Visible = True
+            Me.projectsDockContainer.Visible = True
+            Me.projectsDockContainer.RecalcLayout()
+            xXMLdata(0).SetValue(StringLookup.ln(-1050492643))
+        End If
+        objMenuItem = Nothing
+        RecalcAllLayouts()
+        doc.Save(_settingsFilePath)
+    End Sub
+
+    Private Sub ToggleFindPanel(sender As Object, e As EventArgs)
+        ' When the find panel is already showing, the input only gets focus. The button state
+        ' and the setting are left alone, so the hide branch runs only while the container is
+        ' hidden.
+        If Me.findDockContainer.Visible = True Then
+            findInput.Focus()
+        Else
+            Dim doc As XElement = XElement.Load(_settingsFilePath)
+
+            Dim xXMLdata = _
+                From data As XElement In doc.Elements(StringLookup.ln(-1050529437))
+                Select data
+
+            If findButton.Checked = True Then
+                findButton.Checked = False
+                Me.findBar.Hide()
+                xXMLdata(0).SetValue(StringLookup.ln(-1050527102))
+            Else
+                findButton.Checked = True
+                Me.findBar.Visible = True
+                Me.findDockItem.Visible = True
+                Me.findDockContainer.Visible = True
+                findButton.Checked = True
+                RecalcAllLayouts()
+                xXMLdata(0).SetValue(StringLookup.ln(-1050492643))
+                findInput.Focus()
+                ' Enter on the form now clicks findGoButton.
+                Me.AcceptButton = findGoButton
+
+            End If
+            doc.Save(_settingsFilePath)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Relayouts the docked panels after a visibility change. The order of calls is not relied
+    ''' on.
+    ''' </summary>
+    Private Sub RecalcAllLayouts()
+        topSearchPanel.RecalcLayout()
+        snippetsPanel.RecalcLayout()
+        projectsPanel.RecalcLayout()
+        favoritesPanel.RecalcLayout()
+        outputPanel.RecalcLayout()
+        commandLinePanel.RecalcLayout()
+        framesPanel.RecalcLayout()
+        ProfileTabsPanel.RecalcLayout()
+
+    End Sub
+
+    Private Sub ToggleFullRowSelect(sender As Object, e As EventArgs)
+        Dim doc As XElement = XElement.Load(_settingsFilePath)
+
+        Dim xXMLdata = _
+            From data As XElement In doc.Elements(StringLookup.ln(-1050529412))
+            Select data
+
+        Dim objMenuItem = mnuOptions_lineNumbers
+        Dim objAdded As Boolean = objMenuItem.Checked
+        If objAdded = True Then
+            objMenuItem.Checked = False
+            GetFolderTree.FullRowSelect = False
+            ' The save happens inside each branch rather than once after the If.
+            xXMLdata(0).SetValue(StringLookup.ln(-1050527102))
+            doc.Save(_settingsFilePath)
+        Else
+            objMenuItem.Checked = True
+            GetFolderTree.FullRowSelect = True
+
+            xXMLdata(0).SetValue(StringLookup.ln(-1050492643))
+            doc.Save(_settingsFilePath)
+        End If
+        objMenuItem = Nothing
+    End Sub
+
+    Private Sub ToggleTreeLines(sender As Object, e As EventArgs)
+        Dim doc As XElement = XElement.Load(_settingsFilePath)
+
+        Dim xXMLdata = _
+            From data As XElement In doc.Elements(StringLookup.ln(-1050529468))
+            Select data
+
+        Dim objMenuItem = mnuOptions_markerMargin
+        Dim objAdded As Boolean = objMenuItem.Checked
+        If objAdded = True Then
+            objMenuItem.Checked = False
+            GetFolderTree.ShowLines = False
+            xXMLdata(0).SetValue(StringLookup.ln(-1050527102))
+            doc.Save(_settingsFilePath)
+        Else
+            objMenuItem.Checked = True
+            GetFolderTree.ShowLines = True
+            xXMLdata(0).SetValue(StringLookup.ln(-1050492643))
+            doc.Save(_settingsFilePath)
+        End If
+        objMenuItem = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' Clears all four tab position items. Callers must check one afterwards, or none appears
+    ''' selected.
+    ''' </summary>
+    Public Sub uncheck_mnuOptions_editorTabs()
+        mnuOptions_editorTabs_bottom.Checked = False
+        mnuOptions_editorTabs_left.Checked = False
+        mnuOptions_editorTabs_right.Checked = False
+        mnuOptions_editorTabs_top.Checked = False
+    End Sub
+
+    Private Sub SetTabStripBottom(sender As Object, e As EventArgs)
+        Dim objCheck = mnuOptions_editorTabs_top.Checked
+        ' When this item is already checked, nothing happens, and the settings file is not
+        ' written.
+        If objCheck = True Then
+
+        Else
+            ' All four items are cleared first, then one is checked, so exactly one stays
+            ' checked.
+            uncheck_mnuOptions_editorTabs()
+            mnuOptions_editorTabs_top.Checked = True
+            Dim doc As XElement = XElement.Load(_settingsFilePath)
+            Dim xXMLdata = From data As XElement In doc.Elements(StringLookup.ln(-1050529452))
+                           Select data
+            xXMLdata(0).SetValue(StringLookup.ln(-1050529478))
+            doc.Save(_settingsFilePath)
+            ' The alignment is applied only after the save succeeds. A failed save leaves the
+            ' tabs where they were, with the menu already changed.
+            TabStrip.TabAlignment = eTabStripAlignment.Top
+        End If
+
+    End Sub
+
+    Private Sub SetTabStripLeft(sender As Object, e As EventArgs)
+        Dim objCheck = mnuOptions_editorTabs_right.Checked
+        If objCheck = True Then
+
+        Else
+            uncheck_mnuOptions_editorTabs()
+            mnuOptions_editorTabs_right.Checked = True
+            Dim doc As XElement = XElement.Load(_settingsFilePath)
+            Dim xXMLdata = From data As XElement In doc.Elements(StringLookup.ln(-1050529452))
+                           Select data
+            xXMLdata(0).SetValue(StringLookup.ln(-1050529488))
+            doc.Save(_settingsFilePath)
+            TabStrip.TabAlignment = eTabStripAlignment.Right
+        End If
+
+    End Sub
+
+    Private Sub SetTabStripRight(sender As Object, e As EventArgs)
+        Dim objCheck = mnuOptions_editorTabs_bottom.Checked
+        If objCheck = True Then
+
+        Else
+            uncheck_mnuOptions_editorTabs()
+            mnuOptions_editorTabs_bottom.Checked = True
+            Dim doc As XElement = XElement.Load(_settingsFilePath)
+            Dim xXMLdata = From data As XElement In doc.Elements(StringLookup.ln(-1050529452))
+                           Select data
+            xXMLdata(0).SetValue(StringLookup.ln(-1050529524))
+            doc.Save(_settingsFilePath)
+            TabStrip.TabAlignment = eTabStripAlignment.Bottom
+        End If
+
+    End Sub
+
+    Private Sub SetTabStripTop(sender As Object, e As EventArgs)
+        Dim objCheck = mnuOptions_editorTabs_left.Checked
+        If objCheck = True Then
+
+        Else
+            uncheck_mnuOptions_editorTabs()
+            mnuOptions_editorTabs_left.Checked = True
+            Dim doc As XElement = XElement.Load(_settingsFilePath)
+            Dim xXMLdata = From data As XElement In doc.Elements(StringLookup.ln(-1050529452))
+                           Select data
+            xXMLdata(0).SetValue(StringLookup.ln(-1050529511))
+            doc.Save(_settingsFilePath)
+            TabStrip.TabAlignment = eTabStripAlignment.Left
+        End If
+
+    End Sub
+
+#End Region
+
+#Region "profiles"
+    Private Sub ChooseProjectFile(sender As Object, e As EventArgs)
+        Dim objPic As OpenFileDialog = GetOpenDialog
+        objPic.Title = StringLookup.ln(-1050529516)
+        objPic.FileName = StringLookup.ln(-1050528062)
+        objPic.Filter = StringLookup.ln(-1050528042)
+        If objPic.ShowDialog() = DialogResult.OK Then
+            ' The path is reloaded from disk and saved before the project and snippet lists
+            ' are reloaded. Cancelling the dialog changes nothing.
+            Dim doc As XElement = XElement.Load(_settingsFilePath)
+            Dim xXMLdata = From data As XElement In doc.Elements(StringLookup.ln(-1050491157))
+                           Select data
+            ' The file name is lowercased before GetFullPath, so the stored path is always
+            ' lower case. A relative name is resolved against the current directory.
+            xXMLdata(0).SetValue(System.IO.Path.GetFullPath(objPic.FileName.ToLower.ToString()))
+            doc.Save(_settingsFilePath)
+            load_projects()
+            load_snippets()
+            MessageBoxEx.Show(StringLookup.ln(-1050528127), StringLookup.ln(-1050506557), MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End If
+        objPic = Nothing
+    End Sub
+
+    Private Sub OpenAppFolder(sender As Object, e As EventArgs)
+        Try
+            ' The suffix is appended to StartupPath as is, with no separator added.
+            ' Process.Start opens it with its associated program.
+            Process.Start(Application.StartupPath & StringLookup.ln(-1050528140))
+        Catch ex As Exception
+            ' The exception text comes first, followed by the fixed suffix.
+            MessageBoxEx.Show(ex.Message.ToString() & StringLookup.ln(-1050528161), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Handler with no body. Wiring an event to it has no effect.
+    ''' </summary>
+    Private Sub DoNothing(sender As Object, e As EventArgs)
+
+    End Sub
+#End Region
+
+End Class

@@ -1,0 +1,50 @@
+Partial Class frm_main
+    Inherits DevComponents.DotNetBar.Office2007Form
+
+    Friend WithEvents _browseFolderDialog As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents _openFileDialog As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents _charLinesCountStatusLabel As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents _insertCommentMenuItem As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents _capsStatusLabel As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents _insStatusLabel As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents _numStatusLabel As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents _selStatusLabel As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents _editorWordWrapMenuItem As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents _editorLineMenuItem As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents _editorLineNumbersMenuItem As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents _editorIndentationMenuItem As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents _editorGlyphsMenuItem As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents _saveFileDialog As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents _fileSaveMenuItem As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents _fileSaveAsMenuItem As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents _editorMenu As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents _insertFolderMenuItem As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents _editProjectMenuItem As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents _editProjectDeleteMenuItem As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents _editJsTemplateMenuItem As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents _editPhpTemplateMenuItem As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents _editXmlTemplateMenuItem As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents _windowBrowserManagerMenuItem As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents _utf8StatusLabel As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents _browserDock As DevComponents.DotNetBar.Bar
+    Friend WithEvents _browserDockPanel As DevComponents.DotNetBar.PanelDockContainer
+    Friend WithEvents _browserTabControl As DevComponents.DotNetBar.SuperTabControl
+    Friend WithEvents _firefoxTabPanel As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents _firefoxTab As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents _ieTabPanel As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents _ieTab As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents _browserDockContainer As DevComponents.DotNetBar.DockContainerItem
+    Friend WithEvents _ieBrowser As System.Windows.Forms.WebBrowser
+    Friend WithEvents _editorTabsMenuItem As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents _intelliIcons As System.Windows.Forms.ImageList
+    Friend WithEvents _fileExitMenuItem As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents _explorerImageSplit As DevComponents.DotNetBar.ExpandableSplitter
+    Friend WithEvents _explorerImagePanel As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents _explorerImagePreview As System.Windows.Forms.PictureBox
+    Friend WithEvents _explorerBrowserPreview As Skybound.Gecko.GeckoWebBrowser
+    Friend WithEvents _explorerTree As System.Windows.Forms.TreeView
+    Friend WithEvents _helpMenu As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents _helpMenuItem As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents _helpForumMenuItem As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents _helpRegisterMenuItem As DevComponents.DotNetBar.ButtonItem
+End Class
