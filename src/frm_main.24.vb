@@ -163,4 +163,14 @@ Partial Public Class frm_main
 
         Next
     End Sub
+    ''' <summary>
+    ''' Runs after a key was typed in an editor: the save item follows the document's modified state,
+    ''' and the status bar shows the caret position and the document size.
+    ''' </summary>
+    Sub xSynKeyTyped(sender As Object, e As KeyTypedEventArgs)
+        Dim tn As SyntaxEditor = CType(sender, SyntaxEditor)
+        GetRefreshButton.Enabled = tn.Document.Modified
+        SecondLabel.Text = StringLookup.ln(-1050519833) & tn.Caret.DisplayDocumentPosition.Line & StringLookup.ln(-1050519824) & tn.Caret.DisplayDocumentPosition.Character
+        GetStatusLabel.Text = StringLookup.ln(-1050519859) + tn.Document.Lines.Count.ToString() + StringLookup.ln(-1050519841) + tn.Document.Length.ToString()
+    End Sub
 End Class
