@@ -1568,6 +1568,7 @@ Partial Class frm_main
         Next
         Me.explorer_tree.LabelEdit = True
         Me.document_tab.AllowDrop = True
+        Me.document_tab.CloseButtonOnTabsVisible = True
         Me.conmnu_holder.SetContextMenuEx(Me.explorer_tree, Me.conmnu_expl)
         Me.conmnu_holder.SetContextMenuEx(Me.Ruler1, Me.conmnu_ruler)
         Me.conmnu_holder.SetContextMenuEx(Me.VRuler1, Me.conmnu_ruler)

@@ -53,8 +53,6 @@ Namespace DevComponents.AdvTree
             End Get
         End Property
 
-        Public Property Tag As Object
-
         Friend Sub Changed()
             TextWidth = -1
             If Node IsNot Nothing Then Node.Changed()
@@ -177,12 +175,6 @@ Namespace DevComponents.AdvTree
             _tree = tree
         End Sub
 
-        Public Sub AddRange(nodes As Node())
-            For Each n In nodes
-                Add(n)
-            Next
-        End Sub
-
         Protected Overrides Sub InsertItem(index As Integer, item As Node)
             MyBase.InsertItem(index, item)
             item.ParentNode = _parent
@@ -251,13 +243,11 @@ Namespace DevComponents.AdvTree
     Public Class TreeNodeMouseEventArgs
         Inherits EventArgs
 
-        Public Sub New(node As Node, button As MouseButtons)
+        Public Sub New(node As Node)
             Me.Node = node
-            Me.Button = button
         End Sub
 
         Public ReadOnly Property Node As Node
-        Public ReadOnly Property Button As MouseButtons
     End Class
 
     ''' <summary>Draws the lines between nodes for the designer's trees.</summary>
@@ -450,13 +440,13 @@ Namespace DevComponents.AdvTree
         Protected Overrides Sub OnMouseClick(e As MouseEventArgs)
             MyBase.OnMouseClick(e)
             Dim n = NodeAt(e.Y)
-            If n IsNot Nothing Then RaiseEvent NodeClick(Me, New TreeNodeMouseEventArgs(n, e.Button))
+            If n IsNot Nothing Then RaiseEvent NodeClick(Me, New TreeNodeMouseEventArgs(n))
         End Sub
 
         Protected Overrides Sub OnMouseDoubleClick(e As MouseEventArgs)
             MyBase.OnMouseDoubleClick(e)
             Dim n = NodeAt(e.Y)
-            If n IsNot Nothing Then RaiseEvent NodeDoubleClick(Me, New TreeNodeMouseEventArgs(n, e.Button))
+            If n IsNot Nothing Then RaiseEvent NodeDoubleClick(Me, New TreeNodeMouseEventArgs(n))
         End Sub
 
         Protected Overrides Sub OnScroll(se As ScrollEventArgs)

@@ -11,8 +11,6 @@ Namespace DevComponents.DotNetBar
         Public Sub New(container As IContainer)
             container.Add(Me)
         End Sub
-
-        Public Property ParentForm As Form
     End Class
 
     ''' <summary>A panel docked to one side of the form that lays out its bars and hides when none is shown.</summary>
@@ -162,7 +160,7 @@ Namespace DevComponents.DotNetBar
             End Set
         End Property
 
-        Public Property SelectedDockContainerItem As DockContainerItem
+        Friend Property SelectedDockContainerItem As DockContainerItem
             Get
                 Return _selected
             End Get
@@ -250,7 +248,6 @@ Namespace DevComponents.DotNetBar
                 End If
             End If
             PerformLayout()
-            Invalidate(True)
         End Sub
 
         Protected Overrides Sub OnControlAdded(e As ControlEventArgs)
@@ -284,10 +281,12 @@ Namespace DevComponents.DotNetBar
             _caption.BackColor = ControlPaint.Dark(BackColor, 0.05F)
         End Sub
 
-        Protected Overrides Sub OnForeColorChanged(e As EventArgs)
-            MyBase.OnForeColorChanged(e)
-            _strip.ForeColor = ForeColor
-            _captionLabel.ForeColor = ForeColor
+        ''' <summary>Text colour of the bar's own strip and caption (not of the controls it holds).</summary>
+        Friend Sub SetTextColor(c As Color)
+            _strip.ForeColor = c
+            _tabs.ForeColor = c
+            _captionLabel.ForeColor = c
+            _closeButton.ForeColor = c
         End Sub
     End Class
 
@@ -321,7 +320,10 @@ Namespace DevComponents.DotNetBar
         End Sub
 
         Public Sub SetContextMenuEx(c As Control, item As BaseItem)
-            If Not _menus.ContainsKey(c) Then AddHandler c.MouseUp, AddressOf ControlMouseUp
+            If Not _menus.ContainsKey(c) Then
+                AddHandler c.MouseUp, AddressOf ControlMouseUp
+                AddHandler c.Disposed, Sub(s, e) _menus.Remove(c)
+            End If
             If item Is Nothing Then
                 _menus.Remove(c)
                 RemoveHandler c.MouseUp, AddressOf ControlMouseUp

@@ -18,9 +18,17 @@ Namespace DevComponents.DotNetBar
             End Set
         End Property
 
+        ''' <summary>
+        ''' As Windows Forms does on Windows, an exception in a Load handler does not keep the form from
+        ''' showing; it is reported on the error output, as Mono reports an unhandled UI exception.
+        ''' </summary>
         Protected Overrides Sub OnLoad(e As EventArgs)
             StyleManager.ApplyTo(Me)
-            MyBase.OnLoad(e)
+            Try
+                MyBase.OnLoad(e)
+            Catch ex As Exception
+                Console.Error.WriteLine(ex)
+            End Try
         End Sub
 
         Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
@@ -97,7 +105,7 @@ Namespace DevComponents.DotNetBar
             For Each c As Control In parent.Controls
                 If TypeOf c Is Bar Then
                     c.BackColor = p(1)
-                    c.ForeColor = p(2)
+                    CType(c, Bar).SetTextColor(p(2))
                 ElseIf TypeOf c Is DockSite OrElse TypeOf c Is PanelDockContainer OrElse TypeOf c Is PanelEx OrElse
                        TypeOf c Is SuperTabControl OrElse TypeOf c Is SuperTabControlPanel OrElse TypeOf c Is Splitter OrElse
                        TypeOf c Is Controls.GroupPanel Then

@@ -105,10 +105,16 @@ Namespace DevComponents.DotNetBar
             If _enabled Then RaiseEvent Click(Me, EventArgs.Empty)
         End Sub
 
-        ''' <summary>Tells the holder (a bar) that the item's look changed.</summary>
-        Protected Sub OnItemChanged()
+        ''' <summary>Tells the holder (a bar) that the item changed: a dock window re-shows its pages,
+        ''' a strip is re-sized when the item's size may have changed.</summary>
+        Protected Sub OnItemChanged(Optional resized As Boolean = False)
             Dim b = TryCast(Owner, Bar)
-            If b IsNot Nothing Then b.ItemsChanged()
+            If b Is Nothing Then Return
+            If b.IsDockWindow Then
+                b.UpdateDock()
+            ElseIf resized Then
+                b.RecalcLayout()
+            End If
         End Sub
 
         Friend Overridable Sub SubItemsChanged()
@@ -243,7 +249,6 @@ Namespace DevComponents.DotNetBar
 
     Public Class PopupOpenEventArgs
         Inherits EventArgs
-        Public Property Cancel As Boolean
     End Class
 
     ''' <summary>A menu/toolbar button: shows as a ToolStripMenuItem; its SubItems are its drop-down.</summary>
@@ -315,9 +320,7 @@ Namespace DevComponents.DotNetBar
         End Property
 
         Private Sub DropDownOpening(sender As Object, e As CancelEventArgs)
-            Dim a As New PopupOpenEventArgs()
-            RaiseEvent PopupOpen(Me, a)
-            If a.Cancel Then e.Cancel = True
+            RaiseEvent PopupOpen(Me, New PopupOpenEventArgs())
         End Sub
 
         Private Sub DropDownClosed(sender As Object, e As ToolStripDropDownClosedEventArgs)
@@ -370,16 +373,7 @@ Namespace DevComponents.DotNetBar
             End Get
             Set(value As Font)
                 _label.Font = value
-                OnItemChanged()
-            End Set
-        End Property
-
-        Public Property ForeColor As Color
-            Get
-                Return _label.ForeColor
-            End Get
-            Set(value As Color)
-                _label.ForeColor = value
+                OnItemChanged(True)
             End Set
         End Property
     End Class
@@ -424,16 +418,6 @@ Namespace DevComponents.DotNetBar
             End Get
             Set(value As Integer)
                 _combo.SelectedIndex = value
-            End Set
-        End Property
-
-        Public Property ComboWidth As Integer
-            Get
-                Return Strip.Width
-            End Get
-            Set(value As Integer)
-                Strip.Width = value
-                OnItemChanged()
             End Set
         End Property
     End Class

@@ -267,12 +267,15 @@ Namespace DevComponents.DotNetBar
                 _rects.Clear()
                 Dim at = 2
                 Dim h = Font.Height + 10
+                ' Tabs that do not fit side by side are narrowed alike.
+                Dim total = If(Vertical, 0, _owner._tabs.Sum(Function(t) TabWidth(t)))
+                Dim scale = If(total > Width - 4, (Width - 4) / total, 1.0)
                 For Each t In _owner._tabs
                     If Vertical Then
                         _rects.Add(New Rectangle(0, at, Width, h))
                         at += h
                     Else
-                        Dim w = TabWidth(t)
+                        Dim w = Math.Max(CInt(TabWidth(t) * scale), If(_owner._closeButtons, 40, 24))
                         _rects.Add(New Rectangle(at, 0, w, Height))
                         at += w
                     End If

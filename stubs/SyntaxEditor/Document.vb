@@ -127,8 +127,9 @@ Namespace ActiproSoftware.SyntaxEditor
             TokensDirty = True
         End Sub
 
-        ' A fresh text (Text set): no history, no changed lines.
+        ' A fresh text (Text set): no history, no changed lines, no marks.
         Friend Sub Reset(newText As String)
+            SpanIndicatorLayers.Clear()
             Apply(newText, 0, "", "", False)
             LineFlags = Enumerable.Repeat(False, Starts.Count).ToList()
             UndoRedo.Clear()

@@ -84,6 +84,7 @@ Namespace ActiproSoftware.SyntaxEditor
         Private _wrap As WordWrapType
         Private _numbers As Boolean
         Private _highlight As Boolean
+        Private _marginWidth As Integer
 
         Public Event SelectionChanged As EventHandler
         Public Event KeyTyping As EventHandler(Of KeyTypingEventArgs)
@@ -111,6 +112,7 @@ Namespace ActiproSoftware.SyntaxEditor
             Box = New EditBox(Me) With {.Multiline = True, .AcceptsTab = True, .AcceptsReturn = True, .MaxLength = 0,
                 .BorderStyle = BorderStyle.None, .AutoSize = False, .ScrollBars = ScrollBars.Both, .WordWrap = False, .HideSelection = False}
             _margin = New LineMargin(Me) With {.Visible = False}
+            Box.ContextMenu = Nothing ' no Mono text box menu: the program shows its own on MouseUp
             Controls.Add(Box)
             Controls.Add(_margin)
             Font = New Font(FontFamily.GenericMonospace, 10)
@@ -341,9 +343,8 @@ Namespace ActiproSoftware.SyntaxEditor
 
         ' Laid out by hand: Mono gives a docked multiline text box in a plain Control one line of height.
         Protected Overrides Sub OnLayout(e As LayoutEventArgs)
-            Dim w As Integer = If(_margin.Visible, _margin.Width, 0)
-            _margin.SetBounds(0, 0, w, Height)
-            Box.SetBounds(w, 0, Math.Max(0, Width - w), Height)
+            _margin.SetBounds(0, 0, _marginWidth, Height)
+            Box.SetBounds(_marginWidth, 0, Math.Max(0, Width - _marginWidth), Height)
         End Sub
 
         Protected Overrides Sub OnFontChanged(e As EventArgs)
@@ -378,8 +379,8 @@ Namespace ActiproSoftware.SyntaxEditor
             Dim w As Integer = 0
             If _numbers Then w = TextRenderer.MeasureText(New String("9"c, Math.Max(2, Document.Starts.Count.ToString().Length)), Font).Width + 8
             If Document.LineModificationMarkingEnabled Then w += 6
+            _marginWidth = w
             _margin.Visible = w > 0
-            _margin.Width = w
             _margin.Invalidate()
             PerformLayout()
         End Sub

@@ -1,0 +1,64 @@
+Imports System.Reflection
+
+''' <summary>
+''' Runs the program as a user does: a fresh settings file in this test's HOME, frm_main made and
+''' shown (Load, then Shown with the registration check), menu items clicked, and every modal box
+''' answered with the next answer a test queued (OK when none is queued).
+''' </summary>
+Public Module Running
+    Public ReadOnly Answers As New Queue(Of DialogResult)
+    Public ReadOnly Boxes As New List(Of String)
+    Private WithEvents _answerer As New Timer With {.Interval = 50}
+
+    Public ReadOnly Property SettingsPath As String
+        Get
+            Return Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "Webstract", "xmlsettings.xml")
+        End Get
+    End Property
+
+    ''' <summary>Starts the program with the shipped settings file and answers the boxes it shows.</summary>
+    Public Function Start() As frm_main
+        Directory.CreateDirectory(Path.GetDirectoryName(SettingsPath))
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "xmlsettings.xml"), SettingsPath, True)
+        Boxes.Clear()
+        _answerer.Start()
+        Dim form As New frm_main()
+        form.Show()
+        Pump()
+        Return form
+    End Function
+
+    ''' <summary>Lets the form handle its pending messages and events.</summary>
+    Public Sub Pump(Optional rounds As Integer = 20)
+        For i As Integer = 1 To rounds
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Next
+    End Sub
+
+    ''' <summary>Clicks a menu or bar item as its Click from the screen does.</summary>
+    Public Sub Click(item As DevComponents.DotNetBar.BaseItem)
+        GetType(DevComponents.DotNetBar.BaseItem).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(item, Nothing)
+        Pump()
+    End Sub
+
+    ''' <summary>Closes the program's windows after a test.</summary>
+    Public Sub Close(form As frm_main)
+        Answers.Clear()
+        Answers.Enqueue(DialogResult.Yes)
+        form.Dispose()
+        For Each other As Form In Application.OpenForms.Cast(Of Form).ToList()
+            other.Dispose()
+        Next
+        Pump()
+    End Sub
+
+    Private Sub AnswerModalBox(sender As Object, e As EventArgs) Handles _answerer.Tick
+        For Each box As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If box.Modal Then
+                Boxes.Add(String.Join(" | ", box.Controls.OfType(Of Label).Select(Function(l) l.Text).Prepend(box.Text)))
+                box.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
+            End If
+        Next
+    End Sub
+End Module
