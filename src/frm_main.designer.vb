@@ -1299,6 +1299,7 @@ Partial Class frm_main
         Me.dock_refer_stab_isolangpanel.Controls.Add(Me.dock_refer_isolang_tree)
         Me.dock_project.Text = "Projects"
         Me.dock_project.Dock = DockStyle.Fill
+        Me.dock_project.Width = 280
         Me.dock_left.Controls.Add(Me.dock_project)
         Me.dock_project_panel.Dock = DockStyle.Fill
         Me.dock_project.Controls.Add(Me.dock_project_panel)
@@ -1306,6 +1307,7 @@ Partial Class frm_main
         Me.dock_project_container.Control = Me.dock_project_panel
         Me.dock_color.Text = "Colors"
         Me.dock_color.Dock = DockStyle.Fill
+        Me.dock_color.Width = 310
         Me.dock_right.Controls.Add(Me.dock_color)
         Me.dock_color_panel.Dock = DockStyle.Fill
         Me.dock_color.Controls.Add(Me.dock_color_panel)
@@ -1313,6 +1315,7 @@ Partial Class frm_main
         Me.dock_color_container.Control = Me.dock_color_panel
         Me.dock_references.Text = "References"
         Me.dock_references.Dock = DockStyle.Fill
+        Me.dock_references.Width = 310
         Me.dock_right.Controls.Add(Me.dock_references)
         Me.dock_refer_panel.Dock = DockStyle.Fill
         Me.dock_references.Controls.Add(Me.dock_refer_panel)
@@ -1320,6 +1323,7 @@ Partial Class frm_main
         Me.dock_refer_container.Control = Me.dock_refer_panel
         Me.dock_snippit.Text = "Snippets"
         Me.dock_snippit.Dock = DockStyle.Fill
+        Me.dock_snippit.Width = 220
         Me.dock_panel_left.Controls.Add(Me.dock_snippit)
         Me.dock_snippit_panel.Dock = DockStyle.Fill
         Me.dock_snippit.Controls.Add(Me.dock_snippit_panel)
@@ -1327,6 +1331,7 @@ Partial Class frm_main
         Me.dock_snippit_container.Control = Me.dock_snippit_panel
         Me.dock_search.Text = "Find and Replace"
         Me.dock_search.Dock = DockStyle.Fill
+        Me.dock_search.Height = 110
         Me.dock_panel_bottom.Controls.Add(Me.dock_search)
         Me.dock_search_panel.Dock = DockStyle.Fill
         Me.dock_search.Controls.Add(Me.dock_search_panel)
@@ -1334,6 +1339,7 @@ Partial Class frm_main
         Me.dock_search_container.Control = Me.dock_search_panel
         Me.dock_browser.Text = "Browser"
         Me.dock_browser.Dock = DockStyle.Fill
+        Me.dock_browser.Height = 300
         Me.dock_panel_bottom.Controls.Add(Me.dock_browser)
         Me.dock_browser_panel.Dock = DockStyle.Fill
         Me.dock_browser.Controls.Add(Me.dock_browser_panel)
