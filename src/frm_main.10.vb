@@ -15,7 +15,7 @@ Partial Public Class frm_main
         Else
             targetDir = BuildFullPath(target)
         End If
-        If Not File.Exists(Path.Combine(targetDir, node.Name)) Then
+        If Not File.Exists(Path.Combine(targetDir, data.al)) Then
             Try
                 ' The FileAttributes stored in am decide between a directory move and a file move.
                 If data.am.HasFlag(FileAttributes.Directory) Then
@@ -116,10 +116,10 @@ Partial Public Class frm_main
     Private Sub SearchNodeTree(sender As Object, e As EventArgs)
         Dim searchText As String
         Dim found As TreeNode
-        If Trim(txt_search.Text) = String.Empty Then
+        If Trim(explorer_txt_search.Text) = String.Empty Then
             DevComponents.DotNetBar.MessageBoxEx.Show(StringLookup.ln(-1050531453), StringLookup.ln(-1050531484), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
         Else
-            searchText = Trim(txt_search.Text)
+            searchText = Trim(explorer_txt_search.Text)
             With GetFolderTree()
                 ' Everything is expanded before the search so that folders still holding a
                 ' placeholder get their real children and can be matched.
@@ -129,7 +129,7 @@ Partial Public Class frm_main
                     .SelectedNode = found
                     .Focus()
                 Else
-                    DevComponents.DotNetBar.MessageBoxEx.Show(Trim(txt_search.Text) & StringLookup.ln(-1050531511), StringLookup.ln(-1050531484), MessageBoxButtons.OK)
+                    DevComponents.DotNetBar.MessageBoxEx.Show(Trim(explorer_txt_search.Text) & StringLookup.ln(-1050531511), StringLookup.ln(-1050531484), MessageBoxButtons.OK)
                 End If
             End With
         End If
@@ -154,7 +154,7 @@ Partial Public Class frm_main
     End Function
 
     Private Sub SelectAllText(sender As Object, e As EventArgs)
-        txt_search.SelectAll()
+        explorer_txt_search.SelectAll()
     End Sub
 
     Private Sub ShowFilePreview(sender As Object, e As TreeNodeMouseClickEventArgs)
@@ -314,7 +314,7 @@ Partial Public Class frm_main
                                         Dim _dirname As String = BuildFullPath(e.Node)
                                         Dim _elabel As String = e.Label
                                         Dim _combine As String = System.IO.Path.Combine(System.IO.Path.GetDirectoryName(_dirname), _elabel)
-                                        e.Node.Tag = _combine
+                                        e.Node.Tag = New NodeData(_elabel, DirectCast(e.Node.Tag, NodeData).attb)
                                         _code_edit.Tag = BuildFullPath(e.Node)
                                     End If
                                 Next

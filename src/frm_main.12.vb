@@ -16,14 +16,14 @@ Partial Public Class frm_main
     Inherits Office2007Form
 
     Private Sub ClearDefaultProject(sender As Object, e As BarClosingEventArgs)
-        ' Runs while the bar closes: the button is unchecked and "False" is written to loadwin
-        ' together.
+        ' Runs while the bar closes: the button is unchecked and "False" is written to the
+        ' project dock's element together.
         Me.ThirtiethButton.Checked = False
         Dim xmlDoc As XElement
         ' The settings file is loaded from disk and saved whole on each change. A value
         ' written by another handler since the last load is kept.
         xmlDoc = XElement.Load(_settingsFilePath)
-        Dim valueCollection = From data In xmlDoc.Elements("loadwin") Select data
+        Dim valueCollection = From data In xmlDoc.Elements(StringLookup.ln(-1050492664)) Select data
         ' Writes go to the first direct child of the root with this name. If the element is
         ' missing, this line throws and the file is not saved.
         valueCollection(0).SetValue("False")
@@ -34,9 +34,9 @@ Partial Public Class frm_main
 
         Dim xmlDoc As XElement
         xmlDoc = XElement.Load(_settingsFilePath)
-        ' Uses the first child node of the first dbpath element found at any depth. An empty
-        ' dbpath element makes this index throw.
-        If File.Exists(xmlDoc.Descendants("dbpath").Nodes()(0).ToString) Then
+        ' Uses the first child node of the first database element found at any depth. An empty
+        ' database element makes this index throw.
+        If File.Exists(xmlDoc.Descendants("database").Nodes()(0).ToString) Then
             cbe_select_project.Enabled = False
             settings_create_project()
         Else
@@ -47,13 +47,13 @@ Partial Public Class frm_main
                     .Filter = extbf1
                     If .ShowDialog() = DialogResult.OK Then
                         Dim xmlDoc2 As XElement = XElement.Load(_settingsFilePath)
-                        Dim valueCollection = From data In xmlDoc2.Elements("dbpath") Select data
-                        ' The path is lowercased and wrapped in spc2 on both sides. This
+                        Dim valueCollection = From data In xmlDoc2.Elements("database") Select data
+                        ' The path (spelled as on disk) is wrapped in spc2 on both sides. This
                         ' stored text is what File.Exists and the Data Source connection
                         ' strings later read back.
-                        valueCollection(0).SetValue(spc2 & Path.GetFullPath(.FileName.ToLower.ToString) & spc2)
+                        valueCollection(0).SetValue(spc2 & Path.GetFullPath(.FileName.ToString) & spc2)
                         xmlDoc2.Save(_settingsFilePath)
-                        ' Projects and snippets reload only after the new dbpath has been
+                        ' Projects and snippets reload only after the new path has been
                         ' saved.
                         load_projects()
                         load_snippets()
@@ -81,16 +81,16 @@ Partial Public Class frm_main
 
                 Dim xmlDoc As XElement
                 xmlDoc = XElement.Load(_settingsFilePath)
-                Dim sqlconn As New SqlCeConnection("Data Source = " + xmlDoc.Descendants("dbpath").Nodes()(0).ToString)
+                Dim sqlconn As New SqlCeConnection("Data Source = " + xmlDoc.Descendants("database").Nodes()(0).ToString)
                 Try
                     sqlconn.Open()
-                    Dim sqlcomm As New SqlCeCommand("SELECT Name, Desc FROM Project WHERE Name=@Name", sqlconn)
+                    Dim sqlcomm As New SqlCeCommand("SELECT Name, Path FROM Project WHERE Name=@Name", sqlconn)
                     sqlcomm.Parameters.AddWithValue("@Name", cbe_select_project.Text)
                     _dataReader = sqlcomm.ExecuteReader
                     ' If several rows share the name, the last one read wins. With no match,
                     ' both text boxes keep their previous text.
                     While _dataReader.Read
-                        txb_file_path.Text = _dataReader("Desc").ToString
+                        txb_file_path.Text = _dataReader("Path").ToString
                         txb_file_name.Text = _dataReader("Name").ToString
                     End While
                     sqlconn.Close()
@@ -120,7 +120,7 @@ Partial Public Class frm_main
                 txb_tools.Text = drv("Green").ToString
                 txb_functions.Text = drv("Turquois").ToString
                 txb_snippets.Text = drv("Brown").ToString
-                txb_file_path.Text = drv("Desc").ToString
+                txb_file_path.Text = drv("Path").ToString
                 txb_file_name.Text = drv("Name").ToString
 
             End With
@@ -163,7 +163,7 @@ Partial Public Class frm_main
         If (txb_file_name.Text <> String.Empty) And (txb_file_path.Text <> String.Empty) Then
             Dim xmlDoc As XElement
             xmlDoc = XElement.Load(_settingsFilePath)
-            Dim ssqlconn = New SqlCeConnection("Data Source = " + xmlDoc.Descendants("dbpath").Nodes()(0).ToString)
+            Dim ssqlconn = New SqlCeConnection("Data Source = " + xmlDoc.Descendants("database").Nodes()(0).ToString)
             ' Only pr1 (insert) and pr2 (update) do anything; any other mode text leaves the
             ' record unsaved.
             Select Case colb_select_file_mode.Text
@@ -288,7 +288,7 @@ Partial Public Class frm_main
         GetNewTabButton.Checked = False
         Dim xmlDoc As XElement
         xmlDoc = XElement.Load(_settingsFilePath)
-        Dim valueCollection = From data In xmlDoc.Elements("loadtab") Select data
+        Dim valueCollection = From data In xmlDoc.Elements(StringLookup.ln(-1050529326)) Select data
         valueCollection(0).SetValue("False")
         xmlDoc.Save(_settingsFilePath)
     End Sub
@@ -321,9 +321,8 @@ Partial Public Class frm_main
 
         progressBar.Value = e.CurrentProgress
 
-        ' The bar hides whenever the reported maximum is 100, whatever the current value. The
-        ' WebBrowser handler below hides it only when Value reaches Maximum.
-        If e.MaximumProgress = 100 Then progressBar.Visible = False
+        ' Like the WebBrowser handler below, the bar hides once Value reaches Maximum.
+        If progressBar.Value = progressBar.Maximum Then progressBar.Visible = False
         progressBar = Nothing
 
 
@@ -381,12 +380,12 @@ Partial Public Class frm_main
 
     Private Sub ShowRulerHoverText(sender As Object, e As RulerControl.HooverValueEventArgs)
         ' "0000" pads to four digits: 37 shows as "0037", -5 as "-0005", and 12345 stays
-        ' "12345". Both hover handlers read the mouse location from the horizontal ruler.
+        ' "12345". Each hover handler reads the mouse location from its own ruler.
         lblRulerValue_doc.Text = "px : " + e.Value.ToString("0000") + " - X,Y : " + ruler_web_doc.MouseLocation.ToString
     End Sub
 
     Private Sub ShowRulerHoverLabel(sender As Object, e As RulerControl.HooverValueEventArgs)
-        lblRulerValue_doc.Text = "px : " + e.Value.ToString("0000") + " - X,Y : " + ruler_web_doc.MouseLocation.ToString
+        lblRulerValue_doc.Text = "px : " + e.Value.ToString("0000") + " - X,Y : " + ruler_web_doc_v.MouseLocation.ToString
     End Sub
 
     Private Sub EnableBothRulerTracking(sender As Object, e As EventArgs)

@@ -24,14 +24,14 @@ Partial Public Class frm_main
     Friend WithEvents ImageList5 As ImageList
 
     ''' <summary>
-    ''' Checks the CM menu item, puts both rulers in pixel scale and stores the choice in the
+    ''' Checks the CM menu item, puts both rulers in centimetre scale and stores the choice in the
     ''' settings file.
     ''' </summary>
     Private Sub SetMetricScale(ByVal sender As System.Object, ByVal e As System.EventArgs)
         clear_ruler_conmnu()
         RulerCMToolStripMenuItem.Checked = True
-        Ruler1.ScaleMode = enumScaleMode.smPixels
-        VRuler1.ScaleMode = enumScaleMode.smPixels
+        Ruler1.ScaleMode = enumScaleMode.smCentimetres
+        VRuler1.ScaleMode = enumScaleMode.smCentimetres
 
         ' The whole settings file is read and rewritten on every click, so the file must exist at
         ' _settingsFilePath or Load throws.
@@ -46,15 +46,15 @@ Partial Public Class frm_main
     End Sub
 
     ''' <summary>
-    ''' Same as SetMetricScale, but checks the inches item, uses point scale and stores a different
+    ''' Same as SetMetricScale, but checks the inches item, uses inch scale and stores a different
     ''' value.
     ''' </summary>
     Private Sub SetImperialScale(ByVal sender As System.Object, ByVal e As System.EventArgs)
         clear_ruler_conmnu()
         RulerInchesToolStripMenuItem.Checked = True
 
-        Ruler1.ScaleMode = enumScaleMode.smPoints
-        VRuler1.ScaleMode = enumScaleMode.smPoints
+        Ruler1.ScaleMode = enumScaleMode.smInches
+        VRuler1.ScaleMode = enumScaleMode.smInches
 
         Dim xdoc = XElement.Load(_settingsFilePath)
         Dim q As IEnumerable(Of XElement) = From element In xdoc.Elements(StringLookup.ln(-1050532974)) Select element
@@ -65,10 +65,12 @@ Partial Public Class frm_main
     End Sub
 
     ''' <summary>
-    ''' Unchecks all four ruler items so that only the one checked by the caller stays checked
+    ''' Unchecks all the ruler unit items so that only the one checked by the caller stays checked
     ''' afterwards.
     ''' </summary>
     Public Sub clear_ruler_conmnu()
+        conmnu_px_web_docs.Checked = False
+        conmnu_mm_wdocs.Checked = False
         RulerInchesToolStripMenuItem1.Checked = False
         RulerCMToolStripMenuItem1.Checked = False
         RulerCMToolStripMenuItem.Checked = False
@@ -84,9 +86,9 @@ Partial Public Class frm_main
             MessageBoxEx.Show(StringLookup.ln(-1050533055), StringLookup.ln(-1050506557), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
         ElseIf TabStrip.Tabs.Count = 0 Then
             MessageBoxEx.Show(StringLookup.ln(-1050527107), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
-        Else
-            ' Every SyntaxEditor on the selected tab gets the text. Any other control type here
-            ' fails the For Each cast.
+        ElseIf DataGridView8.SelectedNode.Cells.Count > 1 Then
+            ' A group row has no code cell and inserts nothing. Every SyntaxEditor on the selected
+            ' tab gets the text. Any other control type here fails the For Each cast.
             For Each sett As SyntaxEditor In TabStrip.SelectedTab.AttachedControl.Controls
                 ' Cells(1) is the first cell added after the node's own cell in
                 ' add_reserved_characters, so the ColumnCellMouse text is what gets inserted. A

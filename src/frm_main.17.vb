@@ -448,7 +448,7 @@ Partial Public Class frm_main
         ' Same lookup as the seven rows above, with one character appended, so this row's text
         ' differs from theirs. ChrW takes a value from -32768 to 65535 and throws outside that
         ' range.
-        _N164 = New DevComponents.AdvTree.Node(StringLookup.ln(-1050535226) + ChrW(8820))
+        _N164 = New DevComponents.AdvTree.Node(StringLookup.ln(-1050535226) + ChrW(8220))
         _N164.Image = Me.ImageList2.Images.Item(3)
         __root1.Nodes.Add(_N164)
 

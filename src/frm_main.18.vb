@@ -18,9 +18,9 @@ Partial Public Class frm_main
         TwentyNinthButton.Checked = False
 
         Dim xmlfile As XElement = XElement.Load(_settingsFilePath)
-        ' Only direct "style" children of the root are matched. Indexing with (0) needs at least
-        ' one such element.
-        Dim xmlstyles = From xmltitles In xmlfile.Elements("style")
+        ' Only direct children of the root with the dock's name are matched. Indexing with (0)
+        ' needs at least one such element.
+        Dim xmlstyles = From xmltitles In xmlfile.Elements(StringLookup.ln(-1050529369))
         ' SetValue replaces the element's whole content with the text "default".
         xmlstyles(0).SetValue("default")
         xmlfile.Save(_settingsFilePath)
@@ -95,11 +95,11 @@ Partial Public Class frm_main
             Return
         Else
             Dim xmlfile As XElement = XElement.Load(_settingsFilePath)
-            ' The database path is the first child node of the first "css" element anywhere in the
+            ' The database path is the first child node of the first "database" element anywhere in the
             ' settings file. The file is reloaded on every save, so a changed path is picked up
             ' without a restart. This lookup runs before the Try, so its exceptions are not shown
             ' by the message box below.
-            Dim path As New SqlCeConnection("Data Source=" & xmlfile.Descendants("css").Nodes(0).ToString())
+            Dim path As New SqlCeConnection("Data Source=" & xmlfile.Descendants("database").Nodes(0).ToString())
             ' This is an UPDATE only. If no row has this compound, nothing changes and no error is
             ' raised, so the text box can show a value the database does not hold.
             Dim request As String = "Update Properties SET highlightbackground = @value WHERE compound = @compound"
@@ -130,7 +130,7 @@ Partial Public Class frm_main
             Return
         Else
             Dim xmlfile As XElement = XElement.Load(_settingsFilePath)
-            Dim path As New SqlCeConnection("Data Source=" & xmlfile.Descendants("css").Nodes(0).ToString())
+            Dim path As New SqlCeConnection("Data Source=" & xmlfile.Descendants("database").Nodes(0).ToString())
             Dim request As String = "Update Properties SET highlightproperty = @value WHERE compound = @compound"
             Try
                 path.Open()
@@ -154,7 +154,7 @@ Partial Public Class frm_main
             Return
         Else
             Dim xmlfile As XElement = XElement.Load(_settingsFilePath)
-            Dim path As New SqlCeConnection("Data Source=" & xmlfile.Descendants("css").Nodes(0).ToString())
+            Dim path As New SqlCeConnection("Data Source=" & xmlfile.Descendants("database").Nodes(0).ToString())
             Dim request As String = "Update Properties SET selection = @value WHERE compound = @compound"
             Try
                 path.Open()
@@ -178,7 +178,7 @@ Partial Public Class frm_main
             Return
         Else
             Dim xmlfile As XElement = XElement.Load(_settingsFilePath)
-            Dim path As New SqlCeConnection("Data Source=" & xmlfile.Descendants("css").Nodes(0).ToString())
+            Dim path As New SqlCeConnection("Data Source=" & xmlfile.Descendants("database").Nodes(0).ToString())
             Dim request As String = "Update Properties SET selectionbackground = @value WHERE compound = @compound"
             Try
                 path.Open()
@@ -202,7 +202,7 @@ Partial Public Class frm_main
             Return
         Else
             Dim xmlfile As XElement = XElement.Load(_settingsFilePath)
-            Dim path As New SqlCeConnection("Data Source=" & xmlfile.Descendants("css").Nodes(0).ToString())
+            Dim path As New SqlCeConnection("Data Source=" & xmlfile.Descendants("database").Nodes(0).ToString())
             Dim request As String = "Update Properties SET inactiveselection = @value WHERE compound = @compound"
             Try
                 path.Open()
@@ -226,7 +226,7 @@ Partial Public Class frm_main
             Return
         Else
             Dim xmlfile As XElement = XElement.Load(_settingsFilePath)
-            Dim path As New SqlCeConnection("Data Source=" & xmlfile.Descendants("css").Nodes(0).ToString())
+            Dim path As New SqlCeConnection("Data Source=" & xmlfile.Descendants("database").Nodes(0).ToString())
             Dim request As String = "Update Properties SET inactiveselectionbackground = @value WHERE compound = @compound"
             Try
                 path.Open()
@@ -250,7 +250,7 @@ Partial Public Class frm_main
             Return
         Else
             Dim xmlfile As XElement = XElement.Load(_settingsFilePath)
-            Dim path As New SqlCeConnection("Data Source=" & xmlfile.Descendants("css").Nodes(0).ToString())
+            Dim path As New SqlCeConnection("Data Source=" & xmlfile.Descendants("database").Nodes(0).ToString())
             Dim request As String = "Update Properties SET disabledtext = @value WHERE compound = @compound"
             Try
                 path.Open()
@@ -274,7 +274,7 @@ Partial Public Class frm_main
             Return
         Else
             Dim xmlfile As XElement = XElement.Load(_settingsFilePath)
-            Dim path As New SqlCeConnection("Data Source=" & xmlfile.Descendants("css").Nodes(0).ToString())
+            Dim path As New SqlCeConnection("Data Source=" & xmlfile.Descendants("database").Nodes(0).ToString())
             Dim request As String = "Update Properties SET disabledtextbackground = @value WHERE compound = @compound"
             Try
                 path.Open()
@@ -298,7 +298,7 @@ Partial Public Class frm_main
             Return
         Else
             Dim xmlfile As XElement = XElement.Load(_settingsFilePath)
-            Dim path As New SqlCeConnection("Data Source=" & xmlfile.Descendants("css").Nodes(0).ToString())
+            Dim path As New SqlCeConnection("Data Source=" & xmlfile.Descendants("database").Nodes(0).ToString())
             Dim request As String = "Update Properties SET caret = @value WHERE compound = @compound"
             Try
                 path.Open()
@@ -322,7 +322,7 @@ Partial Public Class frm_main
             Return
         Else
             Dim xmlfile As XElement = XElement.Load(_settingsFilePath)
-            Dim path As New SqlCeConnection("Data Source=" & xmlfile.Descendants("css").Nodes(0).ToString())
+            Dim path As New SqlCeConnection("Data Source=" & xmlfile.Descendants("database").Nodes(0).ToString())
             Dim request As String = "Update Properties SET tenthproperty = @value WHERE compound = @compound"
             Try
                 path.Open()
@@ -347,7 +347,7 @@ Partial Public Class frm_main
             Return
         Else
             Dim xmlfile As XElement = XElement.Load(_settingsFilePath)
-            Dim path As New SqlCeConnection("Data Source=" & xmlfile.Descendants("css").Nodes(0).ToString())
+            Dim path As New SqlCeConnection("Data Source=" & xmlfile.Descendants("database").Nodes(0).ToString())
             Dim request As String = "Update Properties SET highlightbackground = @value WHERE compound = @compound"
             Try
                 path.Open()

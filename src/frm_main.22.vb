@@ -430,6 +430,9 @@ Partial Public Class frm_main
         txt_find_words.SelectAll()
     End Sub
 
+    ' Tabs the running Find next has moved on through.
+    Private _findTabHops As Integer
+
     Private Sub FindNextAcrossTabs(ByVal sender As Object, ByVal e As System.EventArgs)
 
         ' This runs before SelectedTab is read, so the rest of the method can assume at least one
@@ -474,19 +477,21 @@ Partial Public Class frm_main
 
             ' The search wraps to another tab only when it ran past the end of the document and
             ' the direction box shows the looked-up entry. Any other direction leaves the current
-            ' tab selected.
-            If frrs.PastDocumentEnd And comb_direction.Text = StringLookup.ln(-1050489590) Then
+            ' tab selected. A tab moved into keeps a match found anywhere in it, and one round of
+            ' the tabs ends the search.
+            If frrs.PastDocumentEnd And comb_direction.Text = StringLookup.ln(-1050489590) And (_findTabHops = 0 Or frrs.Count = 0) And _findTabHops < Me.TabStrip.Tabs.Count Then
                 With Me.TabStrip
                     ' With a single tab there is nothing to move to, and control falls through to
                     ' the match-count check.
                     If .Tabs.Count > 1 Then
+                        _findTabHops += 1
                         ' On the last tab the selection wraps to index 0, so repeated searches
                         ' cycle through every tab.
                         If .SelectedTabIndex = .Tabs.Count - 1 Then
                             .SelectedTabIndex = 0
                             ' PerformClick raises the find button's Click while this loop is still
-                            ' running over the previous tab's editors. When it returns, the loop
-                            ' goes on to the match-count check with the previous tab's result.
+                            ' running over the previous tab's editors. That search answers for the
+                            ' next tab, so this one ends when it returns.
                             btn_find_and_replace.PerformClick()
                             btn_find_and_replace.Focus()
                         Else
@@ -494,13 +499,13 @@ Partial Public Class frm_main
                             btn_find_and_replace.PerformClick()
                             btn_find_and_replace.Focus()
                         End If
+                        _findTabHops -= 1
+                        Exit Sub
                     End If
                 End With
             End If
 
-            ' This check runs after any tab switch above, so a previous-tab result with no matches
-            ' still shows the not-found message after the switch. Exit Sub also skips any
-            ' remaining editors in the container.
+            ' Exit Sub also skips any remaining editors in the container.
             If frrs.Count = 0 Then
                 MessageBoxEx.Show(StringLookup.ln(-1050521557) & txt_find_words.Text, StringLookup.ln(-1050506557), MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub

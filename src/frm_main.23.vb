@@ -13,7 +13,7 @@ Partial Public Class frm_main
     Private Sub HandleBarClosing(ByVal sender As Object, ByVal e As BarClosingEventArgs)
         ' instigate the saving of the settings to the xml file
         Dim xdoc As XElement = XElement.Load(_settingsFilePath)
-        Dim _settingsNodes = From qry In xdoc.Elements("settings")
+        Dim _settingsNodes = From qry In xdoc.Elements(StringLookup.ln(-1050529437))
         chkbox_confirmquit.Checked = False
         ' Indexing a LINQ query in VB returns Nothing when the root has no settings child, and
         ' SetValue then throws. SetValue replaces all of the element's content, so any child nodes
@@ -36,7 +36,7 @@ Partial Public Class frm_main
 
         Dim _xml As XElement = XElement.Load(_settingsFilePath)
         ' connect to the xml settings file to identify the db sdf file loaction
-        Dim SqlConnection1 As New SqlCeConnection("Data Source=" & _xml.Descendants("db_source").Nodes()(0).ToString)
+        Dim SqlConnection1 As New SqlCeConnection("Data Source=" & _xml.Descendants("database").Nodes()(0).ToString)
         Dim SqlCeCommand1 As SqlCeCommand
         Try
             SqlConnection1.Open()
@@ -193,9 +193,11 @@ Partial Public Class frm_main
 
     Private Sub ReplaceInEditors(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        ' Replace has no open-tab check. The Current File branch therefore relies on a tab being
-        ' selected.
-        If Trim(txt_search.Text) = String.Empty Then
+        ' As in MarkAllMatches, no open tab is answered before the Current File branch reads
+        ' SelectedTab.
+        If TabStrip.Tabs.Count <= 0 Then
+            MessageBoxEx.Show(StringLookup.ln(-1050527107), "Webstract", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        ElseIf Trim(txt_search.Text) = String.Empty Then
             txt_search.Focus()
             MessageBoxEx.Show(StringLookup.ln(-1050521476), "Webstract", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
@@ -285,7 +287,9 @@ Partial Public Class frm_main
 
     Private Sub ReplaceAllInEditors(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        If Trim(txt_search.Text) = String.Empty Then
+        If TabStrip.Tabs.Count <= 0 Then
+            MessageBoxEx.Show(StringLookup.ln(-1050527107), "Webstract", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        ElseIf Trim(txt_search.Text) = String.Empty Then
             txt_search.Focus()
             MessageBoxEx.Show(StringLookup.ln(-1050521476), "Webstract", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else

@@ -56,8 +56,8 @@ Partial Public Class frm_main
             newxsyn.Document.LoadLanguageFromXml(Application.StartupPath & "\langs\css.xml", 0)
         End If
         If Me.TabStrip.SelectedTab.Text.EndsWith(".html") Then
-            Me.FirstLabel.Text = "Css and Css3"
-            newxsyn.Document.LoadLanguageFromXml(Application.StartupPath & "\langs\css.xml", 0)
+            Me.FirstLabel.Text = "HTML"
+            newxsyn.Document.LoadLanguageFromXml(Application.StartupPath & "\langs\html.xml", 0)
         End If
 
         ' There is no leading dot here or for "aspx", so any title ending in those letters
@@ -76,7 +76,7 @@ Partial Public Class frm_main
 
         If Me.TabStrip.SelectedTab.Text.EndsWith(".xml") Then
             Me.FirstLabel.Text = "Xml and Html"
-            newxsyn.Text = File.ReadAllText(LoadDecrypted(BaseFolder & "\default_templates\xmldefault.txt"))
+            newxsyn.Text = LoadDecrypted(BaseFolder & "\default_templates\xmldefault.txt")
             newxsyn.Document.LoadLanguageFromXml(Application.StartupPath & "\langs\xml.xml", 0)
         End If
 

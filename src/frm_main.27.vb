@@ -136,6 +136,8 @@ Partial Public Class frm_main
             SixthBar.Visible = True
             SixthDockContainer.Visible = True
             SixthDockItem.Visible = True
+        Else
+            SixthBar.Visible = False
         End If
 
         Select Case xmlDoc.Descendants(StringLookup.ln(-1050529452)).Nodes.ElementAtOrDefault(0).ToString

@@ -131,9 +131,9 @@ Partial Public Class frm_main
             If .ShowDialog() = DialogResult.OK Then
                 Dim config As XElement = XElement.Load(_settingsFilePath)
                 Dim database As IEnumerable(Of XElement) = From path In config.Elements("database")
-                ' The path is made absolute and lowercased before it is stored. load_projects
-                ' reads it back from the settings file on the next line.
-                database(0).SetValue(Path.GetFullPath(.FileName.ToLower.ToString))
+                ' The path is made absolute (spelled as on disk: file names here are case-sensitive)
+                ' before it is stored. load_projects reads it back from the settings file on the next line.
+                database(0).SetValue(Path.GetFullPath(.FileName.ToString))
                 config.Save(_settingsFilePath)
                 load_projects()
                 load_snippets()

@@ -64,6 +64,8 @@ Partial Public Class frm_main
         add_math_symbols()
         'Add greek letters
         add_greek_letters()
+        'Add other entities
+        add_other_entities()
 
 
         load_settings_objects()
@@ -166,7 +168,7 @@ Partial Public Class frm_main
             Dim result As DialogResult = MessageBoxEx.Show("Do you want to save changes on unsaved documents before exit ?", "Close Webstract",
                                                            MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
             ' Answering No cancels the close. The loop below then asks once per tab that holds a
-            ' modified editor.
+            ' modified editor, and answering Yes there lets the close go on.
             If result = DialogResult.No Then
                 'Display message for every tab item in superab control
                 e.Cancel = True
@@ -181,7 +183,7 @@ Partial Public Class frm_main
                             result = MessageBoxEx.Show("Do you really want to exit ?", "Choose to save unsaved document" _
                                                        , MessageBoxButtons.YesNo, MessageBoxIcon.Information)
                             If result = DialogResult.Yes Then
-                                e.Cancel = True
+                                e.Cancel = False
                             End If
                             ' Only the first modified editor in a panel triggers a prompt, so
                             ' there is at most one question per tab.
@@ -299,6 +301,9 @@ Partial Public Class frm_main
     End Sub
 
     Private Sub OnTabClosing(sender As Object, e As SuperTabStripTabItemCloseEventArgs)
+        ' The tab being closed need not be the selected one. It is selected first, so the prompt
+        ' and the saves below, which act on the selected tab, act on it.
+        TabStrip.SelectedTab = CType(e.Tab, SuperTabItem)
         Dim supertabstrip1 As SuperTabControl = TabStrip
         If supertabstrip1.Tabs.Count = 1 And TabStrip.Text.ToLower = "start page" Then
             'Change application title

@@ -247,6 +247,8 @@ Partial Public Class frm_main
                     End If
                     If .ShowDialog = Windows.Forms.DialogResult.OK Then
                         xSynEdits.Document.SaveFile(.FileName, LineTerminator.CarriageReturnNewline)
+                        ' A new path with the encrypted suffix is encrypted too, as Save in place does.
+                        If .FileName.EndsWith(StringLookup.ln(-1050492922)) Then SaveEncrypted(File.ReadAllText(.FileName), .FileName)
                         TabStrip().SelectedTab.Text = Path.GetFileName(.FileName)
                         xSynEdits.Tag = .FileName
                         xSynEdits.Document.Modified = False
@@ -334,6 +336,8 @@ end_func:
                     .Title = StringLookup.ln(-1050527011)
                     If .ShowDialog = Windows.Forms.DialogResult.OK Then
                         xSynEdits.Document.SaveFile(.FileName, LineTerminator.CarriageReturnNewline)
+                        ' A new path with the encrypted suffix is encrypted too, as Save in place does.
+                        If .FileName.EndsWith(StringLookup.ln(-1050492922)) Then SaveEncrypted(File.ReadAllText(.FileName), .FileName)
                         TabStrip().SelectedTab.Text = Path.GetFileName(.FileName)
                         xSynEdits.Tag = .FileName
                         xSynEdits.Document.Modified = False

@@ -404,6 +404,7 @@ Partial Public Class frm_main
 
         If Me.ViewButton.Checked = True Then
             ViewButton.Checked = False
+            elements(0).SetValue(StringLookup.ln(-1050527102))
 
             For Each item As SuperTabItem In TabStrip.Tabs
 
@@ -425,7 +426,7 @@ Partial Public Class frm_main
 
 
             ViewButton.Checked = True
-
+            elements(0).SetValue(StringLookup.ln(-1050492643))
 
             For Each item As SuperTabItem In TabStrip.Tabs
 
@@ -450,7 +451,7 @@ Partial Public Class frm_main
 
 
     ''' <summary>
-    ''' Two settings are written together and always receive the same value.
+    ''' Turning wrap off also clears the wrap glyphs and stores both; turning it on stores only the wrap.
     ''' </summary>
     Private Sub ToggleWordWrap(ByVal sender As Object, ByVal e As EventArgs)
 
@@ -490,7 +491,6 @@ Partial Public Class frm_main
 
             Me.SaveButton.Checked = True
             elements(0).SetValue(StringLookup.ln(-1050492643))
-            wordelements(0).SetValue(StringLookup.ln(-1050492643))
             For Each item As SuperTabItem In TabStrip.Tabs
                 Dim tabasp As SuperTabControlPanel = TryCast(item.AttachedControl, SuperTabControlPanel)
                 If tabasp IsNot Nothing Then

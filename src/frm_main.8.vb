@@ -404,7 +404,7 @@ Partial Public Class frm_main
             Dim doc As XElement = XElement.Load(_settingsFilePath)
             Dim xXMLdata = From data As XElement In doc.Elements(StringLookup.ln(-1050529452))
                            Select data
-            xXMLdata(0).SetValue(StringLookup.ln(-1050529478))
+            xXMLdata(0).SetValue(StringLookup.ln(-1050529511))
             doc.Save(_settingsFilePath)
             ' The alignment is applied only after the save succeeds. A failed save leaves the
             ' tabs where they were, with the menu already changed.
@@ -423,7 +423,7 @@ Partial Public Class frm_main
             Dim doc As XElement = XElement.Load(_settingsFilePath)
             Dim xXMLdata = From data As XElement In doc.Elements(StringLookup.ln(-1050529452))
                            Select data
-            xXMLdata(0).SetValue(StringLookup.ln(-1050529488))
+            xXMLdata(0).SetValue(StringLookup.ln(-1050529524))
             doc.Save(_settingsFilePath)
             TabStrip.TabAlignment = eTabStripAlignment.Right
         End If
@@ -440,7 +440,7 @@ Partial Public Class frm_main
             Dim doc As XElement = XElement.Load(_settingsFilePath)
             Dim xXMLdata = From data As XElement In doc.Elements(StringLookup.ln(-1050529452))
                            Select data
-            xXMLdata(0).SetValue(StringLookup.ln(-1050529524))
+            xXMLdata(0).SetValue(StringLookup.ln(-1050529488))
             doc.Save(_settingsFilePath)
             TabStrip.TabAlignment = eTabStripAlignment.Bottom
         End If
@@ -457,7 +457,7 @@ Partial Public Class frm_main
             Dim doc As XElement = XElement.Load(_settingsFilePath)
             Dim xXMLdata = From data As XElement In doc.Elements(StringLookup.ln(-1050529452))
                            Select data
-            xXMLdata(0).SetValue(StringLookup.ln(-1050529511))
+            xXMLdata(0).SetValue(StringLookup.ln(-1050529478))
             doc.Save(_settingsFilePath)
             TabStrip.TabAlignment = eTabStripAlignment.Left
         End If

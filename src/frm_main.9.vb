@@ -60,7 +60,7 @@ Partial Public Class frm_main
         ' new one too.
         uncheck_mnuStyle()
         StyleSixButton.Checked = True
-        AppStyleManager.ManagerStyle = eStyle.Office2010Black
+        AppStyleManager.ManagerStyle = eStyle.Office2010Blue
         ' The file is read fresh from disk so that changes saved elsewhere since startup are kept,
         ' then written straight back so the choice survives a restart.
         Dim settings As XElement = XElement.Load(_settingsFilePath)
@@ -75,7 +75,7 @@ Partial Public Class frm_main
     Private Sub SelectStyleFive(sender As Object, e As EventArgs)
         uncheck_mnuStyle()
         ThirtyThirdButton.Checked = True
-        AppStyleManager.ManagerStyle = eStyle.Office2010Blue
+        AppStyleManager.ManagerStyle = eStyle.Windows7Blue
         Dim settings As XElement = XElement.Load(_settingsFilePath)
         Dim styleElements = From el In settings.Elements(StringLookup.GetString(-1050497687)) Select el
         styleElements(0).SetValue(StringLookup.GetString(-1050528000))
@@ -115,7 +115,7 @@ Partial Public Class frm_main
     Private Sub SelectStyleSeven(sender As Object, e As EventArgs)
         uncheck_mnuStyle()
         ThirtySixthButton.Checked = True
-        AppStyleManager.ManagerStyle = eStyle.Windows7Blue
+        AppStyleManager.ManagerStyle = eStyle.Office2010Black
         Dim settings As XElement = XElement.Load(_settingsFilePath)
         Dim styleElements = From el In settings.Elements(StringLookup.GetString(-1050497687)) Select el
         styleElements(0).SetValue(StringLookup.GetString(-1050528521))

@@ -47,7 +47,8 @@ Partial Class frm_main
     Friend WithEvents _helpMenuItem As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents _helpForumMenuItem As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents _helpRegisterMenuItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents ExplorerTreePanel As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents explorer_panel_tree As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents ExplorerTreePanel As DevComponents.DotNetBar.Controls.GroupPanel
     Friend WithEvents ExplorerMessageLabel As DevComponents.DotNetBar.LabelX
     Friend WithEvents cmb_prj_textencoding As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents tbxFileType As DevComponents.DotNetBar.Controls.ComboBoxEx
@@ -68,9 +69,21 @@ Partial Class frm_main
     Friend WithEvents mnu_expl_paste As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents btn_stop As DevComponents.DotNetBar.ButtonX
     Friend WithEvents InputTextBox As DevComponents.DotNetBar.Controls.TextBoxX
-    Friend WithEvents chkbox_confirmquit As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents chkbox_confirmquit As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents ButtonItem13 As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents cbo_flashtypes As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents mnuEdit_starter As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuEdit_starter_asp As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuEdit_starter_html5 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuEdit_starter_html As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuEdit_starter_4 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuEdit_starter_5 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuEdit_starter_nsis As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuEdit_starter_php As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuEdit_starter_python As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuEdit_starter_9 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuEdit_entry As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents conmnu_expl_search As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents barNavigationio As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents mnuRepo_CheckForUpdates As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents xbnProjects_additem As DevComponents.DotNetBar.ButtonItem
@@ -178,7 +191,7 @@ Partial Class frm_main
     Friend WithEvents chkbox_casematch As DevComponents.DotNetBar.Controls.CheckBoxX
     Friend WithEvents chkbox_findreplace As DevComponents.DotNetBar.Controls.CheckBoxX
     Friend WithEvents chkbox_wordmatch As DevComponents.DotNetBar.Controls.CheckBoxX
-    Friend WithEvents clockLabel As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents clockLabel As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents CloseButton As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents cmb_Projects As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents cmb_selector As DevComponents.DotNetBar.Controls.ComboBoxEx
@@ -192,8 +205,8 @@ Partial Class frm_main
     Friend WithEvents combobox_projects_list As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents ComboBoxEx1 As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents commandLinePanel As DevComponents.DotNetBar.DockSite
-    Friend WithEvents conmnu_mm_wdocs As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents conmnu_px_web_docs As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents conmnu_mm_wdocs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents conmnu_px_web_docs As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents conmnubar_xsyn As DevComponents.DotNetBar.ContextMenuBar
     Friend WithEvents css_bgcolor As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents css_bgcolor_box As DevComponents.DotNetBar.LabelX
@@ -219,7 +232,7 @@ Partial Class frm_main
     Friend WithEvents EditorContextMenu As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents EditorContextMenuBar As DevComponents.DotNetBar.ContextMenuBar
     Friend WithEvents ExpandableSplitter1 As DevComponents.DotNetBar.ExpandableSplitter
-    Friend WithEvents ExplorerApplyButton As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ExplorerApplyButton As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents ExplorerPathPanel As DevComponents.DotNetBar.Controls.GroupPanel
     Friend WithEvents ExplorerPathTextBox As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents ExplorerSettingsPanel As DevComponents.DotNetBar.ExpandableSplitter
@@ -315,7 +328,7 @@ Partial Class frm_main
     Friend WithEvents panel35 As DevComponents.DotNetBar.LabelX
     Friend WithEvents panel37 As DevComponents.DotNetBar.LabelX
     Friend WithEvents panel39 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents panel4 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents panel4 As DevComponents.DotNetBar.LabelX
     Friend WithEvents panel41 As DevComponents.DotNetBar.LabelX
     Friend WithEvents panel43 As DevComponents.DotNetBar.LabelX
     Friend WithEvents panel_create As DevComponents.DotNetBar.Controls.GroupPanel
@@ -680,6 +693,18 @@ Partial Class frm_main
         Me.mnuEditor_langPHP = New DevComponents.DotNetBar.ButtonItem()
         Me.mnuEditor_langXML = New DevComponents.DotNetBar.ButtonItem()
         Me.mnuEdit_htaccess = New DevComponents.DotNetBar.ButtonItem()
+        Me.mnuEdit_starter = New DevComponents.DotNetBar.ButtonItem()
+        Me.mnuEdit_starter_asp = New DevComponents.DotNetBar.ButtonItem()
+        Me.mnuEdit_starter_html5 = New DevComponents.DotNetBar.ButtonItem()
+        Me.mnuEdit_starter_html = New DevComponents.DotNetBar.ButtonItem()
+        Me.mnuEdit_starter_4 = New DevComponents.DotNetBar.ButtonItem()
+        Me.mnuEdit_starter_5 = New DevComponents.DotNetBar.ButtonItem()
+        Me.mnuEdit_starter_nsis = New DevComponents.DotNetBar.ButtonItem()
+        Me.mnuEdit_starter_php = New DevComponents.DotNetBar.ButtonItem()
+        Me.mnuEdit_starter_python = New DevComponents.DotNetBar.ButtonItem()
+        Me.mnuEdit_starter_9 = New DevComponents.DotNetBar.ButtonItem()
+        Me.mnuEdit_entry = New DevComponents.DotNetBar.ButtonItem()
+        Me.conmnu_expl_search = New DevComponents.DotNetBar.ButtonItem()
         Me.progress_ff = New DevComponents.DotNetBar.ProgressBarItem()
         Me.progress_ie = New DevComponents.DotNetBar.ProgressBarItem()
         Me.snippit_txt_example = New DevComponents.DotNetBar.Controls.TextBoxX()
@@ -763,11 +788,10 @@ Partial Class frm_main
         Me.search_lbl_lookin = New DevComponents.DotNetBar.LabelX()
         Me.search_cbo_lookin = New DevComponents.DotNetBar.Controls.ComboBoxEx()
         Me.conmnu_xsyn_markers_all = New DevComponents.DotNetBar.ButtonItem()
-        Me.ExplorerTreePanel = New DevComponents.DotNetBar.PanelEx()
+        Me.explorer_panel_tree = New DevComponents.DotNetBar.PanelEx()
         Me.ExplorerMessageLabel = New DevComponents.DotNetBar.LabelX()
         Me.cmb_prj_textencoding = New DevComponents.DotNetBar.Controls.ComboBoxEx()
         Me.tbxFileType = New DevComponents.DotNetBar.Controls.ComboBoxEx()
-        Me.cbo_snippets = New DevComponents.DotNetBar.Controls.ComboBoxEx()
         Me.txt_snippetsearch = New DevComponents.DotNetBar.Controls.TextBoxX()
         Me.conmnu_expl = New DevComponents.DotNetBar.ButtonItem()
         Me.mnuOptions_clock = New DevComponents.DotNetBar.ButtonItem()
@@ -783,9 +807,8 @@ Partial Class frm_main
         Me.mnu_expl_cut = New DevComponents.DotNetBar.ButtonItem()
         Me.mnu_expl_paste = New DevComponents.DotNetBar.ButtonItem()
         Me.btn_stop = New DevComponents.DotNetBar.ButtonX()
-        Me.InputTextBox = New DevComponents.DotNetBar.Controls.TextBoxX()
-        Me.chkbox_confirmquit = New DevComponents.DotNetBar.Controls.CheckBoxX()
-        Me.ButtonItem13 = New DevComponents.DotNetBar.Controls.ComboBoxEx()
+        Me.chkbox_confirmquit = Me.mnuWindow_search
+        Me.ButtonItem13 = Me.cmb_prj_textencoding
         Me.cbo_flashtypes = New DevComponents.DotNetBar.Controls.ComboBoxEx()
         Me.barNavigationio = New DevComponents.DotNetBar.ButtonItem()
         Me.mnuRepo_CheckForUpdates = New DevComponents.DotNetBar.ButtonItem()
@@ -880,16 +903,17 @@ Partial Class frm_main
         Me.project_toolbar.Dock = DockStyle.Top
         Me.project_toolbar.Height = 26
         Me.dock_project_panel.Controls.Add(Me.project_toolbar)
-        Me.ExplorerTreePanel.Dock = DockStyle.Fill
-        Me.dock_project_panel.Controls.Add(Me.ExplorerTreePanel)
+        Me.explorer_panel_tree.Dock = DockStyle.Fill
+        Me.dock_project_panel.Controls.Add(Me.explorer_panel_tree)
+        Me.explorer_panel_tree.BringToFront()
         Me.explorer_tree.Dock = DockStyle.Fill
         Me.explorer_tree.HideSelection = False
         Me.explorer_tree.AllowDrop = True
         Me.explorer_tree.ImageList = Me.tree_icons
-        Me.ExplorerTreePanel.Controls.Add(Me.explorer_tree)
+        Me.explorer_panel_tree.Controls.Add(Me.explorer_tree)
         Me.project_explorer_top.Dock = DockStyle.Top
         Me.project_explorer_top.Height = 28
-        Me.ExplorerTreePanel.Controls.Add(Me.project_explorer_top)
+        Me.explorer_panel_tree.Controls.Add(Me.project_explorer_top)
         Me.explorer_txt_search.Dock = DockStyle.Fill
         Me.project_explorer_top.Controls.Add(Me.explorer_txt_search)
         Me.explorer_search_btn.Dock = DockStyle.Right
@@ -899,14 +923,14 @@ Partial Class frm_main
         Me.explorer_lbl_split.Dock = DockStyle.Bottom
         Me.explorer_lbl_split.Height = 18
         Me.explorer_lbl_split.Text = "Preview"
-        Me.ExplorerTreePanel.Controls.Add(Me.explorer_lbl_split)
+        Me.explorer_panel_tree.Controls.Add(Me.explorer_lbl_split)
         Me.explorer_split_image.Dock = DockStyle.Bottom
         Me.explorer_split_image.ExpandableControl = Me.explorer_panel_image
         Me.explorer_split_image.Expanded = False
-        Me.ExplorerTreePanel.Controls.Add(Me.explorer_split_image)
+        Me.explorer_panel_tree.Controls.Add(Me.explorer_split_image)
         Me.explorer_panel_image.Dock = DockStyle.Bottom
         Me.explorer_panel_image.Height = 150
-        Me.ExplorerTreePanel.Controls.Add(Me.explorer_panel_image)
+        Me.explorer_panel_tree.Controls.Add(Me.explorer_panel_image)
         Me.explorer_browser_preview.Dock = DockStyle.Fill
         Me.explorer_panel_image.Controls.Add(Me.explorer_browser_preview)
         Me.explorer_image_preview.Dock = DockStyle.Fill
@@ -993,6 +1017,7 @@ Partial Class frm_main
         Me.color_panel_colormap.Controls.Add(Me.img_colormap)
         Me.color_split_colormap.Dock = DockStyle.Top
         Me.color_split_colormap.ExpandableControl = Me.color_panel_colormap
+        Me.color_split_colormap.Expanded = False
         Me.dock_color_panel.Controls.Add(Me.color_split_colormap)
         Me.color_panel_colorpicker.Dock = DockStyle.Top
         Me.color_panel_colorpicker.Height = 86
@@ -1188,8 +1213,6 @@ Partial Class frm_main
         Me.dock_refer_panel.Controls.Add(Me.tab_refer_stab)
         Me.snippit_tree.Dock = DockStyle.Fill
         Me.dock_snippit_panel.Controls.Add(Me.snippit_tree)
-        Me.cbo_snippets.Dock = DockStyle.Top
-        Me.dock_snippit_panel.Controls.Add(Me.cbo_snippets)
         Me.txt_snippetsearch.Dock = DockStyle.Top
         Me.dock_snippit_panel.Controls.Add(Me.txt_snippetsearch)
         Me.snippet_cbo_type.Dock = DockStyle.Top
@@ -1247,6 +1270,8 @@ Partial Class frm_main
         Me.dock_search_panel.Controls.Add(Me.search_lbl_lookin)
         Me.search_cbo_lookin.Location = New Point(70, 62)
         Me.search_cbo_lookin.Width = 240
+        Me.search_cbo_lookin.Items.AddRange(New Object() {"Current File", "All Files", StringLookup.ln(-1050489590)})
+        Me.search_cbo_lookin.SelectedIndex = 0
         Me.dock_search_panel.Controls.Add(Me.search_cbo_lookin)
         Me.search_panel_match.Location = New Point(316, 60)
         Me.search_panel_match.Size = New Size(200, 28)
@@ -1452,6 +1477,18 @@ Partial Class frm_main
         Me.mnuEditor_langPHP.Text = "PHP"
         Me.mnuEditor_langXML.Text = "XML"
         Me.mnuEdit_htaccess.Text = ".htaccess"
+        Me.mnuEdit_starter.Text = "Starter files"
+        Me.mnuEdit_starter_asp.Text = "ASP"
+        Me.mnuEdit_starter_html5.Text = "HTML 5"
+        Me.mnuEdit_starter_html.Text = "HTML"
+        Me.mnuEdit_starter_4.Text = "Starter 4"
+        Me.mnuEdit_starter_5.Text = "Starter 5"
+        Me.mnuEdit_starter_nsis.Text = "NSIS"
+        Me.mnuEdit_starter_php.Text = "PHP"
+        Me.mnuEdit_starter_python.Text = "Python"
+        Me.mnuEdit_starter_9.Text = "Starter 9"
+        Me.mnuEdit_entry.Text = "Entry..."
+        Me.conmnu_expl_search.Text = "Search results"
         Me.nav_bar_lbl_ie.Text = "Internet Explorer"
         Me.nav_bar_lbl_ff.Text = "Gecko"
         Me.mnuOptions_editorTabs.Text = "Document tabs"
@@ -1466,6 +1503,8 @@ Partial Class frm_main
         Me.conmnu_xsyn_cut.Text = "Cut"
         Me.conmnu_xsyn_copy.Text = "Copy"
         Me.conmnu_xsyn_paste.Text = "Paste"
+        Me.conmnu_xsyn_undo.Enabled = False : Me.conmnu_xsyn_redo.Enabled = False : Me.conmnu_xsyn_cut.Enabled = False
+        Me.conmnu_xsyn_copy.Enabled = False : Me.conmnu_xsyn_paste.Enabled = False : Me.conmnu_xsyn_del_del.Enabled = False
         Me.mnuFile_print.Text = "&Print"
         Me.mnuFile_printsettings.Text = "Print op&tions"
         Me.mnuFile_pagesetup.Text = "Page set&up"
@@ -1511,7 +1550,8 @@ Partial Class frm_main
         Me.mnuFile.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.mnuFile_new, Me.mnuFile_project, Me.mnuFile_open, Me.mnuFile_save, Me.mnuFile_save_as, Me.mnuFile_print, Me.mnuFile_printpreview, Me.mnuFile_pagesetup, Me.mnuFile_printsettings, Me.ButtonItem1, Me.mnuFile_exit})
         Me.mnuInsert.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.mnuInsert_doctype, Me.mnuInsert_lorem, Me.mnuInsert_comment, Me.mnuInsert_folder, Me.mnuInsert_htaccess})
         Me.mnuInsert_doctype.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.mnuInsert_doctype_html5, Me.mnuInsert_doctype_401_frame, Me.mnuInsert_doctype_401_strict, Me.mnuInsert_doctype_401_trans, Me.mnuInsert_doctype_xhtml_frame, Me.mnuInsert_doctype_xhtml_strict, Me.mnuInsert_doctype_xhtml_trans, Me.mnuInsert_doctype_xhtml11})
-        Me.mnuEdit.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.mnuEdit_doctype, Me.mnuEdit_template, Me.mnuEdit_htaccess, Me.mnuEdit_project, Me.mnuEdit_project_delete, Me.mnuEdit_snippit})
+        Me.mnuEdit.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.mnuEdit_doctype, Me.mnuEdit_template, Me.mnuEdit_starter, Me.mnuEdit_htaccess, Me.mnuEdit_project, Me.mnuEdit_project_delete, Me.mnuEdit_entry, Me.mnuEdit_snippit})
+        Me.mnuEdit_starter.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.mnuEdit_starter_asp, Me.mnuEdit_starter_html5, Me.mnuEdit_starter_html, Me.mnuEdit_starter_4, Me.mnuEdit_starter_5, Me.mnuEdit_starter_nsis, Me.mnuEdit_starter_php, Me.mnuEdit_starter_python, Me.mnuEdit_starter_9})
         Me.mnuEdit_doctype.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.mnuEdit_doctype_html5, Me.mnuEdit_doctype_401_frame, Me.mnuEdit_doctype_401_strict, Me.mnuEdit_doctype_401_trans, Me.mnuEdit_xhtml_frame, Me.mnuEdit_xhtml_strict, Me.mnuEdit_xhtml_trans, Me.mnuEdit_xhtml_11})
         Me.mnuEdit_template.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.mnuEdit_css_template, Me.mnuEdit_lorem_template, Me.mnuEdit_js_template, Me.mnuEdit_php_template, Me.mnuEdit_xml_template})
         Me.mnuEditor.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.mnuEditor_line, Me.mnuEditor_linenumbers, Me.mnuEditor_indentation, Me.mnuEditor_tabs, Me.mnuEditor_wordwrap, Me.mnuEditor_glyphs, Me.mnu_cbo_font, Me.mnu_cbo_fontsize, Me.mnuEditor_lang, Me.mnuEditor_intellisense})
@@ -1526,7 +1566,7 @@ Partial Class frm_main
         Me.conmnu_holder.Items.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.conmnu_xsyn, Me.conmnu_expl, Me.conmnu_ruler})
         Me.conmnu_xsyn.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.conmnu_xsyn_undo, Me.conmnu_xsyn_redo, Me.conmnu_xsyn_cut, Me.conmnu_xsyn_copy, Me.conmnu_xsyn_paste, Me.conmnu_xsyn_del, Me.btn_undoredoXsyn_selectall, Me.conmnu_xsyn_markers, Me.conmnu_xsyn_markers_all, Me.conmnu_xsyn_ins_comm, Me.conmnu_xsyn_ins_lorem, Me.conmnu_xsyn_win_snippet, Me.conmnu_xsyn_editor_intellisense})
         Me.conmnu_xsyn_del.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.conmnu_xsyn_del_del, Me.conmnu_xsyn_del_curline, Me.conmnu_xsyn_del_empline})
-        Me.conmnu_expl.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.conmnu_expl_open, Me.conmnu_expl_new, Me.conmnu_expl_rename, Me.conmnu_expl_delete, Me.conmnu_expl_refresh, Me.conmnu_expl_expand, Me.conmnu_expl_collapse, Me.conmnu_expl_openlocation})
+        Me.conmnu_expl.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.conmnu_expl_open, Me.conmnu_expl_new, Me.conmnu_expl_rename, Me.conmnu_expl_delete, Me.conmnu_expl_refresh, Me.conmnu_expl_expand, Me.conmnu_expl_collapse, Me.conmnu_expl_openlocation, Me.conmnu_expl_search})
         Me.conmnu_expl_new.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.conmnu_expl_file, Me.conmnu_expl_folder})
         Me.conmnu_ruler.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.conmnu_ruler_pix, Me.conmnu_ruler_pt, Me.conmnu_ruler_cm, Me.conmnu_ruler_inch})
         Me.project_toolbar.Items.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.project_toolbar_project_new, Me.project_toolbar_project_edit, Me.project_toolbar_project_delete})
@@ -1541,6 +1581,8 @@ Partial Class frm_main
         Me.dock_snippit.Items.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.dock_snippit_container})
         Me.dock_search.Items.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.dock_search_container})
         Me.dock_references.Items.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.dock_refer_container})
+        ' The bottom site shrank to a strip while its bars had no items; it gets its designed height back.
+        Me.dock_panel_bottom.Height = 230
         Me.browser_tab_ff.Text = "Gecko"
         Me.browser_tab_ff_panel.Dock = DockStyle.Fill
         Me.browser_tab.Controls.Add(Me.browser_tab_ff_panel)
@@ -1572,12 +1614,14 @@ Partial Class frm_main
         For i As Integer = 0 To 15
             Me.tree_icons.Images.Add(New Bitmap(16, 16))
         Next
-        Me.explorer_tree.LabelEdit = True
         Me.document_tab.AllowDrop = True
         Me.document_tab.CloseButtonOnTabsVisible = True
         Me.conmnu_holder.SetContextMenuEx(Me.explorer_tree, Me.conmnu_expl)
-        Me.conmnu_holder.SetContextMenuEx(Me.Ruler1, Me.conmnu_ruler)
-        Me.conmnu_holder.SetContextMenuEx(Me.VRuler1, Me.conmnu_ruler)
+        Me.conmnu_px_web_docs = New System.Windows.Forms.ToolStripMenuItem("Pixels")
+        Me.conmnu_mm_wdocs = New System.Windows.Forms.ToolStripMenuItem("Millimetres")
+        Me.Ruler1.ContextMenuStrip = New System.Windows.Forms.ContextMenuStrip()
+        Me.Ruler1.ContextMenuStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.conmnu_px_web_docs, Me.conmnu_mm_wdocs, Me.RulerCMToolStripMenuItem, Me.RulerInchesToolStripMenuItem})
+        Me.VRuler1.ContextMenuStrip = Me.Ruler1.ContextMenuStrip
         Me.ClientSize = New Size(1100, 720)
         Me.KeyPreview = True
         Me.Controls.Add(Me.conmnu_holder)
@@ -1637,13 +1681,14 @@ Partial Class frm_main
         Me.chkbox_casematch = Me.search_chk_case
         Me.chkbox_findreplace = Me.search_chk_replace
         Me.chkbox_wordmatch = Me.search_chk_word
-        Me.clockLabel = Me.sbar_lbl_utf8
+        Me.clockLabel = Me.cmb_prj_textencoding
         Me.CloseButton = Me.mnuEditor_linenumbers
         Me.cmb_Projects = Me.project_cbo_projects
         Me.cmb_selector = Me.project_cbo_projects
         Me.cmb_tbfonts = Me.project_cbo_file_doctype
         Me.cmb_tbsize = Me.project_cbo_file_extension
         Me.cmb_type = Me.snippet_cbo_type
+        Me.cbo_snippets = Me.snippet_cbo_type
         Me.colb_select_file_mode = Me.project_group_project
         Me.Colors1 = Me.color_pick
         Me.comb_direction = Me.search_cbo_lookin
@@ -1651,8 +1696,6 @@ Partial Class frm_main
         Me.combobox_projects_list = Me.project_cbo_projects
         Me.ComboBoxEx1 = Me.cmb_prj_textencoding
         Me.commandLinePanel = Me.dock_panel_bottom
-        Me.conmnu_mm_wdocs = Me.conmnu_ruler_pt
-        Me.conmnu_px_web_docs = Me.conmnu_ruler_pix
         Me.conmnubar_xsyn = Me.conmnu_holder
         Me.css_bgcolor = Me.color_txt_appcolor1
         Me.css_bgcolor_box = Me.color_lbl_appcolor1
@@ -1679,8 +1722,9 @@ Partial Class frm_main
         Me.EditorContextMenu = Me.conmnu_xsyn
         Me.EditorContextMenuBar = Me.conmnu_holder
         Me.ExpandableSplitter1 = Me.project_split_new
-        Me.ExplorerApplyButton = Me.project_btn_project_oksave
+        Me.ExplorerApplyButton = Me.project_txt_project_name
         Me.ExplorerPathPanel = Me.project_group_project
+        Me.ExplorerTreePanel = Me.project_group_file
         Me.ExplorerPathTextBox = Me.project_txt_project_path
         Me.ExplorerSettingsPanel = Me.project_split_new
         Me.favoritesPanel = Me.dock_right
@@ -1735,6 +1779,7 @@ Partial Class frm_main
         Me.imagelist_menu = Me.nodes_icons
         Me.img_expressions = Me.nodes_icons
         Me.imgl_main = Me.nodes_icons
+        Me.InputTextBox = Me.project_txt_project_path
         Me.itemc_laby1 = Me.mnuWindow_referencelist
         Me.lblRulerValue_doc = Me.web_lbl_point
         Me.mCntxAutoFormat = Me.conmnu_xsyn
@@ -1776,7 +1821,7 @@ Partial Class frm_main
         Me.panel35 = Me.color_lbl_appcolor5
         Me.panel37 = Me.color_lbl_appcolor6
         Me.panel39 = Me.color_lbl_appcolor7
-        Me.panel4 = Me.colors_panel_project_colors
+        Me.panel4 = Me.color_lbl_appcolor2
         Me.panel41 = Me.color_lbl_appcolor8
         Me.panel43 = Me.color_lbl_appcolor9
         Me.panel_create = Me.project_group_file
@@ -2020,6 +2065,16 @@ Partial Class frm_main
         AddHandler Me.mnuEdit_js_template.Click, AddressOf CreateLanguageEditorTab3
         AddHandler Me.mnuEdit_php_template.Click, AddressOf CreateLanguageEditorTab4
         AddHandler Me.mnuEdit_xml_template.Click, AddressOf CreateLanguageEditorTab5
+        AddHandler Me.mnuEdit_starter_asp.Click, AddressOf OpenFirstEditorTab
+        AddHandler Me.mnuEdit_starter_html5.Click, AddressOf OpenSecondEditorTab
+        AddHandler Me.mnuEdit_starter_html.Click, AddressOf OpenThirdEditorTab
+        AddHandler Me.mnuEdit_starter_4.Click, AddressOf OpenFourthEditorTab
+        AddHandler Me.mnuEdit_starter_5.Click, AddressOf OpenFifthEditorTab
+        AddHandler Me.mnuEdit_starter_nsis.Click, AddressOf OpenSixthEditorTab
+        AddHandler Me.mnuEdit_starter_php.Click, AddressOf OpenSeventhEditorTab
+        AddHandler Me.mnuEdit_starter_python.Click, AddressOf OpenEighthEditorTab
+        AddHandler Me.mnuEdit_starter_9.Click, AddressOf OpenNinthEditorTab
+        AddHandler Me.mnuEdit_entry.Click, AddressOf OpenFormIfTextEntered
         AddHandler Me.mnuEdit_project.Click, AddressOf ReadSelectedTable
         AddHandler Me.mnuEdit_project_delete.Click, AddressOf RebuildDatabase
         AddHandler Me.mnuEditor_line.Click, AddressOf ToggleLineHighlighting
@@ -2070,7 +2125,7 @@ Partial Class frm_main
         AddHandler Me.project_toolbar_project_new.Click, AddressOf ChooseProjectFile2
         AddHandler Me.project_toolbar_project_edit.Click, AddressOf ReadSelectedTable
         AddHandler Me.project_toolbar_project_delete.Click, AddressOf RebuildDatabase
-        AddHandler Me.project_cbo_projects.SelectedIndexChanged, AddressOf ShowSelectedRecord
+        AddHandler Me.project_cbo_projects.SelectionChangeCommitted, AddressOf ShowSelectedRecord
         AddHandler Me.project_btn_project_folder.Click, AddressOf BrowseFolder
         AddHandler Me.project_btn_project_oksave.Click, AddressOf SaveRecord
         AddHandler Me.project_btn_project_cancel.Click, AddressOf CancelProjectSettings
@@ -2099,6 +2154,7 @@ Partial Class frm_main
         AddHandler Me.conmnu_expl_expand.Click, AddressOf ExpandTree
         AddHandler Me.conmnu_expl_collapse.Click, AddressOf CollapseTree
         AddHandler Me.conmnu_expl_openlocation.Click, AddressOf OpenPathInExplorer
+        AddHandler Me.conmnu_expl_search.Click, AddressOf ShowSearchResults
         AddHandler Me.conmnu_expl_file.Click, AddressOf ResetSettingsFile
         AddHandler Me.conmnu_xsyn.PopupOpen, AddressOf OnEditorPopupOpening
         AddHandler Me.conmnu_xsyn.PopupClose, AddressOf ClearEditMenuState
@@ -2122,7 +2178,7 @@ Partial Class frm_main
         AddHandler Me.search_chk_replace.CheckedChanged, AddressOf ToggleOptionControls
         AddHandler Me.search_btn_replace.Click, AddressOf ReplaceInEditors
         AddHandler Me.search_btn_replaceall.Click, AddressOf ReplaceAllInEditors
-        AddHandler Me.character_tree.NodeClick, AddressOf InsertSelectedCharacter
+        AddHandler Me.character_tree.NodeDoubleClick, AddressOf InsertSelectedCharacter
         AddHandler Me.color_pick.SelectedColorChanged, AddressOf PickColorToFields
         AddHandler Me.browser_ff.ProgressChanged, AddressOf UpdateGeckoProgress
         AddHandler Me.browser_ff.DocumentCompleted, AddressOf ShowCurrentUrl
@@ -2139,11 +2195,11 @@ Partial Class frm_main
         AddHandler Me.Ruler1.HooverValue, AddressOf ShowRulerHoverText
         AddHandler Me.VRuler1.HooverValue, AddressOf ShowRulerHoverLabel
         AddHandler Me.browser_ff.MouseEnter, AddressOf EnableBothRulerTracking
-        AddHandler Me.browser_tab_ff_panel.MouseLeave, AddressOf DisableBothRulerTracking
-        AddHandler Me.conmnu_ruler_pix.Click, AddressOf SetRulerScaleSmall
-        AddHandler Me.conmnu_ruler_pt.Click, AddressOf SetRulerScaleLarge
-        AddHandler Me.conmnu_ruler_cm.Click, AddressOf SetMetricScale
-        AddHandler Me.conmnu_ruler_inch.Click, AddressOf SetImperialScale
+        AddHandler Me.browser_ff.MouseLeave, AddressOf DisableBothRulerTracking
+        AddHandler Me.Ruler1.MouseLeave, AddressOf DisableBothRulerTracking
+        AddHandler Me.VRuler1.MouseLeave, AddressOf DisableBothRulerTracking
+        AddHandler Me.conmnu_px_web_docs.Click, AddressOf SetRulerScaleSmall
+        AddHandler Me.conmnu_mm_wdocs.Click, AddressOf SetRulerScaleLarge
         AddHandler Me.RulerCMToolStripMenuItem.Click, AddressOf SetMetricScale
         AddHandler Me.RulerCMToolStripMenuItem1.Click, AddressOf SetMetricScale
         AddHandler Me.RulerInchesToolStripMenuItem.Click, AddressOf SetImperialScale

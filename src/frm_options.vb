@@ -46,14 +46,26 @@ Public Class frm_options
         Return cbo_codecompletion_topic
     End Function
 
+    Private ReadOnly settingsFilePath As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\Webstract\xmlsettings.xml"
+
+    ''' <summary>Shows the stored print options.</summary>
+    Protected Overrides Sub OnLoad(e As EventArgs)
+        Dim settings As XElement = XElement.Load(settingsFilePath)
+        Dim title As String = settings.Element(StringLookup.ln(-1050527044)).Value
+        txt_tbfontsize.Text = If(title = StringLookup.ln(-1050527102), "", title)
+        mnuToolbarPositionsFollowCursor.Checked = settings.Element(StringLookup.ln(-1050527077)).Value = StringLookup.ln(-1050492643)
+        mnuToolbarPositionsFollowLineSelection.Checked = settings.Element(StringLookup.ln(-1050527122)).Value = StringLookup.ln(-1050492643)
+        MyBase.OnLoad(e)
+    End Sub
+
     ''' <summary>
     ''' Stores the print options under the elements that frm_main's print commands read, with the
     ''' same on and off values.
     ''' </summary>
     Private Sub SavePrintOptions(sender As Object, e As EventArgs) Handles btn_ok.Click
-        Dim settingsFilePath As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\Webstract\xmlsettings.xml"
         Dim settings As XElement = XElement.Load(settingsFilePath)
-        settings.Element(StringLookup.ln(-1050527044)).SetValue(txt_tbfontsize.Text)
+        ' No title is stored as the off value, which the print commands read as no title.
+        settings.Element(StringLookup.ln(-1050527044)).SetValue(If(txt_tbfontsize.Text = "", StringLookup.ln(-1050527102), txt_tbfontsize.Text))
         settings.Element(StringLookup.ln(-1050527077)).SetValue(StringLookup.ln(If(mnuToolbarPositionsFollowCursor.Checked, -1050492643, -1050527102)))
         settings.Element(StringLookup.ln(-1050527122)).SetValue(StringLookup.ln(If(mnuToolbarPositionsFollowLineSelection.Checked, -1050492643, -1050527102)))
         settings.Save(settingsFilePath)

@@ -19,6 +19,7 @@ Public Class frm_print
     End Sub
 
     Private Sub PrintShownDocument(sender As Object, e As EventArgs) Handles btn_print.Click
-        preview.Document.Print()
+        ' With no printer installed nothing prints; it is said instead.
+        If preview.Document.PrinterSettings.IsValid Then preview.Document.Print() Else MessageBox.Show(Me, "No printers are installed.", Text)
     End Sub
 End Class

@@ -8,6 +8,8 @@ Imports System.Reflection
 Public Module Running
     Public ReadOnly Answers As New Queue(Of DialogResult)
     Public ReadOnly Boxes As New List(Of String)
+    ''' <summary>File names a test queued: the next file dialog gets one typed in and its Open/Save pressed.</summary>
+    Public ReadOnly Files As New Queue(Of String)
     Private WithEvents _answerer As New Timer With {.Interval = 50}
 
     Public ReadOnly Property SettingsPath As String
@@ -57,6 +59,12 @@ Public Module Running
         For Each box As Form In Application.OpenForms.Cast(Of Form).ToList()
             If box.Modal Then
                 Boxes.Add(String.Join(" | ", box.Controls.OfType(Of Label).Select(Function(l) l.Text).Prepend(box.Text)))
+                Dim name = box.Controls.OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                If Files.Count > 0 AndAlso name IsNot Nothing AndAlso TypeOf box.AcceptButton Is Button Then
+                    name.Text = Files.Dequeue()
+                    CType(box.AcceptButton, Button).PerformClick()
+                    Continue For
+                End If
                 box.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
             End If
         Next

@@ -8,6 +8,7 @@ Public Class StartTests
         Try
             Assert.True(form.Visible)
             Assert.Equal("Webstract" & StringLookup.ln(-1050492515), form.Text)
+            Assert.Equal(StringLookup.ln(-1050625139), form.document_tab.Text)
             Assert.Contains(Running.Boxes, Function(b) b.Contains(StringLookup.ln(-1050625693)))
             Assert.False(form.btn_file_save.Enabled)
             Assert.Equal(StringLookup.ln(-1050625644), XElement.Load(Running.SettingsPath).Element(StringLookup.ln(-1050625929)).Value)

@@ -19,6 +19,7 @@ Namespace DevComponents.DotNetBar
 
         Private _extent As Integer
         Private _collapsed As Boolean
+        Private _hadDock As Boolean
 
         Private ReadOnly Property Vertical As Boolean
             Get
@@ -37,6 +38,9 @@ Namespace DevComponents.DotNetBar
                 Visible = False
                 Return
             End If
+            ' The size set before the first layout is the designed open size of the site's dock windows
+            ' (strips shrink the site before a bar gets its dock items).
+            If _extent = 0 Then _extent = If(Vertical, Width, Height)
             Dim ext = 0
             Dim hasDock = False
             For Each b In bars
@@ -50,11 +54,12 @@ Namespace DevComponents.DotNetBar
             If hasDock Then
                 ' The open size is the designed (or last) size; all auto-hidden leaves only captions.
                 Dim cur = If(Vertical, Width, Height)
-                If Not _collapsed AndAlso cur >= 40 Then _extent = cur
+                If Not _collapsed AndAlso _hadDock AndAlso cur >= 40 Then _extent = cur
                 If _extent < 40 Then _extent = Math.Max(bars.Max(Function(b) If(Vertical, b.Width, b.Height)), 40)
                 _collapsed = Not Vertical AndAlso bars.Where(Function(b) b.IsDockWindow).All(Function(b) b.AutoHide)
                 ext = Math.Max(ext, If(_collapsed, Bar.CaptionHeight, _extent))
             End If
+            _hadDock = hasDock
             If Vertical Then Width = ext Else Height = ext
             Visible = True
             PerformLayout()

@@ -90,6 +90,9 @@ Namespace DevComponents.DotNetBar
 
     Public Class LabelX
         Inherits Label
+
+        ''' <summary>Set on a colour swatch by the program; a label has nothing to scroll.</summary>
+        Public Property AutoScroll As Boolean
     End Class
 
     ''' <summary>Style object the designer gives to trees and panels.</summary>

@@ -35,6 +35,18 @@ Namespace DevComponents.DotNetBar
             If ButtonItem.ProcessShortcut(Me, keyData) Then Return True
             Return MyBase.ProcessCmdKey(msg, keyData)
         End Function
+
+        ''' <summary>
+        ''' Enter clicks the AcceptButton as on Windows, where focus stays put; Mono first moves focus
+        ''' to the button, whose Leave handlers may clear AcceptButton before the click.
+        ''' </summary>
+        Protected Overrides Function ProcessDialogKey(keyData As Keys) As Boolean
+            If keyData = Keys.Enter AndAlso AcceptButton IsNot Nothing AndAlso Not TypeOf ActiveControl Is ButtonBase Then
+                AcceptButton.PerformClick()
+                Return True
+            End If
+            Return MyBase.ProcessDialogKey(keyData)
+        End Function
     End Class
 
     Public Enum eStyle

@@ -62,6 +62,8 @@ Namespace DevComponents.DotNetBar
             Set(value As Boolean)
                 _visible = value
                 If Strip IsNot Nothing Then Strip.Available = value
+                ' Mono leaves a hidden host's control (a progress bar) on screen.
+                If TypeOf Strip Is ToolStripControlHost Then CType(Strip, ToolStripControlHost).Control.Visible = value
                 Separator.Available = _beginGroup AndAlso value
                 OnItemChanged()
             End Set
@@ -325,7 +327,8 @@ Namespace DevComponents.DotNetBar
 
         Private Sub DropDownClosed(sender As Object, e As ToolStripDropDownClosedEventArgs)
             _dropDown.OwnerItem = _menu
-            RaiseEvent PopupClose(Me, EventArgs.Empty)
+            ' Raised after the Click of the item that closed it (Mono closes the drop-down first).
+            _dropDown.BeginInvoke(New Action(Sub() RaiseEvent PopupClose(Me, EventArgs.Empty)))
         End Sub
 
         Friend Overrides Sub SubItemsChanged()

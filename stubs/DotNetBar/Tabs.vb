@@ -15,6 +15,8 @@ Namespace DevComponents.DotNetBar
     Public Class SuperTabStripTabItemCloseEventArgs
         Inherits EventArgs
         Public Property Cancel As Boolean
+        ''' <summary>The tab being closed (not always the selected one).</summary>
+        Public Property Tab As BaseItem
     End Class
 
     Public Class SuperTabStripTabRemovedEventArgs
@@ -180,7 +182,7 @@ Namespace DevComponents.DotNetBar
         End Sub
 
         Friend Sub CloseTab(tab As SuperTabItem)
-            Dim e As New SuperTabStripTabItemCloseEventArgs()
+            Dim e As New SuperTabStripTabItemCloseEventArgs() With {.Tab = tab}
             RaiseEvent TabItemClose(Me, e)
             If e.Cancel OrElse Not _tabs.Contains(tab) Then Return
             _tabs.Remove(tab)
@@ -242,6 +244,16 @@ Namespace DevComponents.DotNetBar
             Public Sub New(owner As SuperTabControl)
                 _owner = owner
                 SetStyle(ControlStyles.OptimizedDoubleBuffer Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.ResizeRedraw, True)
+                AllowDrop = True
+            End Sub
+
+            ' Dragging onto the tab headers is dragging onto the control.
+            Protected Overrides Sub OnDragEnter(e As DragEventArgs)
+                If _owner.AllowDrop Then _owner.OnDragEnter(e)
+            End Sub
+
+            Protected Overrides Sub OnDragDrop(e As DragEventArgs)
+                If _owner.AllowDrop Then _owner.OnDragDrop(e)
             End Sub
 
             Private ReadOnly Property Vertical As Boolean
@@ -315,8 +327,8 @@ Namespace DevComponents.DotNetBar
                 For i = 0 To _rects.Count - 1
                     If _rects(i).Contains(e.Location) Then
                         Dim t = _owner._tabs(i)
-                        _owner.SelectedTab = t
-                        If _owner._closeButtons AndAlso CloseRect(_rects(i)).Contains(e.Location) Then t.Close()
+                        ' A tab's close button closes it without selecting it first.
+                        If _owner._closeButtons AndAlso CloseRect(_rects(i)).Contains(e.Location) Then t.Close() Else _owner.SelectedTab = t
                         Return
                     End If
                 Next

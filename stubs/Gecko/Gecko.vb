@@ -74,6 +74,11 @@ Namespace Skybound.Gecko
             Controls.Add(_picture)
             Controls.Add(_address)
             BackColor = Color.White
+            ' The page is one surface: the mouse over its parts is the mouse over the browser.
+            For Each part As Control In Controls
+                AddHandler part.MouseEnter, Sub(s, e) OnMouseEnter(e)
+                AddHandler part.MouseLeave, Sub(s, e) OnMouseLeave(e)
+            Next
         End Sub
 
         Public ReadOnly Property Document As GeckoDocument

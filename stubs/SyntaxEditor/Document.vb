@@ -94,7 +94,7 @@ Namespace ActiproSoftware.SyntaxEditor
 
         Friend Function LineOf(offset As Integer) As Integer
             Dim i As Integer = Starts.BinarySearch(offset)
-            Return If(i >= 0, i, (Not i) - 1)
+            Return Math.Max(0, If(i >= 0, i, (Not i) - 1))
         End Function
 
         ' Takes a new text after an edit of [offset, offset+removed) by inserted, keeping lines,

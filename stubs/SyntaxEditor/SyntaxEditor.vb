@@ -176,6 +176,11 @@ Namespace ActiproSoftware.SyntaxEditor
                     If dlg.ShowDialog(FindForm()) <> DialogResult.OK Then Return
                 End Using
             End If
+            ' With no printer installed nothing prints; it is said, as Windows' print dialog does.
+            If Not pd.PrinterSettings.IsValid Then
+                MessageBox.Show(FindForm(), "No printers are installed.", "Print", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return
+            End If
             pd.Print()
         End Sub
 
@@ -267,10 +272,9 @@ Namespace ActiproSoftware.SyntaxEditor
             If e.KeyCode = Keys.ShiftKey OrElse e.KeyCode = Keys.ControlKey OrElse e.KeyCode = Keys.Menu Then Return
             Dim args As New KeyTypingEventArgs(e.KeyData)
             RaiseEvent KeyTyping(Me, args)
-            If args.Cancel Then
-                e.Handled = True
-                e.SuppressKeyPress = True
-            End If
+            ' Ctrl+Alt keys are no editor command (Mono's text box would take Ctrl+Alt+A as select all).
+            e.SuppressKeyPress = args.Cancel
+            e.Handled = args.Cancel OrElse (e.Control AndAlso e.Alt)
         End Sub
 
         Private Sub OnBoxKeyPress(sender As Object, e As KeyPressEventArgs)
