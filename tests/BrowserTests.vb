@@ -3,11 +3,6 @@
 ''' Mono's WebBrowser (the IE tab) shows nothing and raises no events here.
 ''' </summary>
 Public Class BrowserTests
-    Private Shared Sub Raise(c As Object, name As String, e As EventArgs)
-        c.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
-        Running.Pump()
-    End Sub
-
     Private Shared Function Page(name As String) As String
         Dim file = Path.Combine(Path.GetTempPath(), name)
         IO.File.WriteAllText(file, "<html><body><a href=""" & name & """>" & name & "</a></body></html>")
@@ -61,7 +56,7 @@ Public Class BrowserTests
             Dim strip = form.document_tab.Controls.Cast(Of Control).First(Function(c) c.GetType().Name = "TabHeaderStrip")
             Dim first = Page("first.html"), second = Page("second.html")
             For Each file In {first, second}
-                Raise(strip, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {file}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None))
+                Running.Raise(strip, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {file}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None))
             Next
             form.document_tab.SelectedTab = form.document_tab.Tabs(0)
             Running.Pump()
@@ -109,16 +104,16 @@ Public Class BrowserTests
         Dim form = Running.Start()
         Try
             Running.Click(form.mnuWindow_browsermanager)
-            Raise(form.VRuler1, "OnMouseEnter", EventArgs.Empty)
+            Running.Raise(form.VRuler1, "OnMouseEnter", EventArgs.Empty)
             Assert.True(form.VRuler1.MouseTrackingOn)
             Assert.False(form.Ruler1.MouseTrackingOn)
             Cursor.Position = form.VRuler1.PointToScreen(New Point(5, 40))
             Running.Pump(30)
             Assert.Equal("px : 0040 - X,Y : {X=5,Y=40}", form.web_lbl_point.Text)
-            Raise(form.VRuler1, "OnMouseLeave", EventArgs.Empty)
+            Running.Raise(form.VRuler1, "OnMouseLeave", EventArgs.Empty)
             Assert.False(form.VRuler1.MouseTrackingOn)
             Assert.Equal("", form.web_lbl_point.Text)
-            Raise(form.browser_ff, "OnMouseEnter", EventArgs.Empty)
+            Running.Raise(form.browser_ff, "OnMouseEnter", EventArgs.Empty)
             Assert.True(form.Ruler1.MouseTrackingOn AndAlso form.VRuler1.MouseTrackingOn)
         Finally
             Running.Close(form)

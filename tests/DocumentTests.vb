@@ -6,31 +6,16 @@
 Public Class DocumentTests
     Private ReadOnly _dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "docs" & Guid.NewGuid().ToString("N"))).FullName
 
-    ''' <summary>File > New, then a name and an extension typed into the panel, then OK.</summary>
-    Private Shared Function NewDocument(form As frm_main, name As String, extension As String) As ActiproSoftware.SyntaxEditor.SyntaxEditor
-        Running.Click(form.mnuFile_new)
-        form.project_txt_file_name.Text = name
-        form.project_cbo_file_extension.Text = extension
-        form.project_btn_file_ok.PerformClick()
-        Running.Pump()
-        Return If(form.document_tab.SelectedTab Is Nothing, Nothing, Editor(form.document_tab.SelectedTab))
-    End Function
-
     Private Shared Function Editor(tab As DevComponents.DotNetBar.SuperTabItem) As ActiproSoftware.SyntaxEditor.SyntaxEditor
         Return CType(tab.AttachedControl.Controls(0), ActiproSoftware.SyntaxEditor.SyntaxEditor)
     End Function
-
-    Private Shared Sub Raise(c As Control, name As String, e As EventArgs)
-        c.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
-        Running.Pump()
-    End Sub
 
     ''' <summary>A file dragged onto the tab headers and dropped there; returns the drag effect.</summary>
     Private Shared Function Drop(form As frm_main, file As String) As DragDropEffects
         Dim strip = form.document_tab.Controls.Cast(Of Control).First(Function(c) c.GetType().Name = "TabHeaderStrip")
         Dim e As New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {file}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None)
-        Raise(strip, "OnDragEnter", e)
-        Raise(strip, "OnDragDrop", e)
+        Running.Raise(strip, "OnDragEnter", e)
+        Running.Raise(strip, "OnDragDrop", e)
         Return e.Effect
     End Function
 
@@ -47,14 +32,14 @@ Public Class DocumentTests
             Running.Click(form.mnuFile_new)
             Assert.True(form.project_split_new.Expanded)
             Assert.True(form.project_group_file.Visible)
-            Dim page = NewDocument(form, "index", ".html")
+            Dim page = Running.NewDocument(form, "index", ".html")
             Assert.Equal("index.html", form.document_tab.SelectedTab.Text)
             Assert.Equal("HTML", form.sbar_lbl_doctype.Text)
             Assert.Equal("HTML", page.Document.Language.Key)
             Assert.False(page.Document.Modified)
             Assert.False(form.project_split_new.Expanded)
             Assert.Equal(".html", XElement.Load(Running.SettingsPath).Element("doctype").Value)
-            Dim style = NewDocument(form, "site", ".css")
+            Dim style = Running.NewDocument(form, "site", ".css")
             Assert.Equal("CSS", style.Document.Language.Key)
             Assert.Equal("Css and Css3", form.sbar_lbl_doctype.Text)
             Assert.Equal(2, form.document_tab.Tabs.Count)
@@ -67,21 +52,21 @@ Public Class DocumentTests
     Public Sub TemplatesAreTheDecryptedFilesOfTheirExtension()
         Dim form = Running.Start()
         Try
-            Dim php = NewDocument(form, "index", ".php")
+            Dim php = Running.NewDocument(form, "index", ".php")
             Assert.Equal("<?php" & vbCrLf & vbCrLf & "?>" & vbCrLf, php.Text)
             Assert.Equal("PHP", php.Document.Language.Key)
             Assert.False(php.Document.Modified)
-            Dim aspx = NewDocument(form, "default", ".aspx")
+            Dim aspx = Running.NewDocument(form, "default", ".aspx")
             Assert.StartsWith("<%@ Page Language=""VB"" %>", aspx.Text)
             Assert.Equal("ASPX", aspx.Document.Language.Key)
-            Dim xml = NewDocument(form, "data", ".xml")
+            Dim xml = Running.NewDocument(form, "data", ".xml")
             Assert.Equal("<?xml version=""1.0"" encoding=""utf-8""?>" & vbCrLf, xml.Text)
             Assert.Equal("Xml and Html", form.sbar_lbl_doctype.Text)
-            Dim razor = NewDocument(form, "VIEW", ".VBHTML")
+            Dim razor = Running.NewDocument(form, "VIEW", ".VBHTML")
             Assert.Equal("XML", razor.Document.Language.Key)
             Assert.Equal("", razor.Text)
             ' The Java template's path is blank in the code, so its tab stays without text.
-            Assert.ThrowsAny(Of Exception)(Sub() NewDocument(form, "Main", ".java"))
+            Assert.ThrowsAny(Of Exception)(Sub() Running.NewDocument(form, "Main", ".java"))
             Assert.Equal("Main.java", form.document_tab.SelectedTab.Text)
         Finally
             Running.Close(form)
@@ -93,7 +78,7 @@ Public Class DocumentTests
         Dim form = Running.Start()
         Try
             Running.Boxes.Clear()
-            NewDocument(form, "", ".html")
+            Running.NewDocument(form, "", ".html")
             Assert.Contains(Running.Boxes, Function(b) b.Contains("Please enter a name for the document."))
             Assert.Empty(form.document_tab.Tabs)
             Assert.True(form.project_split_new.Expanded)
@@ -101,7 +86,7 @@ Public Class DocumentTests
             Assert.False(form.project_split_new.Expanded)
             Assert.False(form.project_group_file.Visible)
             Running.Click(form.mnuFile_new)
-            Raise(form, "OnKeyDown", New KeyEventArgs(Keys.Escape))
+            Running.Raise(form, "OnKeyDown", New KeyEventArgs(Keys.Escape))
             Assert.False(form.project_split_new.Expanded)
         Finally
             Running.Close(form)
@@ -124,7 +109,7 @@ Public Class DocumentTests
     Public Sub SaveWritesTheDocumentAndTheSaveItemFollowsItsChanges()
         Dim form = Running.Start()
         Try
-            Dim page = NewDocument(form, "page", ".html")
+            Dim page = Running.NewDocument(form, "page", ".html")
             page.SelectedView.SelectedText = "<p>one</p>"
             Assert.True(form.mnuFile_save.Enabled)
             Running.Files.Enqueue(Path.Combine(_dir, "saved.html"))
@@ -150,7 +135,7 @@ Public Class DocumentTests
     Public Sub TheEncryptedSuffixIsEncryptedBySaveAndSaveAs()
         Dim form = Running.Start()
         Try
-            Dim config = NewDocument(form, "site", "k-1050492922")
+            Dim config = Running.NewDocument(form, "site", "k-1050492922")
             config.SelectedView.SelectedText = "key=value"
             Running.Files.Enqueue(Path.Combine(_dir, "sitek-1050492922"))
             Running.Click(form.mnuFile_save)
@@ -173,11 +158,11 @@ Public Class DocumentTests
     Public Sub SwitchingTabsShowsTheirTypeAndClosingAModifiedTabAsksAndSavesIt()
         Dim form = Running.Start()
         Try
-            Dim first = NewDocument(form, "a", ".html")
+            Dim first = Running.NewDocument(form, "a", ".html")
             Running.Files.Enqueue(Path.Combine(_dir, "a.html"))
             Running.Click(form.mnuFile_save)
             Dim tabA = form.document_tab.SelectedTab
-            Dim second = NewDocument(form, "b", ".css")
+            Dim second = Running.NewDocument(form, "b", ".css")
             Dim tabB = form.document_tab.SelectedTab
             Assert.Equal("Webstract - b.css", form.Text)
             form.document_tab.SelectedTab = tabA
@@ -228,7 +213,7 @@ Public Class DocumentTests
             Assert.Equal("<p>dropped</p>", Editor(form.document_tab.SelectedTab).Text)
             Assert.Equal("HTML", form.sbar_lbl_doctype.Text)
             Assert.Equal("Webstract - drop.html", form.Text)
-            NewDocument(form, "other", ".css")
+            Running.NewDocument(form, "other", ".css")
             Drop(form, Path.Combine(_dir, "drop.html"))
             Assert.Equal(2, form.document_tab.Tabs.Count)
             Assert.Equal("drop.html", form.document_tab.SelectedTab.Text)
@@ -249,7 +234,7 @@ Public Class DocumentTests
             Running.Boxes.Clear()
             Running.Click(form.mnuFile_printpreview)
             Assert.Contains(Running.Boxes, Function(b) b.Contains("k-1050527107"))
-            Dim page = NewDocument(form, "page", ".html")
+            Dim page = Running.NewDocument(form, "page", ".html")
             page.SelectedView.SelectedText = "<p>print me</p>"
             Dim options = NewOptionsDialog()
             AddHandler options.Shown, Sub()
@@ -287,7 +272,7 @@ Public Class DocumentTests
         settings.Element("k-1050527077").Value = "k-1050492643"
         settings.Save(Running.SettingsPath)
         Try
-            Dim page = NewDocument(form, "page", ".html")
+            Dim page = Running.NewDocument(form, "page", ".html")
             Dim options = NewOptionsDialog()
             Dim shown As String = Nothing
             AddHandler options.Shown, Sub()

@@ -43,10 +43,6 @@ Public Class EditorTests
         Running.Pump()
     End Sub
 
-    Private Shared Function Setting(key As Integer) As String
-        Return XElement.Load(Running.SettingsPath).Element(StringLookup.ln(key)).Value
-    End Function
-
     <Fact>
     Public Sub StatusBarFollowsTheEditorAndTheKeys()
         Dim form = Running.Start()
@@ -173,7 +169,7 @@ Public Class EditorTests
                 Assert.Equal(font, ed.Font.Name)
             Next
             Assert.True(form.cmb_prj_textencoding.Enabled)
-            Assert.Equal(font, Setting(-1050529294))
+            Assert.Equal(font, Running.Setting(-1050529294))
         Finally
             Running.Close(form)
         End Try
@@ -190,7 +186,7 @@ Public Class EditorTests
             Assert.Equal(font, ed.Font.Name)
             Running.Click(form.mnuOptions_clock)
             Assert.False(form.mnuOptions_clock.Checked OrElse form.cmb_prj_textencoding.Enabled)
-            Assert.Equal(StringLookup.ln(-1050527102), Setting(-1050529777))
+            Assert.Equal(StringLookup.ln(-1050527102), Running.Setting(-1050529777))
         Finally
             Running.Close(form)
         End Try
@@ -206,15 +202,15 @@ Public Class EditorTests
             Assert.False(form.mnuEditor_glyphs.Checked OrElse ed.WordWrapGlyphVisible)
             Running.Click(form.mnuEditor_wordwrap)
             Assert.False(form.mnuEditor_glyphs.Checked)
-            Assert.Equal(StringLookup.ln(-1050527102), Setting(-1050529675))
+            Assert.Equal(StringLookup.ln(-1050527102), Running.Setting(-1050529675))
             Running.Click(form.mnuEditor_glyphs)
             Running.Click(form.mnuEditor_wordwrap)
             Assert.False(form.mnuEditor_glyphs.Checked OrElse ed.WordWrapGlyphVisible)
-            Assert.Equal(StringLookup.ln(-1050527102), Setting(-1050529670))
-            Assert.Equal(StringLookup.ln(-1050527102), Setting(-1050529675))
+            Assert.Equal(StringLookup.ln(-1050527102), Running.Setting(-1050529670))
+            Assert.Equal(StringLookup.ln(-1050527102), Running.Setting(-1050529675))
             ' The size list holds the hidden sizes, which are no numbers.
             Assert.Throws(Of InvalidCastException)(Sub() form.mnu_cbo_fontsize.SelectedIndex = 0)
-            Assert.Equal("10", Setting(-1050529342))
+            Assert.Equal("10", Running.Setting(-1050529342))
         Finally
             Running.Close(form)
         End Try

@@ -28,11 +28,6 @@ Public Class ExplorerTests
         Return form
     End Function
 
-    Private Shared Sub Raise(c As Control, name As String, e As EventArgs)
-        c.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
-        Running.Pump()
-    End Sub
-
     Private Shared Function Find(nodes As TreeNodeCollection, text As String) As TreeNode
         For Each n As TreeNode In nodes
             If n.Text = text Then Return n
@@ -47,11 +42,11 @@ Public Class ExplorerTests
     End Function
 
     Private Shared Sub DoubleClick(form As frm_main, text As String)
-        Raise(form.explorer_tree, "OnNodeMouseDoubleClick", New TreeNodeMouseClickEventArgs(Find(form.explorer_tree.Nodes, text), MouseButtons.Left, 2, 0, 0))
+        Running.Raise(form.explorer_tree, "OnNodeMouseDoubleClick", New TreeNodeMouseClickEventArgs(Find(form.explorer_tree.Nodes, text), MouseButtons.Left, 2, 0, 0))
     End Sub
 
     Private Shared Sub Key(form As frm_main, k As Keys)
-        Raise(form.explorer_tree, "OnKeyDown", New KeyEventArgs(k))
+        Running.Raise(form.explorer_tree, "OnKeyDown", New KeyEventArgs(k))
     End Sub
 
     Private Shared Function TabTexts(form As frm_main) As String()
@@ -120,22 +115,22 @@ Public Class ExplorerTests
         Try
             Dim box = form.explorer_txt_search
             Assert.True(form.explorer_panel_tree.Top >= form.project_cbo_projects.Bottom)
-            Raise(box, "OnEnter", EventArgs.Empty)
+            Running.Raise(box, "OnEnter", EventArgs.Empty)
             Assert.Same(form.explorer_search_btn, form.AcceptButton)
             box.Text = "logo.k-1050531489"
-            Raise(box, "OnClick", EventArgs.Empty)
+            Running.Raise(box, "OnClick", EventArgs.Empty)
             Assert.Equal(box.Text.Length, box.SelectionLength)
             form.search_txt_search.Text = "notes.txt"
-            Raise(form.explorer_search_btn, "OnClick", EventArgs.Empty)
+            Running.Raise(form.explorer_search_btn, "OnClick", EventArgs.Empty)
             Assert.Equal("logo.k-1050531489", form.explorer_tree.SelectedNode.Text)
             Assert.Empty(Running.Boxes)
             box.Text = "missing.css"
-            Raise(form.explorer_search_btn, "OnClick", EventArgs.Empty)
+            Running.Raise(form.explorer_search_btn, "OnClick", EventArgs.Empty)
             Assert.Equal("k-1050531484 | missing.cssk-1050531511", Running.Boxes.Last())
             box.Text = "  "
-            Raise(form.explorer_search_btn, "OnClick", EventArgs.Empty)
+            Running.Raise(form.explorer_search_btn, "OnClick", EventArgs.Empty)
             Assert.Equal("k-1050531484 | k-1050531453", Running.Boxes.Last())
-            Raise(box, "OnLeave", EventArgs.Empty)
+            Running.Raise(box, "OnLeave", EventArgs.Empty)
             Assert.Null(form.AcceptButton)
         Finally
             Finish(form)
@@ -148,15 +143,15 @@ Public Class ExplorerTests
         Try
             Dim tree = form.explorer_tree
             Dim node = Find(tree.Nodes, "notes.txt")
-            Raise(tree, "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, node.Bounds.X + 2, node.Bounds.Y + 2, 0))
+            Running.Raise(tree, "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, node.Bounds.X + 2, node.Bounds.Y + 2, 0))
             Assert.Same(node, tree.SelectedNode)
             Assert.True(form.conmnu_expl_open.Enabled And form.conmnu_expl_rename.Enabled And form.conmnu_expl_delete.Enabled And form.conmnu_expl_file.Enabled)
-            Raise(tree, "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, 5, tree.Height - 5, 0))
+            Running.Raise(tree, "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, 5, tree.Height - 5, 0))
             Assert.Null(tree.SelectedNode)
             Assert.False(form.conmnu_expl_open.Enabled Or form.conmnu_expl_rename.Enabled Or form.conmnu_expl_delete.Enabled)
             Assert.True(form.conmnu_expl_file.Enabled And form.conmnu_expl_folder.Enabled)
             form.project_txt_project_path.Text = ""
-            Raise(tree, "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, node.Bounds.X + 2, node.Bounds.Y + 2, 0))
+            Running.Raise(tree, "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, node.Bounds.X + 2, node.Bounds.Y + 2, 0))
             Assert.True(form.conmnu_expl_open.Enabled)
             Assert.False(form.conmnu_expl_file.Enabled Or form.conmnu_expl_folder.Enabled)
         Finally
@@ -216,7 +211,7 @@ Public Class ExplorerTests
         Try
             Dim tree = form.explorer_tree
             Find(tree.Nodes, "img").Expand()
-            Dim click = Sub(text As String) Raise(tree, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(Find(tree.Nodes, text), MouseButtons.Left, 1, 0, 0))
+            Dim click = Sub(text As String) Running.Raise(tree, "OnNodeMouseClick", New TreeNodeMouseClickEventArgs(Find(tree.Nodes, text), MouseButtons.Left, 1, 0, 0))
             click("logo.k-1050531489")
             Assert.Null(form.explorer_image_preview.Image)
             form.explorer_split_image.Expanded = True
@@ -308,9 +303,9 @@ Public Class ExplorerTests
                            Dim p = tree.PointToScreen(New Point(target.X + 2, target.Y + 2))
                            data.SetData("k-1050529957", Find(tree.Nodes, text))
                            Dim e As New DragEventArgs(data, 0, p.X, p.Y, DragDropEffects.Move, DragDropEffects.None)
-                           Raise(tree, "OnDragOver", e)
+                           Running.Raise(tree, "OnDragOver", e)
                            Assert.Equal(DragDropEffects.Move, e.Effect)
-                           Raise(tree, "OnDragDrop", e)
+                           Running.Raise(tree, "OnDragDrop", e)
                        End Sub
             drag("notes.txt", "css", New DataObject())
             Assert.True(File.Exists(Path.Combine(_root, "css", "notes.txt")))
@@ -322,7 +317,7 @@ Public Class ExplorerTests
             Assert.Null(Find(tree.Nodes, "page.k-1050485559").Parent)
             ' Hidden: a drag started by the tree carries the node under its type name, not under
             ' the placeholder format that the drop reads, so nothing moves.
-            Raise(tree, "OnDragDrop", New DragEventArgs(New DataObject(Find(tree.Nodes, "home.k-1050530071")), 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move))
+            Running.Raise(tree, "OnDragDrop", New DragEventArgs(New DataObject(Find(tree.Nodes, "home.k-1050530071")), 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move))
             Assert.True(File.Exists(Path.Combine(_root, "home.k-1050530071")))
         Finally
             Finish(form)

@@ -4,15 +4,6 @@
 ''' their placeholders; the starter files ship encrypted under Files\.
 ''' </summary>
 Public Class InsertTests
-    Private Shared Function NewDocument(form As frm_main, name As String) As ActiproSoftware.SyntaxEditor.SyntaxEditor
-        Running.Click(form.mnuFile_new)
-        form.project_txt_file_name.Text = name
-        form.project_cbo_file_extension.Text = ""
-        form.project_btn_file_ok.PerformClick()
-        Running.Pump()
-        Return Editor(form)
-    End Function
-
     Private Shared Function Editor(form As frm_main, Optional index As Integer = -1) As ActiproSoftware.SyntaxEditor.SyntaxEditor
         Dim tab = If(index < 0, form.document_tab.SelectedTab, form.document_tab.Tabs(index))
         Return CType(tab.AttachedControl.Controls(0), ActiproSoftware.SyntaxEditor.SyntaxEditor)
@@ -27,14 +18,14 @@ Public Class InsertTests
                 Running.Click(item)
                 Assert.Contains(Running.Boxes, Function(b) b.Contains("k-1050527107"))
             Next
-            Dim page = NewDocument(form, "pagek-1050492742")
+            Dim page = Running.NewDocument(form, "pagek-1050492742", "")
             page.SelectedView.SelectedText = "<p></p>"
             Running.Click(form.mnuInsert_doctype_html5)
             Running.Click(form.mnuInsert_doctype_xhtml_trans)
             Running.Click(form.mnuInsert_comment)
             Assert.Equal("<p></p>k-1050526792k-1050527388k-1050494647", page.Text)
             ' The comment only goes into the types it names.
-            Dim other = NewDocument(form, "page.txt")
+            Dim other = Running.NewDocument(form, "page.txt", "")
             Running.Click(form.mnuInsert_comment)
             Assert.Equal("", other.Text)
             ' The stored text is a file under the hidden path in the Documents folder.

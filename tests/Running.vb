@@ -44,6 +44,28 @@ Public Module Running
         Pump()
     End Sub
 
+    ''' <summary>Raises a control's event through its protected On... method, as the screen does.</summary>
+    Public Sub Raise(c As Object, name As String, e As EventArgs)
+        c.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
+        Pump()
+    End Sub
+
+    ''' <summary>The stored value of the settings element of a hidden key.</summary>
+    Public Function Setting(key As Integer) As String
+        Return XElement.Load(SettingsPath).Element(StringLookup.ln(key)).Value
+    End Function
+
+    ''' <summary>File > New, then a name and an extension typed into the panel, then OK; the new editor.</summary>
+    Public Function NewDocument(form As frm_main, name As String, extension As String) As ActiproSoftware.SyntaxEditor.SyntaxEditor
+        Click(form.mnuFile_new)
+        form.project_txt_file_name.Text = name
+        form.project_cbo_file_extension.Text = extension
+        form.project_btn_file_ok.PerformClick()
+        Pump()
+        If form.document_tab.SelectedTab Is Nothing Then Return Nothing
+        Return CType(form.document_tab.SelectedTab.AttachedControl.Controls(0), ActiproSoftware.SyntaxEditor.SyntaxEditor)
+    End Function
+
     ''' <summary>Closes the program's windows after a test.</summary>
     Public Sub Close(form As frm_main)
         Answers.Clear()

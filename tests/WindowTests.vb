@@ -12,10 +12,6 @@ Public Class WindowTests
         Return form
     End Function
 
-    Private Shared Function Setting(key As Integer) As String
-        Return XElement.Load(Running.SettingsPath).Element(StringLookup.ln(key)).Value
-    End Function
-
     Private Shared Function Checked(items As IEnumerable(Of DevComponents.DotNetBar.ButtonItem)) As Integer()
         Return Enumerable.Range(0, items.Count).Where(Function(i) items(i).Checked).ToArray()
     End Function
@@ -104,7 +100,7 @@ Public Class WindowTests
             Assert.Equal(before, File.GetLastWriteTimeUtc(Running.SettingsPath))
             Running.Click(form.mnuOptions_expl_lines)
             Assert.True(form.explorer_tree.ShowLines)
-            Assert.Equal(StringLookup.ln(-1050492643), Setting(-1050529468))
+            Assert.Equal(StringLookup.ln(-1050492643), Running.Setting(-1050529468))
         Finally
             Running.Close(form)
         End Try
@@ -133,7 +129,7 @@ Public Class WindowTests
             Running.Click(form.mnuWindow_projectmanager)
             Running.Click(form.conmnu_expl_file)
             Assert.True(form.dock_project.Visible AndAlso form.mnuWindow_projectmanager.Checked)
-            Assert.Equal(StringLookup.ln(-1050492643), Setting(-1050492664))
+            Assert.Equal(StringLookup.ln(-1050492643), Running.Setting(-1050492664))
             Assert.True(form.project_split_new.Expanded AndAlso form.project_group_file.Visible)
             Assert.Same(form.project_btn_file_ok, form.AcceptButton)
         Finally
