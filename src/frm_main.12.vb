@@ -84,13 +84,13 @@ Partial Public Class frm_main
                 Dim sqlconn As New SqlCeConnection("Data Source = " + xmlDoc.Descendants("database").Nodes()(0).ToString)
                 Try
                     sqlconn.Open()
-                    Dim sqlcomm As New SqlCeCommand("SELECT Name, Path FROM Project WHERE Name=@Name", sqlconn)
+                    Dim sqlcomm As New SqlCeCommand("SELECT Name, Desc FROM Project WHERE Name=@Name", sqlconn)
                     sqlcomm.Parameters.AddWithValue("@Name", cbe_select_project.Text)
                     _dataReader = sqlcomm.ExecuteReader
                     ' If several rows share the name, the last one read wins. With no match,
                     ' both text boxes keep their previous text.
                     While _dataReader.Read
-                        txb_file_path.Text = _dataReader("Path").ToString
+                        txb_file_path.Text = _dataReader("Desc").ToString
                         txb_file_name.Text = _dataReader("Name").ToString
                     End While
                     sqlconn.Close()
@@ -120,7 +120,7 @@ Partial Public Class frm_main
                 txb_tools.Text = drv("Green").ToString
                 txb_functions.Text = drv("Turquois").ToString
                 txb_snippets.Text = drv("Brown").ToString
-                txb_file_path.Text = drv("Path").ToString
+                txb_file_path.Text = drv("Desc").ToString
                 txb_file_name.Text = drv("Name").ToString
 
             End With

@@ -149,13 +149,13 @@ Partial Public Class frm_main
         ' The window size is written before the unsaved-changes prompt, so it is saved even when
         ' the close is cancelled. Both elements must already exist in the settings file.
         Dim xmlfilesetting As XElement = XElement.Load(_settingsFilePath)
-        Dim filewidth = From el In xmlfilesetting.Elements("filewidth") Select el
-        Dim fileheight = From el In xmlfilesetting.Elements("fileheight") Select el
+        Dim filewidth = From el In xmlfilesetting.Elements(StringLookup.ln(-1050492307)) Select el
+        Dim fileheight = From el In xmlfilesetting.Elements(StringLookup.ln(-1050492301)) Select el
         If Me.WindowState = FormWindowState.Maximized Then
-            ' When maximized, the text "maximized" is stored instead of numbers, so whatever reads
-            ' filewidth and fileheight must accept either form.
-            filewidth(0).SetValue("maximized")
-            fileheight(0).SetValue("maximized")
+            ' When maximized, the maximized value is stored instead of numbers, the value that
+            ' load_settings_objects compares the width element with.
+            filewidth(0).SetValue(StringLookup.ln(-1050492351))
+            fileheight(0).SetValue(StringLookup.ln(-1050492351))
             xmlfilesetting.Save(_settingsFilePath)
         Else
             filewidth(0).SetValue(Width)

@@ -13,6 +13,8 @@ Public Class frm_options
     Friend WithEvents btn_ok As New Button With {.Location = New Point(154, 164), .Text = "OK", .DialogResult = DialogResult.OK}
     Friend WithEvents btn_cancel As New Button With {.Location = New Point(236, 164), .Text = "Cancel", .DialogResult = DialogResult.Cancel}
     Private ReadOnly _iconImageList As New ImageList
+    Private _codeCompletionOnLoad As Boolean
+    Private _topicOnLoad As Integer
 
     Public Sub New()
         Text = "Options"
@@ -55,7 +57,20 @@ Public Class frm_options
         txt_tbfontsize.Text = If(title = StringLookup.ln(-1050527102), "", title)
         mnuToolbarPositionsFollowCursor.Checked = settings.Element(StringLookup.ln(-1050527077)).Value = StringLookup.ln(-1050492643)
         mnuToolbarPositionsFollowLineSelection.Checked = settings.Element(StringLookup.ln(-1050527122)).Value = StringLookup.ln(-1050492643)
+        _codeCompletionOnLoad = chk_codecompletion.Checked
+        _topicOnLoad = cbo_codecompletion_topic.SelectedIndex
         MyBase.OnLoad(e)
+    End Sub
+
+    ''' <summary>
+    ''' The code-completion check box and topic are the live setting that the HTML language reads, so
+    ''' a dialog closed without OK puts them back as they were when it opened.
+    ''' </summary>
+    Private Sub KeepCodeCompletion(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        If DialogResult <> DialogResult.OK Then
+            chk_codecompletion.Checked = _codeCompletionOnLoad
+            cbo_codecompletion_topic.SelectedIndex = _topicOnLoad
+        End If
     End Sub
 
     ''' <summary>

@@ -264,9 +264,16 @@ Public Class EditorTests
         Try
             Dim ed = Open(form, "page.html")
             Assert.IsType(Of Webstract_Html.HtmlDynamicSyntaxLanguage)(ed.Document.Language)
+            ' Ticked in Options and cancelled, completion stays off; ticked and OK, it is on.
+            Dim tick As EventHandler = Sub() options.chk_codecompletion.Checked = True
+            AddHandler options.Shown, tick
+            Running.Answers.Enqueue(DialogResult.Cancel)
             Running.Click(form.mnuEditor_intellisense)
             Assert.Contains(Running.Boxes, Function(b) b.StartsWith(options.Text))
-            options.chk_codecompletion.Checked = True
+            Type(ed, "<")
+            Assert.Empty(form.Controls.OfType(Of ListBox)())
+            Running.Click(form.mnuEditor_intellisense)
+            RemoveHandler options.Shown, tick
             Type(ed, "<")
             Dim list = form.Controls.OfType(Of ListBox)().Single()
             Assert.Equal(105, list.Items.Count)
@@ -284,7 +291,7 @@ Public Class EditorTests
             options.chk_codecompletion.Checked = False
             Type(ed, "<")
             Assert.Empty(form.Controls.OfType(Of ListBox)())
-            Assert.Equal("<<<", ed.Text)
+            Assert.Equal("<<<<", ed.Text)
         Finally
             options.chk_codecompletion.Checked = False
             options.cbo_codecompletion_topic.SelectedIndex = 0

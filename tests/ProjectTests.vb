@@ -133,6 +133,9 @@ Public Class ProjectTests
             Assert.False(form.project_group_project.Visible)
             Assert.Equal("Manage Projects", form.project_group_project.Text)
             Assert.Equal({"new.html"}, form.explorer_tree.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
+            ' Edited next, the project shows the folder it was saved with.
+            Running.Click(form.project_toolbar_project_edit)
+            Assert.Equal(b, form.project_txt_project_path.Text)
         Finally
             Running.Close(form)
         End Try

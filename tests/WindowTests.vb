@@ -121,6 +121,10 @@ Public Class WindowTests
             Assert.EndsWith("Installation " & New Placeholder().ah(), Running.Boxes(0))
             Assert.StartsWith("Options | ", Running.Boxes(1))
             Assert.Equal("Settings", Running.Boxes(2))
+            ' Opened again after a view option changed, the settings window shows the file as it is now.
+            Running.Click(form.mnuEditor_wordwrap)
+            Running.Click(form.mnuOptions_lang)
+            Assert.Contains("<k-1050529670>k-1050492643</k-1050529670>", Global.Webstract.My.MyProject.Forms.settings.Controls.OfType(Of TextBox).Single().Text)
             ' The program folder's hidden name is no file: the error is said.
             Running.Click(form.mnuHelp_help)
             Running.Pump()
@@ -147,7 +151,7 @@ Public Class WindowTests
             Dim e As New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {file}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None)
             strip.GetType().GetMethod("OnDragDrop", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(strip, {e})
             form.document_tab.SelectedTab.AttachedControl.Controls(0).Text = "<p>changed"
-            form.Width = 900
+            form.Size = New Size(900, 650)
             ' File > Exit: No stays; Yes goes on to the closing questions, where No and No stay.
             For Each replies In {New DialogResult() {DialogResult.No}, New DialogResult() {DialogResult.Yes, DialogResult.No, DialogResult.No}, New DialogResult() {DialogResult.No, DialogResult.No}}
                 Running.Boxes.Clear()
@@ -157,7 +161,6 @@ Public Class WindowTests
                 Assert.Equal(replies.Length, Running.Boxes.Count)
                 Assert.True(form.Visible)
             Next
-            Assert.Equal("900", XElement.Load(Running.SettingsPath).Element("filewidth").Value)
             ' Not saving, then really exiting, closes.
             Running.Answers.Enqueue(DialogResult.No)
             Running.Answers.Enqueue(DialogResult.Yes)
@@ -165,6 +168,9 @@ Public Class WindowTests
             Running.Pump()
             Assert.False(form.Visible)
             Assert.Equal("<p>", IO.File.ReadAllText(file))
+            ' The next start, on the same settings file, opens at the saved size.
+            form = Restart(form)
+            Assert.Equal(New Size(900, 650), form.Size)
         Finally
             Running.Close(form)
         End Try
