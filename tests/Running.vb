@@ -10,6 +10,8 @@ Public Module Running
     Public ReadOnly Boxes As New List(Of String)
     ''' <summary>File names a test queued: the next file dialog gets one typed in and its Open/Save pressed.</summary>
     Public ReadOnly Files As New Queue(Of String)
+    ''' <summary>The documents of the print previews shown.</summary>
+    Public ReadOnly Previewed As New List(Of Printing.PrintDocument)
     Private WithEvents _answerer As New Timer With {.Interval = 50}
 
     Public ReadOnly Property SettingsPath As String
@@ -78,17 +80,17 @@ Public Module Running
     End Sub
 
     Private Sub AnswerModalBox(sender As Object, e As EventArgs) Handles _answerer.Tick
-        For Each box As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If box.Modal Then
-                Boxes.Add(String.Join(" | ", box.Controls.OfType(Of Label).Select(Function(l) l.Text).Prepend(box.Text)))
-                Dim name = box.Controls.OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-                If Files.Count > 0 AndAlso name IsNot Nothing AndAlso TypeOf box.AcceptButton Is Button Then
-                    name.Text = Files.Dequeue()
-                    CType(box.AcceptButton, Button).PerformClick()
-                    Continue For
-                End If
-                box.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
-            End If
-        Next
+        ' One box a tick, the newest: only the box on top can be answered, as on the screen.
+        Dim box = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal)
+        If box Is Nothing Then Return
+        Boxes.Add(String.Join(" | ", box.Controls.OfType(Of Label).Select(Function(l) l.Text).Prepend(box.Text)))
+        If TypeOf box Is PrintPreviewDialog Then Previewed.Add(CType(box, PrintPreviewDialog).Document)
+        Dim name = box.Controls.OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+        If Files.Count > 0 AndAlso name IsNot Nothing AndAlso TypeOf box.AcceptButton Is Button Then
+            name.Text = Files.Dequeue()
+            CType(box.AcceptButton, Button).PerformClick()
+            Return
+        End If
+        box.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
     End Sub
 End Module
