@@ -24,6 +24,9 @@ Partial Public Class frm_main
                     File.Move(sourcePath, Path.Combine(targetDir, data.al))
                 End If
             Catch ex As Exception
+                ' A move that fails on disk is said, and the tree is left as the disk is.
+                DevComponents.DotNetBar.MessageBoxEx.Show(ex.Message.ToString(), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End Try
             ' BeginUpdate and EndUpdate bracket the whole reparent and selection so the tree
             ' repaints only once.
@@ -166,6 +169,8 @@ Partial Public Class frm_main
                 GetGeckoBrowser().Visible = False
                 With GetLogoPicture()
                     .Visible = True
+                    ' The picture shown before is released, so its file is no longer held open.
+                    If .Image IsNot Nothing Then .Image.Dispose()
                     .Image = Image.FromFile(BuildFullPath(e.Node))
                 End With
             End If
@@ -178,6 +183,7 @@ Partial Public Class frm_main
         Else
             ' Any other file type clears the image and blanks the browser, and Exit Sub skips the
             ' cleanup below.
+            If GetLogoPicture().Image IsNot Nothing Then GetLogoPicture().Image.Dispose()
             GetLogoPicture().Image = Nothing
             If GetGeckoBrowser().Visible Then GetGeckoBrowser().Navigate(StringLookup.ln(-1050492614))
             Exit Sub
@@ -290,8 +296,8 @@ Partial Public Class frm_main
             GetFolderTree().LabelEdit = False
         ElseIf e.Label <> String.Empty Then
             Try
-                ' The dot is refused too, so a typed name can never contain an extension.
-                Dim _notallow_Chars() As Char = {"~", "#", "%", "&", "*", "{", "}", "\", ":", "<", ">", "?", "/", "+", "|", "."}
+                ' The dot is allowed, so a name keeps its extension.
+                Dim _notallow_Chars() As Char = {"~", "#", "%", "&", "*", "{", "}", "\", ":", "<", ">", "?", "/", "+", "|"}
                 If e.Label.IndexOfAny(_notallow_Chars) = -1 Then
                     Dim attr_folder As FileAttributes = DirectCast(GetFolderTree().SelectedNode.Tag, NodeData).am
                     If (attr_folder And FileAttributes.Directory) = FileAttributes.Directory Then
@@ -325,7 +331,7 @@ Partial Public Class frm_main
                     load_files_explorer_tree()
                 Else
                     e.CancelEdit = True
-                    DevComponents.DotNetBar.MessageBoxEx.Show("A folder or file name cannot contain any of the following characters:" & Chr(13) & vbCrLf & "~ # % & * { } \ : < > ? / + | .", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    DevComponents.DotNetBar.MessageBoxEx.Show("A folder or file name cannot contain any of the following characters:" & Chr(13) & vbCrLf & "~ # % & * { } \ : < > ? / + |", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             Catch ex As Exception
                 If (Err.Number = 57) Then
@@ -334,6 +340,8 @@ Partial Public Class frm_main
                     Exit Sub
                 Else
                     DevComponents.DotNetBar.MessageBoxEx.Show(ex.Message.ToString(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    e.CancelEdit = True
+                    GetFolderTree().LabelEdit = False
                 End If
             End Try
         End If

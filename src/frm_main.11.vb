@@ -52,8 +52,13 @@ Partial Public Class frm_main
 
             With txtEditor
                 .Dock = DockStyle.Fill
-                ' The size combo must hold a number, because CSng throws on any other text.
-                .Font = New Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
+                ' CSng throws on size text that is no number, so such text is not used.
+                If IsNumeric(SecondComboBox.Text) AndAlso CSng(SecondComboBox.Text) > 0 Then
+                    .Font = New Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
+                Else
+                    ' A size that is no number, or not above zero, leaves the editor's own font.
+                    MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End If
                 .Text = xdoc
                 ' This full path is the key that the open-tab check, the delete check and the
                 ' browser preview all use. It must stay in the form BuildFullPath returns.
@@ -235,7 +240,7 @@ Partial Public Class frm_main
             Tab_Panel_Control = TryCast(xTab.AttachedControl, SuperTabControlPanel)
             If Not Tab_Panel_Control Is Nothing Then
                 For Each sinform In Tab_Panel_Control.Controls
-                    If CStr(sinform.Tag) = BuildFullPath(GetFolderTree.SelectedNode) Then
+                    If GetFolderTree.SelectedNode IsNot Nothing AndAlso CStr(sinform.Tag) = BuildFullPath(GetFolderTree.SelectedNode) Then
                         TabStrip.SelectedTab = xTab
                         Exit Sub
                     End If
@@ -243,8 +248,8 @@ Partial Public Class frm_main
             End If
         Next
 
-        ' With an empty tree a message is shown instead of opening anything.
-        If GetFolderTree.Nodes.Count > 0 Then
+        ' With an empty tree, or no node selected, a message is shown instead of opening anything.
+        If GetFolderTree.Nodes.Count > 0 AndAlso GetFolderTree.SelectedNode IsNot Nothing Then
             If GetFolderTree.SelectedNode.Text.EndsWith(StringLookup.ln(-1050492148)) Or GetFolderTree.SelectedNode.Text.EndsWith(StringLookup.ln(-1050492742)) Or GetFolderTree.SelectedNode.Text.EndsWith(StringLookup.ln(-1050485559)) Or GetFolderTree.SelectedNode.Text.EndsWith(StringLookup.ln(-1050492721)) Or GetFolderTree.SelectedNode.Text.EndsWith(StringLookup.ln(-1050492746)) Or GetFolderTree.SelectedNode.Text.EndsWith(StringLookup.ln(-1050492771)) Or GetFolderTree.SelectedNode.Text.EndsWith(StringLookup.ln(-1050492421)) Or GetFolderTree.SelectedNode.Text.EndsWith(StringLookup.ln(-1050492870)) Or GetFolderTree.SelectedNode.Text.EndsWith(StringLookup.ln(-1050492850)) Then
 
                 Dim Xpath As String
@@ -258,7 +263,12 @@ Partial Public Class frm_main
 
                 With txtEditor
                     .Dock = DockStyle.Fill
-                    .Font = New Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
+                    If IsNumeric(SecondComboBox.Text) AndAlso CSng(SecondComboBox.Text) > 0 Then
+                        .Font = New Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
+                    Else
+                        ' A size that is no number, or not above zero, leaves the editor's own font.
+                        MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    End If
                     .Text = xdoc
                     .Tag = BuildFullPath(GetFolderTree.SelectedNode)
 

@@ -214,8 +214,9 @@ Partial Public Class frm_main
                         ssqlconn.Open()
                         Dim sqlcomm As New SqlCeCommand(sqlbup, ssqlconn)
                         sqlcomm.Parameters.AddWithValue("@Path", txb_file_path.Text)
-                        ' The update finds the row by the combo text, not by txb_file_name.
-                        sqlcomm.Parameters.AddWithValue("@Name", cbe_select_project.Text)
+                        ' The update finds the row by the project's name, which stays locked while
+                        ' it is edited.
+                        sqlcomm.Parameters.AddWithValue("@Name", txb_file_name.Text)
                         sqlcomm.ExecuteNonQuery()
                         ssqlconn.Close()
 
@@ -233,8 +234,8 @@ Partial Public Class frm_main
 
         Else
             MessageBoxEx.Show(missdetails, prof1, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            If txb_new_doc_name.Text = String.Empty Then
-                txb_new_doc_name.Focus()
+            If txb_file_name.Text = String.Empty Then
+                txb_file_name.Focus()
             Else
                 txb_file_path.Focus()
             End If
@@ -296,10 +297,9 @@ Partial Public Class frm_main
     Private Function FindMatches(ByVal pattern As String, ByVal input As String) As List(Of String)
         Dim matches As New List(Of String)()
         ' The pattern goes into the regex unescaped, so regex metacharacters in it act as
-        ' regex. A match needs '>' directly before the closing tag. With pattern "div", "<div
-        ' id=""a""></div>" and "<div><p>x</p></div>" match, but "<div>x</div>" does not. The
-        ' match is case-insensitive and may span lines.
-        Dim given_pattern As New Regex("<" + pattern + "([|\s\t\n\r])*(.)*?>" + "<\/" + pattern + ">", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+        ' regex. With pattern "div", "<div id=""a""></div>", "<div><p>x</p></div>" and
+        ' "<div>x</div>" match. The match is case-insensitive and may span lines.
+        Dim given_pattern As New Regex("<" + pattern + "([|\s\t\n\r])*(.)*?>" + "(.)*?<\/" + pattern + ">", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
         For Each m As Match In given_pattern.Matches(input)
             matches.Add(m.Value)
         Next

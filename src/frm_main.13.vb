@@ -86,9 +86,9 @@ Partial Public Class frm_main
             MessageBoxEx.Show(StringLookup.ln(-1050533055), StringLookup.ln(-1050506557), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
         ElseIf TabStrip.Tabs.Count = 0 Then
             MessageBoxEx.Show(StringLookup.ln(-1050527107), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
-        Else
-            ' Every SyntaxEditor on the selected tab gets the text. Any other control type here
-            ' fails the For Each cast.
+        ElseIf DataGridView8.SelectedNode.Cells.Count > 1 Then
+            ' A group row has no code cell and inserts nothing. Every SyntaxEditor on the selected
+            ' tab gets the text. Any other control type here fails the For Each cast.
             For Each sett As SyntaxEditor In TabStrip.SelectedTab.AttachedControl.Controls
                 ' Cells(1) is the first cell added after the node's own cell in
                 ' add_reserved_characters, so the ColumnCellMouse text is what gets inserted. A

@@ -116,6 +116,7 @@ Partial Public Class frm_main
                 ' Inside a Catch, VB's Err object holds the caught exception, so its number is
                 ' shown together with the message.
                 MessageBoxEx.Show(Err.Number & " - " & ex.Message.ToString(), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                path.Close()
             End Try
         End If
 
@@ -141,6 +142,7 @@ Partial Public Class frm_main
                 path.Close()
             Catch ex As Exception
                 MessageBoxEx.Show(Err.Number & " - " & ex.Message.ToString(), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                path.Close()
             End Try
         End If
     End Sub
@@ -165,6 +167,7 @@ Partial Public Class frm_main
                 path.Close()
             Catch ex As Exception
                 MessageBoxEx.Show(Err.Number & " - " & ex.Message.ToString(), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                path.Close()
             End Try
         End If
     End Sub
@@ -189,6 +192,7 @@ Partial Public Class frm_main
                 path.Close()
             Catch ex As Exception
                 MessageBoxEx.Show(Err.Number & " - " & ex.Message.ToString(), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                path.Close()
             End Try
         End If
     End Sub
@@ -213,6 +217,7 @@ Partial Public Class frm_main
                 path.Close()
             Catch ex As Exception
                 MessageBoxEx.Show(Err.Number & " - " & ex.Message.ToString(), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                path.Close()
             End Try
         End If
     End Sub
@@ -237,6 +242,7 @@ Partial Public Class frm_main
                 path.Close()
             Catch ex As Exception
                 MessageBoxEx.Show(Err.Number & " - " & ex.Message.ToString(), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                path.Close()
             End Try
         End If
     End Sub
@@ -261,6 +267,7 @@ Partial Public Class frm_main
                 path.Close()
             Catch ex As Exception
                 MessageBoxEx.Show(Err.Number & " - " & ex.Message.ToString(), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                path.Close()
             End Try
         End If
     End Sub
@@ -285,6 +292,7 @@ Partial Public Class frm_main
                 path.Close()
             Catch ex As Exception
                 MessageBoxEx.Show(Err.Number & " - " & ex.Message.ToString(), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                path.Close()
             End Try
         End If
     End Sub
@@ -309,6 +317,7 @@ Partial Public Class frm_main
                 path.Close()
             Catch ex As Exception
                 MessageBoxEx.Show(Err.Number & " - " & ex.Message.ToString(), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                path.Close()
             End Try
         End If
     End Sub
@@ -333,6 +342,7 @@ Partial Public Class frm_main
                 path.Close()
             Catch ex As Exception
                 MessageBoxEx.Show(Err.Number & " - " & ex.Message.ToString(), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                path.Close()
             End Try
         End If
     End Sub
@@ -358,6 +368,7 @@ Partial Public Class frm_main
                 path.Close()
             Catch ex As Exception
                 MessageBoxEx.Show(Err.Number & " - " & ex.Message.ToString(), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                path.Close()
             End Try
         End If
     End Sub

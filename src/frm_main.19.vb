@@ -45,6 +45,7 @@ Partial Public Class frm_main
             ' Inside a Catch, Err.Number is set from the caught exception, so the dialog shows the
             ' Visual Basic error number beside the message.
             MessageBoxEx.Show(Err.Number & StringLookup.ln(-1050531396) & ex.Message.ToString, StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            conn.Close()
         End Try
     End Sub
 
@@ -66,6 +67,7 @@ Partial Public Class frm_main
             conn.Close()
         Catch ex As Exception
             MessageBoxEx.Show(Err.Number & StringLookup.ln(-1050531396) & ex.Message.ToString, StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            conn.Close()
         End Try
     End Sub
 
@@ -87,6 +89,7 @@ Partial Public Class frm_main
             conn.Close()
         Catch ex As Exception
             MessageBoxEx.Show(Err.Number & StringLookup.ln(-1050531396) & ex.Message.ToString, StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            conn.Close()
         End Try
     End Sub
 
@@ -108,6 +111,7 @@ Partial Public Class frm_main
             conn.Close()
         Catch ex As Exception
             MessageBoxEx.Show(Err.Number & StringLookup.ln(-1050531396) & ex.Message.ToString, StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            conn.Close()
         End Try
     End Sub
 
@@ -129,6 +133,7 @@ Partial Public Class frm_main
             conn.Close()
         Catch ex As Exception
             MessageBoxEx.Show(Err.Number & StringLookup.ln(-1050531396) & ex.Message.ToString, StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            conn.Close()
         End Try
     End Sub
 
@@ -150,6 +155,7 @@ Partial Public Class frm_main
             conn.Close()
         Catch ex As Exception
             MessageBoxEx.Show(Err.Number & StringLookup.ln(-1050531396) & ex.Message.ToString, StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            conn.Close()
         End Try
     End Sub
 
@@ -171,6 +177,7 @@ Partial Public Class frm_main
             conn.Close()
         Catch ex As Exception
             MessageBoxEx.Show(Err.Number & StringLookup.ln(-1050531396) & ex.Message.ToString, StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            conn.Close()
         End Try
     End Sub
 
@@ -192,6 +199,7 @@ Partial Public Class frm_main
             conn.Close()
         Catch ex As Exception
             MessageBoxEx.Show(Err.Number & StringLookup.ln(-1050531396) & ex.Message.ToString, StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            conn.Close()
         End Try
     End Sub
 
@@ -214,6 +222,7 @@ Partial Public Class frm_main
             conn.Close()
         Catch ex As Exception
             MessageBoxEx.Show(Err.Number & StringLookup.ln(-1050531396) & ex.Message.ToString, StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            conn.Close()
         End Try
     End Sub
 
@@ -231,10 +240,10 @@ Partial Public Class frm_main
             ' to hold the colour without that prefix.
             css_bgcolor_box.BackColor = ColorTranslator.FromHtml(StringLookup.ln(-1050482663) & css_bgcolor.Text)
         Catch ex As Exception
-            ' 5 is the number Visual Basic gives an ArgumentException. Only errors with that
-            ' number get the fallback colour; any other caught error leaves the box showing its
-            ' previous colour.
-            If Err.Number = 5 Then
+            ' 5 is the number Visual Basic gives an ArgumentException, and 13 a FormatException
+            ' (digits that are not hex). Only errors with those numbers get the fallback colour;
+            ' any other caught error leaves the box showing its previous colour.
+            If Err.Number = 5 Or Err.Number = 13 Then
                 ' The fallback is parsed inside the Catch, outside any Try, so it must always be a
                 ' colour FromHtml accepts or the error leaves the handler.
                 css_bgcolor_box.BackColor = ColorTranslator.FromHtml(StringLookup.ln(-1050513213))
@@ -252,7 +261,7 @@ Partial Public Class frm_main
         Try
             css_padding_left_box.BackColor = ColorTranslator.FromHtml(StringLookup.ln(-1050482663) & css_padding_left_text.Text)
         Catch ex As Exception
-            If Err.Number = 5 Then
+            If Err.Number = 5 Or Err.Number = 13 Then
                 css_padding_left_box.BackColor = ColorTranslator.FromHtml(StringLookup.ln(-1050513213))
             End If
         End Try
@@ -268,7 +277,7 @@ Partial Public Class frm_main
         Try
             css_padding_right_box.BackColor = ColorTranslator.FromHtml(StringLookup.ln(-1050482663) & css_padding_right_text.Text)
         Catch ex As Exception
-            If Err.Number = 5 Then
+            If Err.Number = 5 Or Err.Number = 13 Then
                 css_padding_right_box.BackColor = ColorTranslator.FromHtml(StringLookup.ln(-1050513213))
             End If
         End Try
@@ -284,7 +293,7 @@ Partial Public Class frm_main
         Try
             css_padding_bottom_box.BackColor = ColorTranslator.FromHtml(StringLookup.ln(-1050482663) & css_padding_bottom_text.Text)
         Catch ex As Exception
-            If Err.Number = 5 Then
+            If Err.Number = 5 Or Err.Number = 13 Then
                 css_padding_bottom_box.BackColor = ColorTranslator.FromHtml(StringLookup.ln(-1050513213))
             End If
         End Try
@@ -300,7 +309,7 @@ Partial Public Class frm_main
         Try
             css_padding_top_box.BackColor = ColorTranslator.FromHtml(StringLookup.ln(-1050482663) & css_padding_top_text.Text)
         Catch ex As Exception
-            If Err.Number = 5 Then
+            If Err.Number = 5 Or Err.Number = 13 Then
                 css_padding_top_box.BackColor = ColorTranslator.FromHtml(StringLookup.ln(-1050513213))
             End If
         End Try
@@ -316,7 +325,7 @@ Partial Public Class frm_main
         Try
             css_margin_left_box.BackColor = ColorTranslator.FromHtml(StringLookup.ln(-1050482663) & css_margin_left_text.Text)
         Catch ex As Exception
-            If Err.Number = 5 Then
+            If Err.Number = 5 Or Err.Number = 13 Then
                 css_margin_left_box.BackColor = ColorTranslator.FromHtml(StringLookup.ln(-1050513213))
             End If
         End Try
@@ -332,7 +341,7 @@ Partial Public Class frm_main
         Try
             css_margin_right_box.BackColor = ColorTranslator.FromHtml(StringLookup.ln(-1050482663) & css_margin_right_text.Text)
         Catch ex As Exception
-            If Err.Number = 5 Then
+            If Err.Number = 5 Or Err.Number = 13 Then
                 css_margin_right_box.BackColor = ColorTranslator.FromHtml(StringLookup.ln(-1050513213))
             End If
         End Try
@@ -348,7 +357,7 @@ Partial Public Class frm_main
         Try
             css_margin_bottom_box.BackColor = ColorTranslator.FromHtml(StringLookup.ln(-1050482663) & css_margin_bottom_text.Text)
         Catch ex As Exception
-            If Err.Number = 5 Then
+            If Err.Number = 5 Or Err.Number = 13 Then
                 css_margin_bottom_box.BackColor = ColorTranslator.FromHtml(StringLookup.ln(-1050513213))
             End If
         End Try
@@ -364,7 +373,7 @@ Partial Public Class frm_main
         Try
             css_margin_top_box.BackColor = ColorTranslator.FromHtml(StringLookup.ln(-1050482663) & css_margin_top_text.Text)
         Catch ex As Exception
-            If Err.Number = 5 Then
+            If Err.Number = 5 Or Err.Number = 13 Then
                 css_margin_top_box.BackColor = ColorTranslator.FromHtml(StringLookup.ln(-1050513213))
             End If
         End Try

@@ -17,10 +17,10 @@ Partial Public Class frm_main
 
             Catch ex As Exception
 
-                ' Only a failure whose Err.Number is 5 resets the swatch to the default color.
-                ' Any other exception is caught and ignored, and the swatch keeps its previous
-                ' color.
-                If Err.Number = 5 Then
+                ' A code that does not parse (Err.Number 5, or 13 for digits that are not hex)
+                ' resets the swatch to the default color. Any other exception is caught and
+                ' ignored, and the swatch keeps its previous color.
+                If Err.Number = 5 Or Err.Number = 13 Then
 
                     ' This default color is the same one color_lbl_labels_white applies to
                     ' every swatch.

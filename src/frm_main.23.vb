@@ -193,9 +193,11 @@ Partial Public Class frm_main
 
     Private Sub ReplaceInEditors(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        ' Replace has no open-tab check. The Current File branch therefore relies on a tab being
-        ' selected.
-        If Trim(txt_search.Text) = String.Empty Then
+        ' As in MarkAllMatches, no open tab is answered before the Current File branch reads
+        ' SelectedTab.
+        If TabStrip.Tabs.Count <= 0 Then
+            MessageBoxEx.Show(StringLookup.ln(-1050527107), "Webstract", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        ElseIf Trim(txt_search.Text) = String.Empty Then
             txt_search.Focus()
             MessageBoxEx.Show(StringLookup.ln(-1050521476), "Webstract", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
@@ -285,7 +287,9 @@ Partial Public Class frm_main
 
     Private Sub ReplaceAllInEditors(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        If Trim(txt_search.Text) = String.Empty Then
+        If TabStrip.Tabs.Count <= 0 Then
+            MessageBoxEx.Show(StringLookup.ln(-1050527107), "Webstract", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        ElseIf Trim(txt_search.Text) = String.Empty Then
             txt_search.Focus()
             MessageBoxEx.Show(StringLookup.ln(-1050521476), "Webstract", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else

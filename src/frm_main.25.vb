@@ -16,8 +16,13 @@ Partial Public Class frm_main
         With newxsyn
             .Dock = DockStyle.Fill
             ' CSng throws if the size combo's text is not a number, for example an empty string,
-            ' and no tab content is added after that.
-            .Font = New Font(Me.FirstComboBox.Text, CSng(Me.SecondComboBox.Text))
+            ' so such text is not used.
+            If IsNumeric(Me.SecondComboBox.Text) AndAlso CSng(Me.SecondComboBox.Text) > 0 Then
+                .Font = New Font(Me.FirstComboBox.Text, CSng(Me.SecondComboBox.Text))
+            Else
+                ' A size that is no number, or not above zero, leaves the editor's own font.
+                MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
             Me.conmnubar_xsyn.SetContextMenuEx(newxsyn, Me.conmnu_xsyn)
             If Me.GetOpenButton().Checked Then
                 .CurrentLineHighlightingVisible = True
@@ -103,22 +108,22 @@ Partial Public Class frm_main
                     Me.cbo_flashtypes.Text = ".Argument ActionScript"
                 Case ".Parameter ActionScript"
                     newxsyn.Text = LoadDecrypted(BaseFolder & "\default_templates\flash_parameter.txt")
-                    Me.cbo_flashtypes.Text = ".Argument ActionScript"
+                    Me.cbo_flashtypes.Text = ".Parameter ActionScript"
                 Case ".Integer ActionScript"
                     newxsyn.Text = LoadDecrypted(BaseFolder & "\default_templates\flash_integers.txt")
-                    Me.cbo_flashtypes.Text = ".Argument ActionScript"
+                    Me.cbo_flashtypes.Text = ".Integer ActionScript"
                 Case ".Constant ActionScript"
                     newxsyn.Text = LoadDecrypted(BaseFolder & "\default_templates\flash_constants.txt")
-                    Me.cbo_flashtypes.Text = ".Argument ActionScript"
+                    Me.cbo_flashtypes.Text = ".Constant ActionScript"
                 Case ".Constraint ActionScript"
                     newxsyn.Text = LoadDecrypted(BaseFolder & "\default_templates\flash_constraints.txt")
-                    Me.cbo_flashtypes.Text = ".Argument ActionScript"
+                    Me.cbo_flashtypes.Text = ".Constraint ActionScript"
                 Case ".Variable ActionScript"
                     newxsyn.Text = LoadDecrypted(BaseFolder & "\default_templates\flash_variable.txt")
-                    Me.cbo_flashtypes.Text = ".Argument ActionScript"
+                    Me.cbo_flashtypes.Text = ".Variable ActionScript"
                 Case ".Method ActionScript"
                     newxsyn.Text = LoadDecrypted(BaseFolder & "\default_templates\flash_method.txt")
-                    Me.cbo_flashtypes.Text = ".Argument ActionScript"
+                    Me.cbo_flashtypes.Text = ".Method ActionScript"
             End Select
 
         End If

@@ -120,7 +120,7 @@ Partial Public Class frm_main
 
                     ' ".html" does not end with ".htm", so both checks are needed. Likewise
                     ' ".xslt" does not end with ".xsl", so only one XSL language loads per file.
-                    If TabStrip.SelectedTab.Text.EndsWith(".html") Then
+                    If TabStrip.SelectedTab.Text.ToLower.EndsWith(".html") Then
 
                         FirstLabel.Text = "HTML"
                         xSyn.Document.LoadLanguageFromXml _
@@ -129,7 +129,7 @@ Partial Public Class frm_main
 
                     End If
 
-                    If TabStrip.SelectedTab.Text.EndsWith(".htm") Then
+                    If TabStrip.SelectedTab.Text.ToLower.EndsWith(".htm") Then
 
                         FirstLabel.Text = "HTML"
                         xSyn.Document.LoadLanguageFromXml _
@@ -138,20 +138,20 @@ Partial Public Class frm_main
 
                     End If
 
-                    If TabStrip.SelectedTab.Text.EndsWith(".css") Then
+                    If TabStrip.SelectedTab.Text.ToLower.EndsWith(".css") Then
                         FirstLabel.Text = "CSS"
                         xSyn.Document.LoadLanguageFromXml _
                           (Application.StartupPath & "\langsX.xml", 0)
                     End If
 
-                    If TabStrip.SelectedTab.Text.EndsWith(".xml") _
+                    If TabStrip.SelectedTab.Text.ToLower.EndsWith(".xml") _
                         Then
                         FirstLabel.Text = "XML"
                         xSyn.Document.LoadLanguageFromXml _
                           (Application.StartupPath & "\langsX.xml", 0)
                     End If
 
-                    If TabStrip.SelectedTab.Text.EndsWith(".xsl") _
+                    If TabStrip.SelectedTab.Text.ToLower.EndsWith(".xsl") _
                         Then
                         FirstLabel.Text = "XSL"
                         xSyn.Document.LoadLanguageFromXml _
@@ -165,7 +165,7 @@ Partial Public Class frm_main
                           (Application.StartupPath & "\langsX.xml", 0)
                     End If
 
-                    If TabStrip.SelectedTab.Text.EndsWith(".js") _
+                    If TabStrip.SelectedTab.Text.ToLower.EndsWith(".js") _
                         Then
                         FirstLabel.Text = "Js"
                         xSyn.Document.LoadLanguageFromXml _
@@ -179,8 +179,6 @@ Partial Public Class frm_main
                     End If
 
                     SecondLabel.Text = String.Empty
-                    AddHandler xSyn.SelectionChanged, _
-                               AddressOf xSynSelectionChange
 
                     Me.Text = BaseTitle & " - " & filename
 

@@ -154,28 +154,36 @@ Partial Public Class frm_main
     Private Sub SaveEncrypted(ByVal strdata As String, ByVal strfilename As String)
         ' FileMode.Create replaces any existing file of that name.
         Dim objFilestream As New FileStream(strfilename, FileMode.Create)
-        ' LoadDecrypted must use the same key, IV and UTF-16 encoding, or the text cannot be read
-        ' back.
-        Dim objCryptostream As New CryptoStream(objFilestream, New RijndaelManaged().CreateEncryptor(EncryptionKey, EncryptionIv), CryptoStreamMode.Write)
-        Dim objStreamwriter As New StreamWriter(objCryptostream, System.Text.Encoding.Unicode)
-        objStreamwriter.Write(strdata)
-        objStreamwriter.Flush()
-        ' Closing the writer also closes the CryptoStream, which writes the final padded block.
-        ' The later Close calls then do nothing.
-        objStreamwriter.Close()
-        objCryptostream.Close()
-        objFilestream.Close()
+        Try
+            ' LoadDecrypted must use the same key, IV and UTF-16 encoding, or the text cannot be read
+            ' back.
+            Dim objCryptostream As New CryptoStream(objFilestream, New RijndaelManaged().CreateEncryptor(EncryptionKey, EncryptionIv), CryptoStreamMode.Write)
+            Dim objStreamwriter As New StreamWriter(objCryptostream, System.Text.Encoding.Unicode)
+            objStreamwriter.Write(strdata)
+            objStreamwriter.Flush()
+            ' Closing the writer also closes the CryptoStream, which writes the final padded block.
+            ' The later Close calls then do nothing.
+            objStreamwriter.Close()
+            objCryptostream.Close()
+        Finally
+            ' The file is released even when writing fails.
+            objFilestream.Close()
+        End Try
     End Sub
 
     Private Function LoadDecrypted(ByVal strfilename As String) As String
         Dim objFilestream As New FileStream(strfilename, FileMode.Open)
-        Dim objCryptostream As New CryptoStream(objFilestream, New RijndaelManaged().CreateDecryptor(EncryptionKey, EncryptionIv), CryptoStreamMode.Read)
-        Dim objStreamreader As New StreamReader(objCryptostream, System.Text.Encoding.Unicode)
-        Dim outputstring As String = objStreamreader.ReadToEnd()
-        objStreamreader.Close()
-        objCryptostream.Close()
-        objFilestream.Close()
-        Return outputstring
+        Try
+            Dim objCryptostream As New CryptoStream(objFilestream, New RijndaelManaged().CreateDecryptor(EncryptionKey, EncryptionIv), CryptoStreamMode.Read)
+            Dim objStreamreader As New StreamReader(objCryptostream, System.Text.Encoding.Unicode)
+            Dim outputstring As String = objStreamreader.ReadToEnd()
+            objStreamreader.Close()
+            objCryptostream.Close()
+            Return outputstring
+        Finally
+            ' The file is released even when a damaged file cannot be decrypted.
+            objFilestream.Close()
+        End Try
     End Function
 
 #End Region

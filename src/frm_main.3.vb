@@ -167,11 +167,25 @@ Partial Public Class frm_main
         If TabStrip.Tabs.Count >= 1 Then
             Dim result As DialogResult = MessageBoxEx.Show("Do you want to save changes on unsaved documents before exit ?", "Close Webstract",
                                                            MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
-            ' Answering No cancels the close. The loop below then asks once per tab that holds a
-            ' modified editor, and answering Yes there lets the close go on.
+            ' Answering Yes saves every modified document first; a document left unsaved (its
+            ' save dialog cancelled) keeps the window open.
+            If result = DialogResult.Yes Then
+                For Each tab As SuperTabItem In TabStrip.Tabs
+                    For Each sb As SyntaxEditor In tab.AttachedControl.Controls
+                        If sb.Document.Modified = True Then
+                            TabStrip.SelectedTab = tab
+                            save_file()
+                            If sb.Document.Modified = True Then e.Cancel = True
+                        End If
+                    Next
+                Next
+            End If
+            ' Answering No cancels the close while a document is modified. The loop below then
+            ' asks once per tab that holds a modified editor, and answering Yes there lets the
+            ' close go on.
             If result = DialogResult.No Then
                 'Display message for every tab item in superab control
-                e.Cancel = True
+                e.Cancel = TabStrip.Tabs.Cast(Of SuperTabItem).Any(Function(t) t.AttachedControl.Controls.Cast(Of SyntaxEditor).Any(Function(sb) sb.Document.Modified))
                 For Each tab As SuperTabItem In TabStrip.Tabs
                     Dim panel As SuperTabControlPanel = TryCast(tab.AttachedControl, SuperTabControlPanel)
                     ' Every control in each tab panel must be a SyntaxEditor and every tab must
@@ -305,7 +319,7 @@ Partial Public Class frm_main
         ' and the saves below, which act on the selected tab, act on it.
         TabStrip.SelectedTab = CType(e.Tab, SuperTabItem)
         Dim supertabstrip1 As SuperTabControl = TabStrip
-        If supertabstrip1.Tabs.Count = 1 And TabStrip.Text.ToLower = "start page" Then
+        If supertabstrip1.Tabs.Count = 1 And TabStrip.SelectedTab.Text.ToLower = "start page" Then
             'Change application title
             Me.Text = BaseTitle & " - Untitled"
             'Disable Menuitem_2, Cut item

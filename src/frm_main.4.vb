@@ -69,8 +69,13 @@ Partial Public Class frm_main
                 With xSynEdit
                     .Dock = DockStyle.Fill
                     ' The font size is parsed from the combo text with CSng, which follows the
-                    ' current culture. Non-numeric text throws here.
-                    .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text))
+                    ' current culture. Non-numeric text would throw, so it is not used.
+                    If IsNumeric(SecondComboBox().Text) AndAlso CSng(SecondComboBox().Text) > 0 Then
+                        .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text))
+                    Else
+                        ' A size that is no number, or not above zero, leaves the editor's own font.
+                        MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    End If
                     .Text = xFileContent
                     ' Tag holds the full path and is the tab's identity. The duplicate check,
                     ' Save, and the browser previews all read it. An empty Tag means the text has
@@ -192,9 +197,9 @@ Partial Public Class frm_main
             ' A Nothing Tag compares equal to an empty string in VB, so never-saved tabs of either
             ' kind take the dialog route.
             If CStr(xSynEdits.Tag) <> "" Then
-                ' This suffix test runs on the stored path as is, without lowercasing, so it is
-                ' case-sensitive.
-                If CStr(xSynEdits.Tag).EndsWith(StringLookup.ln(-1050492922)) Then
+                ' The suffix test is lowercased like the one Open decrypts by, so an upper-case
+                ' suffix is encrypted again.
+                If CStr(xSynEdits.Tag).ToLower.EndsWith(StringLookup.ln(-1050492922)) Then
                     ' The plain text is written to the path first because SaveEncrypted is handed
                     ' the contents read back from that same file. Swapping these two calls would
                     ' encrypt the previous contents.
@@ -248,7 +253,7 @@ Partial Public Class frm_main
                     If .ShowDialog = Windows.Forms.DialogResult.OK Then
                         xSynEdits.Document.SaveFile(.FileName, LineTerminator.CarriageReturnNewline)
                         ' A new path with the encrypted suffix is encrypted too, as Save in place does.
-                        If .FileName.EndsWith(StringLookup.ln(-1050492922)) Then SaveEncrypted(File.ReadAllText(.FileName), .FileName)
+                        If .FileName.ToLower.EndsWith(StringLookup.ln(-1050492922)) Then SaveEncrypted(File.ReadAllText(.FileName), .FileName)
                         TabStrip().SelectedTab.Text = Path.GetFileName(.FileName)
                         xSynEdits.Tag = .FileName
                         xSynEdits.Document.Modified = False
@@ -337,7 +342,7 @@ end_func:
                     If .ShowDialog = Windows.Forms.DialogResult.OK Then
                         xSynEdits.Document.SaveFile(.FileName, LineTerminator.CarriageReturnNewline)
                         ' A new path with the encrypted suffix is encrypted too, as Save in place does.
-                        If .FileName.EndsWith(StringLookup.ln(-1050492922)) Then SaveEncrypted(File.ReadAllText(.FileName), .FileName)
+                        If .FileName.ToLower.EndsWith(StringLookup.ln(-1050492922)) Then SaveEncrypted(File.ReadAllText(.FileName), .FileName)
                         TabStrip().SelectedTab.Text = Path.GetFileName(.FileName)
                         xSynEdits.Tag = .FileName
                         xSynEdits.Document.Modified = False

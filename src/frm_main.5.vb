@@ -132,8 +132,13 @@ Partial Public Class frm_main
         With ta1
             .Dock = DockStyle.Fill
             ' CSng parses the size with the current culture and throws on non-numeric text, and a
-            ' size of zero or less makes the Font constructor throw.
-            .Font = New System.Drawing.Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
+            ' size of zero or less makes the Font constructor throw, so neither is used.
+            If IsNumeric(SecondComboBox.Text) AndAlso CSng(SecondComboBox.Text) > 0 Then
+                .Font = New System.Drawing.Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
+            Else
+                ' A size that is no number, or not above zero, leaves the editor's own font.
+                MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
             .Text = LoadDecrypted(BaseFolder & StringLookup.GetString(-1050525991))
             ' These options only switch features on. An unchecked box leaves the editor's default
             ' rather than turning the feature off.
@@ -191,8 +196,13 @@ Partial Public Class frm_main
             ' run here, including one that opens another tab, before this editor is configured or
             ' added.
             Call Application.DoEvents()
-            .Font = New System.Drawing.Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
-            .LineNumberMarginVisible = True
+            If IsNumeric(SecondComboBox.Text) AndAlso CSng(SecondComboBox.Text) > 0 Then
+                .Font = New System.Drawing.Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
+            Else
+                ' A size that is no number, or not above zero, leaves the editor's own font.
+                MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
+            .LineNumberMarginVisible = GetCloseButton.Checked
             .SplitType = CType(1, ActiproSoftware.SyntaxEditor.SyntaxEditorSplitType)
             .Text = content
             ' Tag holds the path the text was read from. It must be built from the same key as the
@@ -224,8 +234,13 @@ Partial Public Class frm_main
         Dim ta1 As New ActiproSoftware.SyntaxEditor.SyntaxEditor
         With ta1
             .Dock = DockStyle.Fill
-            .Font = New System.Drawing.Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
-            .LineNumberMarginVisible = True
+            If IsNumeric(SecondComboBox.Text) AndAlso CSng(SecondComboBox.Text) > 0 Then
+                .Font = New System.Drawing.Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
+            Else
+                ' A size that is no number, or not above zero, leaves the editor's own font.
+                MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
+            .LineNumberMarginVisible = GetCloseButton.Checked
             .SplitType = CType(1, ActiproSoftware.SyntaxEditor.SyntaxEditorSplitType)
             .Text = content
             .Tag = BaseFolder & StringLookup.GetString(-1050526163)
@@ -253,8 +268,13 @@ Partial Public Class frm_main
         Dim ta1 As New ActiproSoftware.SyntaxEditor.SyntaxEditor
         With ta1
             .Dock = DockStyle.Fill
-            .Font = New System.Drawing.Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
-            .LineNumberMarginVisible = True
+            If IsNumeric(SecondComboBox.Text) AndAlso CSng(SecondComboBox.Text) > 0 Then
+                .Font = New System.Drawing.Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
+            Else
+                ' A size that is no number, or not above zero, leaves the editor's own font.
+                MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
+            .LineNumberMarginVisible = GetCloseButton.Checked
             .SplitType = CType(1, ActiproSoftware.SyntaxEditor.SyntaxEditorSplitType)
             .Text = content
             .Tag = BaseFolder & StringLookup.GetString(-1050525752)
@@ -283,8 +303,13 @@ Partial Public Class frm_main
         With ta1
             .Dock = DockStyle.Fill
             Call Application.DoEvents()
-            .Font = New System.Drawing.Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
-            .LineNumberMarginVisible = True
+            If IsNumeric(SecondComboBox.Text) AndAlso CSng(SecondComboBox.Text) > 0 Then
+                .Font = New System.Drawing.Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
+            Else
+                ' A size that is no number, or not above zero, leaves the editor's own font.
+                MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
+            .LineNumberMarginVisible = GetCloseButton.Checked
             .SplitType = CType(1, ActiproSoftware.SyntaxEditor.SyntaxEditorSplitType)
             .Text = content
             .Tag = BaseFolder & StringLookup.GetString(-1050525801)
@@ -313,8 +338,13 @@ Partial Public Class frm_main
         With ta1
             .Dock = DockStyle.Fill
             Call Application.DoEvents()
-            .Font = New System.Drawing.Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
-            .LineNumberMarginVisible = True
+            If IsNumeric(SecondComboBox.Text) AndAlso CSng(SecondComboBox.Text) > 0 Then
+                .Font = New System.Drawing.Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
+            Else
+                ' A size that is no number, or not above zero, leaves the editor's own font.
+                MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
+            .LineNumberMarginVisible = GetCloseButton.Checked
             .SplitType = CType(1, ActiproSoftware.SyntaxEditor.SyntaxEditorSplitType)
             .Text = content
             .Tag = BaseFolder & StringLookup.GetString(-1050525898)

@@ -24,12 +24,16 @@ Partial Public Class frm_main
             ' built.
             Application.DoEvents() 'check events
             ' CSng throws if the size box does not hold a number, and Font throws for a size of
-            ' zero or less. Either way the tab created above stays without an editor. An unknown
-            ' family name does not throw, because GDI+ substitutes a default family.
-            .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text)) 'program sets required font
-            ' The margin is switched on here whatever the settings say, so the check on
-            ' GetCloseButton below can only set it again and never hides it.
-            .LineNumberMarginVisible = True 'program sets required visibility
+            ' zero or less, so such a size is not used. An unknown family name does not throw,
+            ' because GDI+ substitutes a default family.
+            If IsNumeric(SecondComboBox().Text) AndAlso CSng(SecondComboBox().Text) > 0 Then
+                .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text)) 'program sets required font
+            Else
+                ' A size that is no number, or not above zero, leaves the editor's own font.
+                MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
+            ' The margin follows the line-number setting, as the check on GetCloseButton below does.
+            .LineNumberMarginVisible = GetCloseButton().Checked 'program sets required visibility
             .SplitType = SyntaxEditorSplitType.DualHorizontal 'after intial load, the split is set
             .Text = htmlsample 'assigned the text from the file .asp to the syntaxeditor
             ' Tag keeps the full path the text was loaded from, so the editor itself carries its
@@ -97,8 +101,13 @@ Partial Public Class frm_main
         With opentabsyn
             .Dock = DockStyle.Fill 'dock to fill the entire control space
             Application.DoEvents() 'check events
-            .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text)) 'program sets required font
-            .LineNumberMarginVisible = True 'program sets required visibility
+            If IsNumeric(SecondComboBox().Text) AndAlso CSng(SecondComboBox().Text) > 0 Then
+                .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text)) 'program sets required font
+            Else
+                ' A size that is no number, or not above zero, leaves the editor's own font.
+                MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
+            .LineNumberMarginVisible = GetCloseButton().Checked 'program sets required visibility
             .SplitType = SyntaxEditorSplitType.DualHorizontal 'after intial load, the split is set
             .Text = htmlsample 'assigned the text from the file to the syntaxeditor
             .Tag = BaseFolder & "\Files\Html5.html" 'added a tag to retain the original location of the file
@@ -144,8 +153,13 @@ Partial Public Class frm_main
         With opentabsyn
             .Dock = DockStyle.Fill 'dock to fill the entire control space
             Application.DoEvents() 'check events
-            .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text)) 'program sets required font
-            .LineNumberMarginVisible = True 'program sets required visibility
+            If IsNumeric(SecondComboBox().Text) AndAlso CSng(SecondComboBox().Text) > 0 Then
+                .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text)) 'program sets required font
+            Else
+                ' A size that is no number, or not above zero, leaves the editor's own font.
+                MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
+            .LineNumberMarginVisible = GetCloseButton().Checked 'program sets required visibility
             .SplitType = SyntaxEditorSplitType.DualHorizontal 'after intial load, the split is set
             .Text = htmlsample 'assigned the text from the file to the syntaxeditor
             .Tag = BaseFolder & "\Files\html.html" 'added a tag to retain the original location of the file
@@ -190,8 +204,13 @@ Partial Public Class frm_main
         Dim opentabsyn As New ActiproSoftware.SyntaxEditor.SyntaxEditor 'create a new instanced ActiproSoftware.SyntaxEditor.SyntaxEditor
         With opentabsyn
             .Dock = DockStyle.Fill 'dock to fill the entire control space
-            .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text)) 'program sets required font
-            .LineNumberMarginVisible = True 'program sets required visibility
+            If IsNumeric(SecondComboBox().Text) AndAlso CSng(SecondComboBox().Text) > 0 Then
+                .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text)) 'program sets required font
+            Else
+                ' A size that is no number, or not above zero, leaves the editor's own font.
+                MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
+            .LineNumberMarginVisible = GetCloseButton().Checked 'program sets required visibility
             .SplitType = SyntaxEditorSplitType.DualHorizontal 'after intial load, the split is set
             .Text = htmlsample 'assigned the text from the file to the syntaxeditor
             .Tag = BaseFolder & "" 'added a tag to retain the original location of the file
@@ -235,8 +254,13 @@ Partial Public Class frm_main
         Dim opentabsyn As New ActiproSoftware.SyntaxEditor.SyntaxEditor 'create a new instanced ActiproSoftware.SyntaxEditor.SyntaxEditor
         With opentabsyn
             .Dock = DockStyle.Fill 'dock to fill the entire control space
-            .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text)) 'program sets required font
-            .LineNumberMarginVisible = True 'program sets required visibility
+            If IsNumeric(SecondComboBox().Text) AndAlso CSng(SecondComboBox().Text) > 0 Then
+                .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text)) 'program sets required font
+            Else
+                ' A size that is no number, or not above zero, leaves the editor's own font.
+                MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
+            .LineNumberMarginVisible = GetCloseButton().Checked 'program sets required visibility
             .SplitType = SyntaxEditorSplitType.DualHorizontal 'after intial load, the split is set
             .Text = htmlsample 'assigned the text from the file to the syntaxeditor
             .Tag = BaseFolder & "" 'added a tag to retain the original location of the file
@@ -280,8 +304,13 @@ Partial Public Class frm_main
         Dim opentabsyn As New ActiproSoftware.SyntaxEditor.SyntaxEditor 'create a new instanced ActiproSoftware.SyntaxEditor.SyntaxEditor
         With opentabsyn
             .Dock = DockStyle.Fill 'dock to fill the entire control space
-            .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text)) 'program sets required font
-            .LineNumberMarginVisible = True 'program sets required visibility
+            If IsNumeric(SecondComboBox().Text) AndAlso CSng(SecondComboBox().Text) > 0 Then
+                .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text)) 'program sets required font
+            Else
+                ' A size that is no number, or not above zero, leaves the editor's own font.
+                MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
+            .LineNumberMarginVisible = GetCloseButton().Checked 'program sets required visibility
             .SplitType = SyntaxEditorSplitType.DualHorizontal 'after intial load, the split is set
             .Text = htmlsample 'assigned the text from the file to the syntaxeditor
             .Tag = BaseFolder & "\Files\nsis.nsi" 'added a tag to retain the original location of the file
@@ -327,8 +356,13 @@ Partial Public Class frm_main
         Dim opentabsyn As New ActiproSoftware.SyntaxEditor.SyntaxEditor 'create a new instanced ActiproSoftware.SyntaxEditor.SyntaxEditor
         With opentabsyn
             .Dock = DockStyle.Fill 'dock to fill the entire control space
-            .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text)) 'program sets required font
-            .LineNumberMarginVisible = True 'program sets required visibility
+            If IsNumeric(SecondComboBox().Text) AndAlso CSng(SecondComboBox().Text) > 0 Then
+                .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text)) 'program sets required font
+            Else
+                ' A size that is no number, or not above zero, leaves the editor's own font.
+                MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
+            .LineNumberMarginVisible = GetCloseButton().Checked 'program sets required visibility
             .SplitType = SyntaxEditorSplitType.DualHorizontal 'after intial load, the split is set
             .Text = htmlsample 'assigned the text from the file to the syntaxeditor
             .Tag = BaseFolder & "\Files\php.php" 'added a tag to retain the original location of the file
@@ -375,8 +409,13 @@ Partial Public Class frm_main
         Dim opentabsyn As New ActiproSoftware.SyntaxEditor.SyntaxEditor 'create a new instanced ActiproSoftware.SyntaxEditor.SyntaxEditor
         With opentabsyn
             .Dock = DockStyle.Fill 'dock to fill the entire control space
-            .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text)) 'program sets required font
-            .LineNumberMarginVisible = True 'program sets required visibility
+            If IsNumeric(SecondComboBox().Text) AndAlso CSng(SecondComboBox().Text) > 0 Then
+                .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text)) 'program sets required font
+            Else
+                ' A size that is no number, or not above zero, leaves the editor's own font.
+                MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
+            .LineNumberMarginVisible = GetCloseButton().Checked 'program sets required visibility
             .SplitType = SyntaxEditorSplitType.DualHorizontal 'after intial load, the split is set
             .Text = htmlsample 'assigned the text from the file to the syntaxeditor
             .Tag = BaseFolder & "\Files\python.py" 'added a tag to retain the original location of the file
@@ -422,8 +461,13 @@ Partial Public Class frm_main
         Dim opentabsyn As New ActiproSoftware.SyntaxEditor.SyntaxEditor 'create a new instanced ActiproSoftware.SyntaxEditor.SyntaxEditor
         With opentabsyn
             .Dock = DockStyle.Fill 'dock to fill the entire control space
-            .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text)) 'program sets required font
-            .LineNumberMarginVisible = True 'program sets required visibility
+            If IsNumeric(SecondComboBox().Text) AndAlso CSng(SecondComboBox().Text) > 0 Then
+                .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text)) 'program sets required font
+            Else
+                ' A size that is no number, or not above zero, leaves the editor's own font.
+                MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
+            .LineNumberMarginVisible = GetCloseButton().Checked 'program sets required visibility
             .SplitType = SyntaxEditorSplitType.DualHorizontal 'after intial load, the split is set
             .Text = htmlsample 'assigned the text from the file to the syntaxeditor
             .Tag = BaseFolder & "" 'added a tag to retain the original location of the file

@@ -33,9 +33,9 @@ Partial Public Class frm_main
                 Case DialogResult.Yes
 
                     Try
-                        ' The path comes from the text box, not from the database record of the
-                        ' selected project.
-                        Dim dir = txt_location_new_project.Text
+                        ' The path is the folder of the listed project record whose name the
+                        ' combo shows; a name that is not listed throws into the Catch below.
+                        Dim dir = CType(cmb_Projects.Items(cmb_Projects.FindStringExact(cmb_Projects.Text)), DataRowView)("Desc").ToString
 
                         ' The folder is removed before the database row. If this delete throws,
                         ' the Catch below runs and the project stays in the database. True removes

@@ -28,9 +28,10 @@ Partial Public Class frm_main
             Dim reader As MySqlDataReader = cmd.ExecuteReader()
             While reader.Read()
                 Dim latestVersion As String = reader(StringLookup.GetString(-1050527814)).ToString()
-                ' Compares the running product version with the value read from the row; the
-                ' result picks which of the two messages is shown.
-                If Application.ProductVersion < latestVersion Then
+                ' Compares the running product version with the value read from the row, part by
+                ' part as numbers (1.9 is older than 1.10); the result picks which of the two
+                ' messages is shown.
+                If New Version(Application.ProductVersion) < New Version(latestVersion) Then
                     MessageBoxEx.Show(StringLookup.GetString(-1050527823), StringLookup.GetString(-1050506557), MessageBoxButtons.OK)
                 Else
                     MessageBoxEx.Show(StringLookup.GetString(-1050527917), StringLookup.GetString(-1050506557), MessageBoxButtons.OK)

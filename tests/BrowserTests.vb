@@ -55,6 +55,7 @@ Public Class BrowserTests
         Try
             Dim strip = form.document_tab.Controls.Cast(Of Control).First(Function(c) c.GetType().Name = "TabHeaderStrip")
             Dim first = Page("first.html"), second = Page("second.html")
+            IO.File.AppendAllText(second, "<href>second.html</href>")
             For Each file In {first, second}
                 Running.Raise(strip, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {file}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None))
             Next
@@ -65,6 +66,8 @@ Public Class BrowserTests
             form.document_tab.SelectedTab = form.document_tab.Tabs(1)
             Running.Pump()
             Assert.Equal(second, form.browser_ff.Document.Url.LocalPath)
+            ' The dock's caption shows the document's last href element, text content and all.
+            Assert.Equal("href=<href>second.html</href>", form.dock_browser.Text)
             ' Saving reloads the preview from the saved file.
             Dim loads = 0
             AddHandler form.browser_ff.DocumentCompleted, Sub() loads += 1

@@ -142,8 +142,12 @@ Public Class DocumentTests
             Running.Click(form.mnuFile_save)
             Running.Files.Enqueue(Path.Combine(_dir, "copyk-1050492922"))
             Running.Click(form.mnuFile_save_as)
+            ' An upper-case suffix is encrypted too, by Save As and by the Save in place after it.
+            Running.Files.Enqueue(Path.Combine(_dir, "UPPERK-1050492922"))
+            Running.Click(form.mnuFile_save_as)
+            Running.Click(form.mnuFile_save)
             ' Each file reads back as the text only through the program's decryption (a dropped .con).
-            For Each saved In {"sitek-1050492922", "copyk-1050492922"}
+            For Each saved In {"sitek-1050492922", "copyk-1050492922", "UPPERK-1050492922"}
                 Assert.NotEqual("key=value", File.ReadAllText(Path.Combine(_dir, saved)))
                 File.Copy(Path.Combine(_dir, saved), Path.Combine(_dir, saved & ".con"))
                 Drop(form, Path.Combine(_dir, saved & ".con"))

@@ -200,6 +200,11 @@ Public Class ExplorerTests
             Running.Click(form.conmnu_expl_open)
             Running.Click(form.conmnu_expl_open)
             Assert.Equal({"page.k-1050485559", "other.k-1050492870"}, TabTexts(form))
+            ' With no node selected, Open says so and opens nothing.
+            form.explorer_tree.SelectedNode = Nothing
+            Running.Click(form.conmnu_expl_open)
+            Assert.Equal("k-1050504047 | k-1050530264", Running.Boxes.Last())
+            Assert.Equal(2, TabTexts(form).Length)
         Finally
             Finish(form)
         End Try
@@ -218,6 +223,10 @@ Public Class ExplorerTests
             click("logo.k-1050531489")
             Assert.True(form.explorer_image_preview.Visible And Not form.explorer_browser_preview.Visible)
             Assert.Equal(New Size(4, 4), form.explorer_image_preview.Image.Size)
+            ' The picture shown before is released when the next one is shown.
+            Dim shown = form.explorer_image_preview.Image
+            click("logo.k-1050531489")
+            Assert.Throws(Of ArgumentException)(Function() shown.Width)
             click("home.k-1050530071")
             Assert.True(form.explorer_browser_preview.Visible And Not form.explorer_image_preview.Visible)
             Assert.Equal(Path.Combine(_root, "home.k-1050530071"), form.explorer_browser_preview.Document.Url.LocalPath)
@@ -251,9 +260,12 @@ Public Class ExplorerTests
             Assert.Empty(Running.Boxes)
             rename("css", "styles")
             Assert.True(Directory.Exists(Path.Combine(_root, "styles")))
+            ' A name keeps its extension; a listed character is refused.
             rename("notes.txt", "notes.md")
+            Assert.True(File.Exists(Path.Combine(_root, "notes.md")))
+            rename("notes.md", "notes?")
             Assert.Contains("cannot contain", Running.Boxes.Single())
-            Assert.True(File.Exists(Path.Combine(_root, "notes.txt")))
+            Assert.True(File.Exists(Path.Combine(_root, "notes.md")))
             tree.SelectedNode = Nothing
             Key(form, Keys.F2)
             Assert.Equal("k-1050504047 | k-1050530061", Running.Boxes.Last())
@@ -319,6 +331,13 @@ Public Class ExplorerTests
             ' the placeholder format that the drop reads, so nothing moves.
             Running.Raise(tree, "OnDragDrop", New DragEventArgs(New DataObject(Find(tree.Nodes, "home.k-1050530071")), 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move))
             Assert.True(File.Exists(Path.Combine(_root, "home.k-1050530071")))
+            ' A folder whose name the target folder already holds stays where it is, and the error is said.
+            Directory.CreateDirectory(Path.Combine(_root, "css", "empty"))
+            Find(tree.Nodes, "css").Collapse()
+            drag("empty", "css", New DataObject())
+            Assert.True(Directory.Exists(Path.Combine(_root, "empty")))
+            Assert.Contains("empty", Names(tree.Nodes))
+            Assert.StartsWith("k-1050504047 | ", Running.Boxes.Last())
         Finally
             Finish(form)
         End Try

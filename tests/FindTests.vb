@@ -126,9 +126,15 @@ Public Class FindTests
     End Sub
 
     <Fact>
-    Public Sub ReplaceWithAnUnknownScope()
-        Dim form = StartWith("word", "word")
+    Public Sub ReplaceWithNoDocumentOrAnUnknownScope()
+        Dim form = StartWith()
         Try
+            form.search_chk_replace.Checked = True
+            Press(form, form.search_btn_replace, "word", "Current File")
+            Press(form, form.search_btn_replaceall)
+            Assert.Equal(2, Running.Boxes.Where(Function(b) b.Contains("k-1050527107")).Count())
+            Running.Close(form)
+            form = StartWith("word", "word")
             form.search_chk_replace.Checked = True
             form.search_txt_replace.Text = "X"
             ' Mark and Replace only reset the scope; Replace all then runs again on the current file.

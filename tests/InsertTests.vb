@@ -52,9 +52,14 @@ Public Class InsertTests
             Assert.Equal({"Ativo Server Pages", "Html5", "Html", "Nsis", "Php", "Python"}, form.document_tab.Tabs.Select(Function(t) t.Text))
             Assert.StartsWith("<!DOCTYPE html>", Editor(form, 1).Text)
             Assert.Equal("print(""Hello"")" & vbCrLf, Editor(form).Text)
+            ' A size that is no number is said, and the starter still opens in its editor.
+            form.mnu_cbo_fontsize.Text = "big"
+            Running.Click(form.mnuEdit_starter_python)
+            Assert.Equal("k-1050504047 | k-1050529768", Running.Boxes.Last())
+            Assert.Equal("Python", Editor(form).Document.Language.Key)
             ' Three starters have no file in the code: they fail before making a tab.
             Assert.ThrowsAny(Of Exception)(Sub() Running.Click(form.mnuEdit_starter_4))
-            Assert.Equal(6, form.document_tab.Tabs.Count)
+            Assert.Equal(7, form.document_tab.Tabs.Count)
         Finally
             Running.Close(form)
         End Try

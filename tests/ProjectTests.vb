@@ -124,6 +124,8 @@ Public Class ProjectTests
             Assert.Equal("Alpha", form.project_txt_project_name.Text)
             Assert.Equal(a, form.project_txt_project_path.Text)
             form.project_txt_project_path.Text = b
+            ' The selector's text cleared meanwhile, the update still finds the project by its name.
+            form.project_cbo_projects.Text = ""
             Running.Boxes.Clear()
             form.project_btn_project_oksave.PerformClick()
             Running.Pump()
@@ -187,19 +189,20 @@ Public Class ProjectTests
 
     <Fact>
     Public Sub DeletingAProjectRemovesItsFolderThenStopsAtTheHiddenConnection()
-        Dim a = Folder("gone")
+        Dim a = Folder("gone"), other = Folder("other")
         Dim file = Database("INSERT INTO Project (Name, Path) VALUES ('Alpha', '" & a & "')")
         Dim form = StartWith(file)
         Try
             form.project_cbo_projects.Text = "Alpha"
-            Running.Click(form.project_toolbar_project_edit)
-            form.project_btn_project_cancel.PerformClick()
+            ' The folder box holds another folder: the project's own folder is the one deleted.
+            form.project_txt_project_path.Text = other
             ' No: the folder stays; Yes: the folder goes. Both then fail to open the hidden connection string.
             For Each answer In {DialogResult.No, DialogResult.Yes}
                 Running.Boxes.Clear()
                 Running.Answers.Enqueue(answer)
                 Running.Click(form.project_toolbar_project_delete)
                 Assert.Equal(answer = DialogResult.No, Directory.Exists(a))
+                Assert.True(Directory.Exists(other))
                 Assert.Contains("k-1050529161", Running.Boxes(1))
             Next
             Assert.Equal("1", Query(file, "SELECT COUNT(*) AS v FROM Project"))

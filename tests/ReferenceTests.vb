@@ -55,6 +55,9 @@ Public Class ReferenceTests
             DoubleClick(tree, tree.Nodes(0).Nodes(0))
             DoubleClick(tree, tree.Nodes(5).Nodes(0))
             Assert.Equal("k-1050533723k-1050541046", editor.Text)
+            ' A group row has no code and inserts nothing.
+            DoubleClick(tree, tree.Nodes(5))
+            Assert.Equal("k-1050533723k-1050541046", editor.Text)
         Finally
             Running.Close(form)
         End Try

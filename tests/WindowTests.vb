@@ -147,9 +147,12 @@ Public Class WindowTests
         Try
             Dim file = Path.Combine(Path.GetTempPath(), "unsaved.html")
             IO.File.WriteAllText(file, "<p>")
-            Dim strip = form.document_tab.Controls.Cast(Of Control).First(Function(c) c.GetType().Name = "TabHeaderStrip")
-            Dim e As New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {file}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None)
-            strip.GetType().GetMethod("OnDragDrop", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(strip, {e})
+            Dim drop = Sub()
+                           Dim strip = form.document_tab.Controls.Cast(Of Control).First(Function(c) c.GetType().Name = "TabHeaderStrip")
+                           Dim e As New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {file}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None)
+                           strip.GetType().GetMethod("OnDragDrop", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(strip, {e})
+                       End Sub
+            drop()
             form.document_tab.SelectedTab.AttachedControl.Controls(0).Text = "<p>changed"
             form.Size = New Size(900, 650)
             ' File > Exit: No stays; Yes goes on to the closing questions, where No and No stay.
@@ -171,6 +174,17 @@ Public Class WindowTests
             ' The next start, on the same settings file, opens at the saved size.
             form = Restart(form)
             Assert.Equal(New Size(900, 650), form.Size)
+            ' Nothing modified, not saving closes; saving first writes the modified document and closes.
+            For Each answer In {DialogResult.No, DialogResult.Yes}
+                If answer = DialogResult.Yes Then form = Restart(form)
+                drop()
+                If answer = DialogResult.Yes Then form.document_tab.SelectedTab.AttachedControl.Controls(0).Text = "<p>saved"
+                Running.Answers.Enqueue(answer)
+                form.Close()
+                Running.Pump()
+                Assert.False(form.Visible)
+            Next
+            Assert.Equal("<p>saved", IO.File.ReadAllText(file))
         Finally
             Running.Close(form)
         End Try
