@@ -7,7 +7,7 @@ Partial Public Class frm_main
     ''' Previews the code typed in textBox22 on the panel15 swatch. The same fixed prefix is
     ''' prepended here as in the insert handlers, so the preview matches what would be inserted.
     ''' </summary>
-    Private Sub ApplyBackColorFromInput(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PreviewAppColor10(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Empty input leaves the swatch as it was instead of trying to parse a bare prefix.
         If textBox22.Text = String.Empty Then
 
@@ -32,9 +32,9 @@ Partial Public Class frm_main
 
     ''' <summary>
     ''' Inserts the prefix plus the code from textBox28 into the open editor tab. The handlers
-    ''' through InsertTextIntoTabs10 differ only in which text box they read.
+    ''' through InsertAppColor10 differ only in which text box they read.
     ''' </summary>
-    Private Sub InsertTextIntoTabs1(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub InsertAppColor1(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Empty input shows a warning and inserts nothing.
         If textBox28.Text <> String.Empty Then
             ' With no tabs open there is no selected tab, so the user is told instead of
@@ -56,9 +56,9 @@ Partial Public Class frm_main
     End Sub
 
     ''' <summary>
-    ''' Same steps as InsertTextIntoTabs1, reading textBox29.
+    ''' Same steps as InsertAppColor1, reading textBox29.
     ''' </summary>
-    Private Sub InsertTextIntoTabs2(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub InsertAppColor2(ByVal sender As Object, ByVal e As System.EventArgs)
         If textBox29.Text <> String.Empty Then
             If TabStrip.Tabs.Count = 0 Then
                 DevComponents.DotNetBar.MessageBoxEx.Show(StringLookup.ln(-1050527107), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Hand)
@@ -76,7 +76,7 @@ Partial Public Class frm_main
     ''' <summary>
     ''' Same steps, reading textBox31.
     ''' </summary>
-    Private Sub InsertTextIntoTabs3(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub InsertAppColor3(ByVal sender As Object, ByVal e As System.EventArgs)
         If textBox31.Text <> String.Empty Then
             If TabStrip.Tabs.Count = 0 Then
                 DevComponents.DotNetBar.MessageBoxEx.Show(StringLookup.ln(-1050527107), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Hand)
@@ -94,7 +94,7 @@ Partial Public Class frm_main
     ''' <summary>
     ''' Same steps, reading textBox36.
     ''' </summary>
-    Private Sub InsertTextIntoTabs4(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub InsertAppColor4(ByVal sender As Object, ByVal e As System.EventArgs)
         If textBox36.Text <> String.Empty Then
             If TabStrip.Tabs.Count = 0 Then
                 DevComponents.DotNetBar.MessageBoxEx.Show(StringLookup.ln(-1050527107), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Hand)
@@ -112,7 +112,7 @@ Partial Public Class frm_main
     ''' <summary>
     ''' Same steps, reading textBox37.
     ''' </summary>
-    Private Sub InsertTextIntoTabs5(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub InsertAppColor5(ByVal sender As Object, ByVal e As System.EventArgs)
         If textBox37.Text <> String.Empty Then
             If TabStrip.Tabs.Count = 0 Then
                 DevComponents.DotNetBar.MessageBoxEx.Show(StringLookup.ln(-1050527107), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Hand)
@@ -130,7 +130,7 @@ Partial Public Class frm_main
     ''' <summary>
     ''' Same steps, reading textBox41.
     ''' </summary>
-    Private Sub InsertTextIntoTabs6(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub InsertAppColor6(ByVal sender As Object, ByVal e As System.EventArgs)
         If textBox41.Text <> String.Empty Then
             If TabStrip.Tabs.Count = 0 Then
                 DevComponents.DotNetBar.MessageBoxEx.Show(StringLookup.ln(-1050527107), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Hand)
@@ -148,7 +148,7 @@ Partial Public Class frm_main
     ''' <summary>
     ''' Same steps, reading textBox45.
     ''' </summary>
-    Private Sub InsertTextIntoTabs7(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub InsertAppColor7(ByVal sender As Object, ByVal e As System.EventArgs)
         If textBox45.Text <> String.Empty Then
             If TabStrip.Tabs.Count = 0 Then
                 DevComponents.DotNetBar.MessageBoxEx.Show(StringLookup.ln(-1050527107), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Hand)
@@ -166,7 +166,7 @@ Partial Public Class frm_main
     ''' <summary>
     ''' Same steps, reading textBox48.
     ''' </summary>
-    Private Sub InsertTextIntoTabs8(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub InsertAppColor8(ByVal sender As Object, ByVal e As System.EventArgs)
         If textBox48.Text <> String.Empty Then
             If TabStrip.Tabs.Count = 0 Then
                 DevComponents.DotNetBar.MessageBoxEx.Show(StringLookup.ln(-1050527107), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Hand)
@@ -184,7 +184,7 @@ Partial Public Class frm_main
     ''' <summary>
     ''' Same steps, reading textBox52.
     ''' </summary>
-    Private Sub InsertTextIntoTabs9(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub InsertAppColor9(ByVal sender As Object, ByVal e As System.EventArgs)
         If textBox52.Text <> String.Empty Then
             If TabStrip.Tabs.Count = 0 Then
                 DevComponents.DotNetBar.MessageBoxEx.Show(StringLookup.ln(-1050527107), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Hand)
@@ -200,10 +200,10 @@ Partial Public Class frm_main
     End Sub
 
     ''' <summary>
-    ''' Reads textBox22, the box previewed by ApplyBackColorFromInput, so the inserted code is
+    ''' Reads textBox22, the box previewed by PreviewAppColor10, so the inserted code is
     ''' the one shown on panel15.
     ''' </summary>
-    Private Sub InsertTextIntoTabs10(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub InsertAppColor10(ByVal sender As Object, ByVal e As System.EventArgs)
 
         If textBox22.Text <> String.Empty Then
             If TabStrip.Tabs.Count = 0 Then
@@ -240,7 +240,7 @@ Partial Public Class frm_main
     ''' Runs when the settings bar closes. The menu check is cleared first, so the menu shows
     ''' the panel as closed even if the file update below throws.
     ''' </summary>
-    Private Sub OnSettingsBarClosing(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.BarClosingEventArgs)
+    Private Sub OnReferencesDockClosing(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.BarClosingEventArgs)
         itemc_laby1.Checked = False
         ' The whole file is loaded and saved again on every close, and only one element
         ' changes.

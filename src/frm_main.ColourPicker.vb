@@ -12,7 +12,7 @@ Imports System.Data.SqlClient
 Partial Public Class frm_main
     Inherits Office2007Form
 
-    Private Sub ResetXmlSetting(ByVal e As Object, ByVal ae As EventArgs)
+    Private Sub OnColorDockClosing(ByVal sender As Object, ByVal e As EventArgs)
         ' The button is unchecked first, so it stays unchecked even if loading or saving the file
         ' below throws.
         TwentyNinthButton.Checked = False
@@ -86,7 +86,7 @@ Partial Public Class frm_main
     ''' Copies the current hex value into the highlight background field and stores it in that
     ''' column for the selected compound.
     ''' </summary>
-    Private Sub SaveFirstEntry(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SaveAppColor1(ByVal sender As Object, ByVal e As EventArgs)
         ' The text box is updated before the selector check, so the picked colour is shown even
         ' when it is not saved.
         txt_highlightbackgroundproperty.Text = txt_hex.Text
@@ -123,9 +123,9 @@ Partial Public Class frm_main
     End Sub
 
     ''' <summary>
-    ''' Same flow as SaveFirstEntry, writing the highlightproperty column.
+    ''' Same flow as SaveAppColor1, writing the highlightproperty column.
     ''' </summary>
-    Private Sub SaveSecondEntry(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SaveAppColor2(ByVal sender As Object, ByVal e As EventArgs)
         txt_highlightproperty.Text = txt_hex.Text
         If cmb_selector.Text = String.Empty Then
             Return
@@ -150,7 +150,7 @@ Partial Public Class frm_main
     ''' <summary>
     ''' Same flow, writing the selection column.
     ''' </summary>
-    Private Sub SaveThirdEntry(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SaveAppColor3(ByVal sender As Object, ByVal e As EventArgs)
         txt_selectedproperty.Text = txt_hex.Text
         If cmb_selector.Text = String.Empty Then
             Return
@@ -175,7 +175,7 @@ Partial Public Class frm_main
     ''' <summary>
     ''' Same flow, writing the selectionbackground column.
     ''' </summary>
-    Private Sub SaveFourthEntry(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SaveAppColor4(ByVal sender As Object, ByVal e As EventArgs)
         txt_selectedbackgroundproperty.Text = txt_hex.Text
         If cmb_selector.Text = String.Empty Then
             Return
@@ -200,7 +200,7 @@ Partial Public Class frm_main
     ''' <summary>
     ''' Same flow, writing the inactiveselection column.
     ''' </summary>
-    Private Sub SaveFifthEntry(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SaveAppColor5(ByVal sender As Object, ByVal e As EventArgs)
         txt_inactiveselectedproperty.Text = txt_hex.Text
         If cmb_selector.Text = String.Empty Then
             Return
@@ -225,7 +225,7 @@ Partial Public Class frm_main
     ''' <summary>
     ''' Same flow, writing the inactiveselectionbackground column.
     ''' </summary>
-    Private Sub SaveSixthEntry(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SaveAppColor6(ByVal sender As Object, ByVal e As EventArgs)
         txt_inactiveselectedbackgroundproperty.Text = txt_hex.Text
         If cmb_selector.Text = String.Empty Then
             Return
@@ -250,7 +250,7 @@ Partial Public Class frm_main
     ''' <summary>
     ''' Same flow, writing the disabledtext column.
     ''' </summary>
-    Private Sub SaveSeventhEntry(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SaveAppColor7(ByVal sender As Object, ByVal e As EventArgs)
         txt_disabledtextproperty.Text = txt_hex.Text
         If cmb_selector.Text = String.Empty Then
             Return
@@ -275,7 +275,7 @@ Partial Public Class frm_main
     ''' <summary>
     ''' Same flow, writing the disabledtextbackground column.
     ''' </summary>
-    Private Sub SaveEighthEntry(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SaveAppColor8(ByVal sender As Object, ByVal e As EventArgs)
         txt_disabledtextbackgroundproperty.Text = txt_hex.Text
         If cmb_selector.Text = String.Empty Then
             Return
@@ -300,7 +300,7 @@ Partial Public Class frm_main
     ''' <summary>
     ''' Same flow, writing the caret column.
     ''' </summary>
-    Private Sub SaveNinthEntry(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SaveAppColor9(ByVal sender As Object, ByVal e As EventArgs)
         txt_caretproperty.Text = txt_hex.Text
         If cmb_selector.Text = String.Empty Then
             Return
@@ -325,7 +325,7 @@ Partial Public Class frm_main
     ''' <summary>
     ''' Same flow, writing the tenthproperty column.
     ''' </summary>
-    Private Sub SaveTenthEntry(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SaveAppColor10(ByVal sender As Object, ByVal e As EventArgs)
         txt_tenthproperty.Text = txt_hex.Text
         If cmb_selector.Text = String.Empty Then
             Return
@@ -351,7 +351,7 @@ Partial Public Class frm_main
     ''' Clears the highlight background. The column receives an empty string, not NULL, because the
     ''' emptied text box is passed as the value.
     ''' </summary>
-    Private Sub ClearAndSaveEntry(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ClearAppColor1(ByVal sender As Object, ByVal e As EventArgs)
         txt_highlightbackgroundproperty.Text = ""
         If cmb_selector.Text = String.Empty Then
             Return

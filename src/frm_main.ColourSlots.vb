@@ -14,7 +14,7 @@ Partial Public Class frm_main
     ''' Saves css_padding_left_text for the file chosen in combo_assemble_file. The other eight save
     ''' handlers follow the same steps and differ only in the field and the query prefix.
     ''' </summary>
-    Private Sub SaveFirstFieldToDb(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearAppColor2(ByVal sender As Object, ByVal e As System.EventArgs)
         ' The field is overwritten with a fixed lookup value before the file check. It changes
         ' even when no file is chosen, and the value stored below is this lookup value, not
         ' earlier user input.
@@ -50,9 +50,9 @@ Partial Public Class frm_main
     End Sub
 
     ''' <summary>
-    ''' Same steps as SaveFirstFieldToDb, for css_padding_right_text with its own query prefix.
+    ''' Same steps as ClearAppColor2, for css_padding_right_text with its own query prefix.
     ''' </summary>
-    Private Sub SaveSecondFieldToDb(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearAppColor3(ByVal sender As Object, ByVal e As System.EventArgs)
         css_padding_right_text.Text = StringLookup.ln(-1050479742)
         If combo_assemble_file.Text = String.Empty Then
             Exit Sub
@@ -72,9 +72,9 @@ Partial Public Class frm_main
     End Sub
 
     ''' <summary>
-    ''' Same steps as SaveFirstFieldToDb, for css_padding_bottom_text with its own query prefix.
+    ''' Same steps as ClearAppColor2, for css_padding_bottom_text with its own query prefix.
     ''' </summary>
-    Private Sub SaveThirdFieldToDb(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearAppColor4(ByVal sender As Object, ByVal e As System.EventArgs)
         css_padding_bottom_text.Text = StringLookup.ln(-1050479742)
         If combo_assemble_file.Text = String.Empty Then
             Exit Sub
@@ -94,9 +94,9 @@ Partial Public Class frm_main
     End Sub
 
     ''' <summary>
-    ''' Same steps as SaveFirstFieldToDb, for css_padding_top_text with its own query prefix.
+    ''' Same steps as ClearAppColor2, for css_padding_top_text with its own query prefix.
     ''' </summary>
-    Private Sub SaveFourthFieldToDb(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearAppColor5(ByVal sender As Object, ByVal e As System.EventArgs)
         css_padding_top_text.Text = StringLookup.ln(-1050479742)
         If combo_assemble_file.Text = String.Empty Then
             Exit Sub
@@ -116,9 +116,9 @@ Partial Public Class frm_main
     End Sub
 
     ''' <summary>
-    ''' Same steps as SaveFirstFieldToDb, for css_margin_left_text with its own query prefix.
+    ''' Same steps as ClearAppColor2, for css_margin_left_text with its own query prefix.
     ''' </summary>
-    Private Sub SaveFifthFieldToDb(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearAppColor6(ByVal sender As Object, ByVal e As System.EventArgs)
         css_margin_left_text.Text = StringLookup.ln(-1050479742)
         If combo_assemble_file.Text = String.Empty Then
             Exit Sub
@@ -138,9 +138,9 @@ Partial Public Class frm_main
     End Sub
 
     ''' <summary>
-    ''' Same steps as SaveFirstFieldToDb, for css_margin_right_text with its own query prefix.
+    ''' Same steps as ClearAppColor2, for css_margin_right_text with its own query prefix.
     ''' </summary>
-    Private Sub SaveSixthFieldToDb(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearAppColor7(ByVal sender As Object, ByVal e As System.EventArgs)
         css_margin_right_text.Text = StringLookup.ln(-1050479742)
         If combo_assemble_file.Text = String.Empty Then
             Exit Sub
@@ -160,9 +160,9 @@ Partial Public Class frm_main
     End Sub
 
     ''' <summary>
-    ''' Same steps as SaveFirstFieldToDb, for css_margin_bottom_text with its own query prefix.
+    ''' Same steps as ClearAppColor2, for css_margin_bottom_text with its own query prefix.
     ''' </summary>
-    Private Sub SaveSeventhFieldToDb(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearAppColor8(ByVal sender As Object, ByVal e As System.EventArgs)
         css_margin_bottom_text.Text = StringLookup.ln(-1050479742)
         If combo_assemble_file.Text = String.Empty Then
             Exit Sub
@@ -182,9 +182,9 @@ Partial Public Class frm_main
     End Sub
 
     ''' <summary>
-    ''' Same steps as SaveFirstFieldToDb, for css_margin_top_text with its own query prefix.
+    ''' Same steps as ClearAppColor2, for css_margin_top_text with its own query prefix.
     ''' </summary>
-    Private Sub SaveEighthFieldToDb(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearAppColor9(ByVal sender As Object, ByVal e As System.EventArgs)
         css_margin_top_text.Text = StringLookup.ln(-1050479742)
         If combo_assemble_file.Text = String.Empty Then
             Exit Sub
@@ -204,10 +204,10 @@ Partial Public Class frm_main
     End Sub
 
     ''' <summary>
-    ''' Same steps as SaveFirstFieldToDb, for True_margin_text with its own query prefix. It shares
+    ''' Same steps as ClearAppColor2, for True_margin_text with its own query prefix. It shares
     ''' the connection, file filter and error dialog with the other eight.
     ''' </summary>
-    Private Sub SaveNinthFieldToDb(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearAppColor10(ByVal sender As Object, ByVal e As System.EventArgs)
         True_margin_text.Text = StringLookup.ln(-1050479742)
         If combo_assemble_file.Text = String.Empty Then
             Exit Sub
@@ -230,7 +230,7 @@ Partial Public Class frm_main
     ''' Shows css_bgcolor as a colour in css_bgcolor_box. The eight handlers after it do the same
     ''' for each padding and margin field and its box.
     ''' </summary>
-    Private Sub ApplyHtmlColorToControlOne(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PreviewAppColor1(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Empty text returns early and keeps whatever colour the preview already shows.
         If css_bgcolor.Text = String.Empty Then
             Exit Sub
@@ -252,9 +252,9 @@ Partial Public Class frm_main
     End Sub
 
     ''' <summary>
-    ''' Same steps as ApplyHtmlColorToControlOne, for css_padding_left_text and its box.
+    ''' Same steps as PreviewAppColor1, for css_padding_left_text and its box.
     ''' </summary>
-    Private Sub ApplyHtmlColorToControlTwo(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PreviewAppColor2(ByVal sender As Object, ByVal e As System.EventArgs)
         If css_padding_left_text.Text = String.Empty Then
             Exit Sub
         End If
@@ -268,9 +268,9 @@ Partial Public Class frm_main
     End Sub
 
     ''' <summary>
-    ''' Same steps as ApplyHtmlColorToControlOne, for css_padding_right_text and its box.
+    ''' Same steps as PreviewAppColor1, for css_padding_right_text and its box.
     ''' </summary>
-    Private Sub ApplyHtmlColorToControlThree(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PreviewAppColor3(ByVal sender As Object, ByVal e As System.EventArgs)
         If css_padding_right_text.Text = String.Empty Then
             Exit Sub
         End If
@@ -284,9 +284,9 @@ Partial Public Class frm_main
     End Sub
 
     ''' <summary>
-    ''' Same steps as ApplyHtmlColorToControlOne, for css_padding_bottom_text and its box.
+    ''' Same steps as PreviewAppColor1, for css_padding_bottom_text and its box.
     ''' </summary>
-    Private Sub ApplyHtmlColorToControlFour(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PreviewAppColor4(ByVal sender As Object, ByVal e As System.EventArgs)
         If css_padding_bottom_text.Text = String.Empty Then
             Exit Sub
         End If
@@ -300,9 +300,9 @@ Partial Public Class frm_main
     End Sub
 
     ''' <summary>
-    ''' Same steps as ApplyHtmlColorToControlOne, for css_padding_top_text and its box.
+    ''' Same steps as PreviewAppColor1, for css_padding_top_text and its box.
     ''' </summary>
-    Private Sub ApplyHtmlColorToControlFive(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PreviewAppColor5(ByVal sender As Object, ByVal e As System.EventArgs)
         If css_padding_top_text.Text = String.Empty Then
             Exit Sub
         End If
@@ -316,9 +316,9 @@ Partial Public Class frm_main
     End Sub
 
     ''' <summary>
-    ''' Same steps as ApplyHtmlColorToControlOne, for css_margin_left_text and its box.
+    ''' Same steps as PreviewAppColor1, for css_margin_left_text and its box.
     ''' </summary>
-    Private Sub ApplyHtmlColorToControlSix(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PreviewAppColor6(ByVal sender As Object, ByVal e As System.EventArgs)
         If css_margin_left_text.Text = String.Empty Then
             Exit Sub
         End If
@@ -332,9 +332,9 @@ Partial Public Class frm_main
     End Sub
 
     ''' <summary>
-    ''' Same steps as ApplyHtmlColorToControlOne, for css_margin_right_text and its box.
+    ''' Same steps as PreviewAppColor1, for css_margin_right_text and its box.
     ''' </summary>
-    Private Sub ApplyHtmlColorToControlSeven(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PreviewAppColor7(ByVal sender As Object, ByVal e As System.EventArgs)
         If css_margin_right_text.Text = String.Empty Then
             Exit Sub
         End If
@@ -348,9 +348,9 @@ Partial Public Class frm_main
     End Sub
 
     ''' <summary>
-    ''' Same steps as ApplyHtmlColorToControlOne, for css_margin_bottom_text and its box.
+    ''' Same steps as PreviewAppColor1, for css_margin_bottom_text and its box.
     ''' </summary>
-    Private Sub ApplyHtmlColorToControlEight(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PreviewAppColor8(ByVal sender As Object, ByVal e As System.EventArgs)
         If css_margin_bottom_text.Text = String.Empty Then
             Exit Sub
         End If
@@ -364,9 +364,9 @@ Partial Public Class frm_main
     End Sub
 
     ''' <summary>
-    ''' Same steps as ApplyHtmlColorToControlOne, for css_margin_top_text and its box.
+    ''' Same steps as PreviewAppColor1, for css_margin_top_text and its box.
     ''' </summary>
-    Private Sub ApplyHtmlColorToControlNine(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PreviewAppColor9(ByVal sender As Object, ByVal e As System.EventArgs)
         If css_margin_top_text.Text = String.Empty Then
             Exit Sub
         End If

@@ -17,7 +17,7 @@ Partial Public Class frm_main
     ''' Opens a dropped file in a new editor tab, or selects its existing tab. The tab uses the
     ''' current display settings and a language chosen by extension.
     ''' </summary>
-    Private Sub HandleFileDrop(ByVal e As Object, ByVal ax As DragEventArgs)
+    Private Sub HandleFileDrop(ByVal sender As Object, ByVal e As DragEventArgs)
         Dim xSyn As New SyntaxEditor
         Dim tagString() As String
         Dim myTab As SuperTabItem
@@ -27,11 +27,11 @@ Partial Public Class frm_main
         Dim ctl As SyntaxEditor
         Dim xSynList As List(Of String)
 
-        If ax.Data.GetDataPresent(DataFormats.FileDrop) = True _
+        If e.Data.GetDataPresent(DataFormats.FileDrop) = True _
         Then
             ' A drop can carry several paths, but only the first is considered. The rest are
             ' ignored.
-            tagString = CType(ax.Data.GetData(DataFormats.FileDrop), String())
+            tagString = CType(e.Data.GetData(DataFormats.FileDrop), String())
             Try
                 ' The extension is lower-cased, so an upper-case extension still passes this
                 ' filter.
@@ -242,11 +242,11 @@ Partial Public Class frm_main
     ''' Without a non-None effect, Windows Forms never raises DragDrop for this drop, so
     ''' HandleFileDrop would not run.
     ''' </summary>
-    Private Sub HandleFileDragEnter(ByVal e As Object, ByVal ax As DragEventArgs)
+    Private Sub HandleFileDragEnter(ByVal sender As Object, ByVal e As DragEventArgs)
 
-        If ax.Data.GetDataPresent(DataFormats.FileDrop) = True _
+        If e.Data.GetDataPresent(DataFormats.FileDrop) = True _
         Then
-            ax.Effect = DragDropEffects.Copy
+            e.Effect = DragDropEffects.Copy
         End If
 
     End Sub

@@ -8,7 +8,7 @@ Partial Public Class frm_main
     ''' Inserts a fixed snippet into every editor in the selected tab, or shows an error when no tab
     ''' exists. The seven handlers after it differ only in the lookup key.
     ''' </summary>
-    Private Sub InsertSnippet1IntoTabs(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub InsertDoctypeHtml5(ByVal sender As Object, ByVal e As EventArgs)
         If TabStrip.Tabs.Count = 0 Then
             MessageBoxEx.Show(StringLookup.GetString(-1050527107), StringLookup.GetString(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else
@@ -23,7 +23,7 @@ Partial Public Class frm_main
         End If
     End Sub
 
-    Private Sub InsertSnippet2IntoTabs(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub InsertDoctype401Frame(ByVal sender As Object, ByVal e As EventArgs)
         If TabStrip.Tabs.Count = 0 Then
             MessageBoxEx.Show(StringLookup.GetString(-1050527107), StringLookup.GetString(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else
@@ -34,7 +34,7 @@ Partial Public Class frm_main
         End If
     End Sub
 
-    Private Sub InsertSnippet3IntoTabs(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub InsertDoctype401Strict(ByVal sender As Object, ByVal e As EventArgs)
         If TabStrip.Tabs.Count = 0 Then
             MessageBoxEx.Show(StringLookup.GetString(-1050527107), StringLookup.GetString(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else
@@ -45,7 +45,7 @@ Partial Public Class frm_main
         End If
     End Sub
 
-    Private Sub InsertSnippet4IntoTabs(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub InsertDoctype401Trans(ByVal sender As Object, ByVal e As EventArgs)
         If TabStrip.Tabs.Count = 0 Then
             MessageBoxEx.Show(StringLookup.GetString(-1050527107), StringLookup.GetString(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else
@@ -56,7 +56,7 @@ Partial Public Class frm_main
         End If
     End Sub
 
-    Private Sub InsertSnippet5IntoTabs(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub InsertDoctypeXhtmlFrame(ByVal sender As Object, ByVal e As EventArgs)
         If TabStrip.Tabs.Count = 0 Then
             MessageBoxEx.Show(StringLookup.GetString(-1050527107), StringLookup.GetString(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else
@@ -67,7 +67,7 @@ Partial Public Class frm_main
         End If
     End Sub
 
-    Private Sub InsertSnippet6IntoTabs(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub InsertDoctypeXhtmlStrict(ByVal sender As Object, ByVal e As EventArgs)
         If TabStrip.Tabs.Count = 0 Then
             MessageBoxEx.Show(StringLookup.GetString(-1050527107), StringLookup.GetString(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else
@@ -78,7 +78,7 @@ Partial Public Class frm_main
         End If
     End Sub
 
-    Private Sub InsertSnippet7IntoTabs(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub InsertDoctypeXhtmlTrans(ByVal sender As Object, ByVal e As EventArgs)
         If TabStrip.Tabs.Count = 0 Then
             MessageBoxEx.Show(StringLookup.GetString(-1050527107), StringLookup.GetString(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else
@@ -89,12 +89,12 @@ Partial Public Class frm_main
         End If
     End Sub
 
-    Private Sub InsertSnippet8IntoTabs(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub InsertDoctypeXhtml11(ByVal sender As Object, ByVal e As EventArgs)
         If TabStrip.Tabs.Count = 0 Then
             MessageBoxEx.Show(StringLookup.GetString(-1050527107), StringLookup.GetString(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else
             For Each tb As ActiproSoftware.SyntaxEditor.SyntaxEditor In TabStrip.SelectedTab.AttachedControl.Controls
-                ' This uses the same lookup key as InsertSnippet5IntoTabs, so both actions insert
+                ' This uses the same lookup key as InsertDoctypeXhtmlFrame, so both actions insert
                 ' identical text.
                 Dim openString As String = StringLookup.GetString(-1050527672)
                 tb.SelectedView.SelectedText = openString
@@ -106,7 +106,7 @@ Partial Public Class frm_main
     ''' Works like the snippet handlers, but the inserted text comes from a file under the user's
     ''' Documents folder.
     ''' </summary>
-    Private Sub InsertPersonalFolderPathIntoTabs(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub InsertPersonalFolderPathIntoTabs(ByVal sender As Object, ByVal e As EventArgs)
         If TabStrip.Tabs.Count = 0 Then
             MessageBoxEx.Show(StringLookup.GetString(-1050527107), StringLookup.GetString(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else
@@ -125,7 +125,7 @@ Partial Public Class frm_main
     ''' Opens a new editor tab filled from a file in BaseFolder, using the font and view options
     ''' currently set on the form.
     ''' </summary>
-    Private Sub CreateEditorTab(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub OpenHtaccessTemplate(ByVal sender As Object, ByVal e As EventArgs)
         Dim s As String = StringLookup.GetString(-1050485559)
         Dim si As SuperTabItem = TabStrip.CreateTab(s)
         Dim ta1 As New ActiproSoftware.SyntaxEditor.SyntaxEditor
@@ -166,7 +166,7 @@ Partial Public Class frm_main
     ''' <summary>
     ''' Shows EntryForm only when InputTextBox has text, and otherwise shows an information message.
     ''' </summary>
-    Private Sub OpenFormIfTextEntered(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub OpenFormIfTextEntered(ByVal sender As Object, ByVal e As EventArgs)
 
         ' Only an exactly empty box is refused, so whitespace-only text passes.
         If InputTextBox.Text <> String.Empty Then
@@ -185,7 +185,7 @@ Partial Public Class frm_main
     ''' Opens an editor tab for one file in BaseFolder with syntax highlighting. The four handlers
     ''' after it differ only in their lookup keys and in whether DoEvents is called.
     ''' </summary>
-    Private Sub CreateLanguageEditorTab1(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub OpenCssTemplate(ByVal sender As Object, ByVal e As EventArgs)
         ' The file is read before the tab exists, so a failed read leaves no empty tab behind.
         Dim content As String = Me.LoadDecrypted(BaseFolder & StringLookup.GetString(-1050526100))
         Dim si As SuperTabItem = TabStrip.CreateTab(StringLookup.GetString(-1050526134))
@@ -228,7 +228,7 @@ Partial Public Class frm_main
         FirstLabel.Text = StringLookup.GetString(-1050526117)
     End Sub
 
-    Private Sub CreateLanguageEditorTab2(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub OpenLoremTemplate(ByVal sender As Object, ByVal e As EventArgs)
         Dim content As String = Me.LoadDecrypted(BaseFolder & StringLookup.GetString(-1050526163))
         Dim si As SuperTabItem = TabStrip.CreateTab(StringLookup.GetString(-1050526206))
         Dim ta1 As New ActiproSoftware.SyntaxEditor.SyntaxEditor
@@ -262,7 +262,7 @@ Partial Public Class frm_main
         FirstLabel.Text = StringLookup.GetString(-1050525718)
     End Sub
 
-    Private Sub CreateLanguageEditorTab3(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub OpenJsTemplate(ByVal sender As Object, ByVal e As EventArgs)
         Dim content As String = Me.LoadDecrypted(BaseFolder & StringLookup.GetString(-1050525752))
         Dim si As SuperTabItem = TabStrip.CreateTab(StringLookup.GetString(-1050525778))
         Dim ta1 As New ActiproSoftware.SyntaxEditor.SyntaxEditor
@@ -296,7 +296,7 @@ Partial Public Class frm_main
         FirstLabel.Text = StringLookup.GetString(-1050525769)
     End Sub
 
-    Private Sub CreateLanguageEditorTab4(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub OpenPhpTemplate(ByVal sender As Object, ByVal e As EventArgs)
         Dim content As String = Me.LoadDecrypted(BaseFolder & StringLookup.GetString(-1050525801))
         Dim si As SuperTabItem = TabStrip.CreateTab(StringLookup.GetString(-1050525836))
         Dim ta1 As New ActiproSoftware.SyntaxEditor.SyntaxEditor
@@ -331,7 +331,7 @@ Partial Public Class frm_main
         FirstLabel.Text = StringLookup.GetString(-1050525860)
     End Sub
 
-    Private Sub CreateLanguageEditorTab5(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub OpenXmlTemplate(ByVal sender As Object, ByVal e As EventArgs)
         Dim content As String = Me.LoadDecrypted(BaseFolder & StringLookup.GetString(-1050525898))
         Dim si As SuperTabItem = TabStrip.CreateTab(StringLookup.GetString(-1050525930))
         Dim ta1 As New ActiproSoftware.SyntaxEditor.SyntaxEditor

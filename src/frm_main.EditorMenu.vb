@@ -11,7 +11,7 @@ Partial Public Class frm_main
     ''' Removes the selected project from the database and refills the project list. Yes also
     ''' deletes the project folder, No keeps it, and Cancel changes nothing.
     ''' </summary>
-    Private Sub RebuildDatabase(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub DeleteSelectedProject(ByVal sender As Object, ByVal e As EventArgs)
 
         If cmb_Projects.Text <> String.Empty Then
             Dim xmlDoc = XElement.Load(_settingsFilePath)
@@ -149,7 +149,7 @@ Partial Public Class frm_main
         End If
     End Sub
 
-    Private Sub ShowSecondaryForm(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowSettingsWindow(ByVal sender As Object, ByVal e As System.EventArgs)
         My.Forms.settings.ShowDialog()
     End Sub
 
@@ -158,7 +158,7 @@ Partial Public Class frm_main
     ''' their language. The file path is relative to the application folder. The four methods below
     ''' differ only in the file they load.
     ''' </summary>
-    Private Sub LoadFirstLanguage(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub LoadCssLanguage(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim c As Integer = Me.TabStrip.Tabs.Count
         ' With no tabs there is no selected tab to read controls from.
         If c > 0 Then
@@ -172,7 +172,7 @@ Partial Public Class frm_main
         End If
     End Sub
 
-    Private Sub LoadSecondLanguage(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub LoadHtmlLanguage(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim c As Integer = Me.TabStrip.Tabs.Count
         If c > 0 Then
 
@@ -186,7 +186,7 @@ Partial Public Class frm_main
     End Sub
 
 
-    Private Sub LoadThirdLanguage(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub LoadJsLanguage(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim c As Integer = Me.TabStrip.Tabs.Count
         If c > 0 Then
 
@@ -199,7 +199,7 @@ Partial Public Class frm_main
         End If
     End Sub
 
-    Private Sub LoadFourthLanguage(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub LoadPhpLanguage(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim c As Integer = Me.TabStrip.Tabs.Count
         If c > 0 Then
 
@@ -212,7 +212,7 @@ Partial Public Class frm_main
         End If
     End Sub
 
-    Private Sub LoadFifthLanguage(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub LoadXmlLanguage(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim c As Integer = Me.TabStrip.Tabs.Count
         If c > 0 Then
 

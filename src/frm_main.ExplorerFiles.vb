@@ -11,7 +11,7 @@ Partial Public Class frm_main
     ''' Opens the clicked project file in a new editor tab, or selects the tab that already holds
     ''' it. Tabs are matched by the full path kept in each editor's Tag.
     ''' </summary>
-    Private Sub OpenTabOnNodeClick(ByVal e As Object, ByVal AS1 As TreeNodeMouseClickEventArgs)
+    Private Sub OpenTabOnNodeClick(ByVal sender As Object, ByVal e As TreeNodeMouseClickEventArgs)
 
         Dim txtEditor As New ActiproSoftware.SyntaxEditor.SyntaxEditor
         Dim Tab_Panel_Control As SuperTabControlPanel
@@ -27,7 +27,7 @@ Partial Public Class frm_main
                 ' Every control on a tab panel is taken as a SyntaxEditor, so any other control
                 ' type there would make this loop throw.
                 For Each sinform In Tab_Panel_Control.Controls
-                    If CStr(sinform.Tag) = BuildFullPath(AS1.Node) Then
+                    If CStr(sinform.Tag) = BuildFullPath(e.Node) Then
                         TabStrip.SelectedTab = xTab
                         Exit Sub
                     End If
@@ -38,9 +38,9 @@ Partial Public Class frm_main
         ' This test is case-sensitive, while the checks below lower-case the tab text first. A
         ' name opens only when its suffix matches exactly here, and names matching none of these
         ' do nothing.
-        If AS1.Node.Text.EndsWith(StringLookup.ln(-1050492148)) Or AS1.Node.Text.EndsWith(StringLookup.ln(-1050492742)) Or AS1.Node.Text.EndsWith(StringLookup.ln(-1050485559)) Or AS1.Node.Text.EndsWith(StringLookup.ln(-1050492721)) Or AS1.Node.Text.EndsWith(StringLookup.ln(-1050492746)) Or AS1.Node.Text.EndsWith(StringLookup.ln(-1050492771)) Or AS1.Node.Text.EndsWith(StringLookup.ln(-1050492421)) Or AS1.Node.Text.EndsWith(StringLookup.ln(-1050492870)) Or AS1.Node.Text.EndsWith(StringLookup.ln(-1050492850)) Then
+        If e.Node.Text.EndsWith(StringLookup.ln(-1050492148)) Or e.Node.Text.EndsWith(StringLookup.ln(-1050492742)) Or e.Node.Text.EndsWith(StringLookup.ln(-1050485559)) Or e.Node.Text.EndsWith(StringLookup.ln(-1050492721)) Or e.Node.Text.EndsWith(StringLookup.ln(-1050492746)) Or e.Node.Text.EndsWith(StringLookup.ln(-1050492771)) Or e.Node.Text.EndsWith(StringLookup.ln(-1050492421)) Or e.Node.Text.EndsWith(StringLookup.ln(-1050492870)) Or e.Node.Text.EndsWith(StringLookup.ln(-1050492850)) Then
             Dim Xpath As String
-            Xpath = BuildFullPath(AS1.Node)
+            Xpath = BuildFullPath(e.Node)
 
             Dim xdoc As String
             ' The file is read before the tab is created, so a read failure leaves no empty tab
@@ -48,7 +48,7 @@ Partial Public Class frm_main
             xdoc = IO.File.ReadAllText(Xpath)
 
             Dim create_new_tab As SuperTabItem
-            create_new_tab = TabStrip.CreateTab(AS1.Node.Text)
+            create_new_tab = TabStrip.CreateTab(e.Node.Text)
 
             With txtEditor
                 .Dock = DockStyle.Fill
@@ -62,7 +62,7 @@ Partial Public Class frm_main
                 .Text = xdoc
                 ' This full path is the key that the open-tab check, the delete check and the
                 ' browser preview all use. It must stay in the form BuildFullPath returns.
-                .Tag = BuildFullPath(AS1.Node)
+                .Tag = BuildFullPath(e.Node)
                 If GetOpenButton.Checked = True Then
                     .CurrentLineHighlightingVisible = True
                 End If
@@ -187,7 +187,7 @@ Partial Public Class frm_main
     ''' Shows the save-settings controls, then writes one value back into the settings file and
     ''' saves it before settings_create_file runs.
     ''' </summary>
-    Private Sub ResetSettingsFile(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NewFileFromExplorer(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         Me.AcceptButton = btn_save_settings
 

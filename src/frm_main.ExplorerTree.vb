@@ -77,7 +77,7 @@ Partial Public Class frm_main
     ''' On collapse the loaded children are replaced by a single placeholder, so the next expand
     ''' reads the folder from disk again. Image index 0 pairs with index 1, which is set on expand.
     ''' </summary>
-    Private Sub LoadSubNodes(sender As Object, e As TreeViewCancelEventArgs)
+    Private Sub CollapseFolderNode(sender As Object, e As TreeViewCancelEventArgs)
         Me.Cursor = Cursors.WaitCursor
         GetFolderTree().BeginUpdate()
         e.Node.Nodes.Clear()

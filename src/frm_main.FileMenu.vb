@@ -11,7 +11,7 @@ Partial Public Class frm_main
     ''' Opens a file chosen in the dialog into a new editor tab. If a tab for that path is already
     ''' open, it selects that tab instead. Unsupported suffixes only show a message.
     ''' </summary>
-    Private Sub OpenFile(ByVal e As Object, ByVal e1 As System.EventArgs)
+    Private Sub OpenFile(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim xSynEdit As New ActiproSoftware.SyntaxEditor.SyntaxEditor
         Dim xFileContent As String
         Dim item As DevComponents.DotNetBar.SuperTabItem
@@ -291,7 +291,7 @@ Partial Public Class frm_main
 end_func:
     End Sub
 
-    Private Sub SaveMenuClick(ByVal e As Object, ByVal e1 As System.EventArgs)
+    Private Sub SaveMenuClick(ByVal sender As Object, ByVal e As System.EventArgs)
         ' This guard matters because with no tabs SelectedTab has nothing to save from.
         If TabStrip().Tabs.Count > 0 Then
             save_file()
@@ -304,7 +304,7 @@ end_func:
     ''' Always asks for a new path, even when the tab already has one. Afterwards the tab title, Tag
     ''' and Modified flag follow the new file.
     ''' </summary>
-    Private Sub SaveFileAs(ByVal e As Object, ByVal e1 As System.EventArgs)
+    Private Sub SaveFileAs(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim xSynEdits As SyntaxEditor
         Dim xSearchResult As List(Of String)
         Dim search As String
@@ -382,7 +382,7 @@ end_func:
     ''' <summary>
     ''' Prints the selected tab using the title and line-number options stored in the settings file.
     ''' </summary>
-    Private Sub PrintDocument(ByVal e As Object, ByVal e1 As System.EventArgs)
+    Private Sub PrintDocument(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Settings are loaded before the tab check, so a missing or malformed file throws even
         ' when no tab is open.
         Dim xDoc As XElement = XElement.Load(_settingsFilePath)
@@ -421,7 +421,7 @@ end_func:
     ''' Shows a print preview using the title from the settings file. It reads the same setting as
     ''' PrintDocument.
     ''' </summary>
-    Private Sub PrintPreviewDocument(ByVal e As Object, ByVal e1 As System.EventArgs)
+    Private Sub PrintPreviewDocument(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim xDoc As XElement = XElement.Load(_settingsFilePath)
         Dim xSynEdits As SyntaxEditor
 
@@ -442,7 +442,7 @@ end_func:
         End If
     End Sub
 
-    Private Sub ShowOptionsDialog(ByVal e As Object, ByVal e1 As System.EventArgs)
+    Private Sub ShowPrintOptions(ByVal sender As Object, ByVal e As System.EventArgs)
         If TabStrip().Tabs.Count > 0 Then
             Printing_Options.ShowDialog()
         Else
@@ -454,7 +454,7 @@ end_func:
     ''' <summary>
     ''' Opens the editor's page setup form, with this form as its owner, for the selected tab.
     ''' </summary>
-    Private Sub ShowPageSetup(ByVal e As Object, ByVal e1 As System.EventArgs)
+    Private Sub ShowPageSetup(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim xSynEdits As SyntaxEditor
 
         If TabStrip().Tabs.Count > 0 Then
@@ -465,7 +465,7 @@ end_func:
             MessageBoxEx.Show(StringLookup.ln(-1050527107), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
     End Sub
-    Private Sub ExitApplication(ByVal e As Object, ByVal e1 As EventArgs)
+    Private Sub ExitApplication(ByVal sender As Object, ByVal e As EventArgs)
         If TabStrip().Tabs.Count > 0 Then
             ' Confirmation is asked only while tabs are open. Button2 is the default, so pressing
             ' Enter answers No and keeps the application running.
@@ -484,7 +484,7 @@ end_func:
     ''' snippet picked by file suffix. These suffix tests are not lowercased, so they are
     ''' case-sensitive. Other types are left untouched.
     ''' </summary>
-    Private Sub InsertMarkupAtSelection(ByVal e As Object, ByVal e1 As System.EventArgs)
+    Private Sub InsertMarkupAtSelection(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim xSynEdits As SyntaxEditor
         Dim message As String
 

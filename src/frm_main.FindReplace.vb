@@ -10,7 +10,7 @@ Partial Public Class frm_main
     ''' The confirm-quit setting is written as false to the settings file when the bar closes. The
     ''' checkbox is cleared to match the saved value.
     ''' </summary>
-    Private Sub HandleBarClosing(ByVal sender As Object, ByVal e As BarClosingEventArgs)
+    Private Sub OnSearchDockClosing(ByVal sender As Object, ByVal e As BarClosingEventArgs)
         ' instigate the saving of the settings to the xml file
         Dim xdoc As XElement = XElement.Load(_settingsFilePath)
         Dim _settingsNodes = From qry In xdoc.Elements(StringLookup.ln(-1050529437))

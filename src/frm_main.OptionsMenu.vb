@@ -6,7 +6,7 @@ Partial Public Class frm_main
 
 #Region "options menu"
 
-    Private Sub ToggleWordWrap2(sender As Object, e As EventArgs)
+    Private Sub ToggleWordWrapGlyphs(sender As Object, e As EventArgs)
         ' The settings file is loaded fresh on each click and written back whole, so values
         ' saved by other handlers are kept.
         Dim doc As XElement = XElement.Load(_settingsFilePath)
@@ -58,7 +58,7 @@ Partial Public Class frm_main
 
     End Sub
 
-    Private Sub ToggleItemEnabled(sender As Object, e As EventArgs)
+    Private Sub ToggleEncodingOption(sender As Object, e As EventArgs)
         Dim doc As XElement = XElement.Load(_settingsFilePath)
         Dim xXMLdata = From data As XElement In doc.Elements(StringLookup.ln(-1050529777))
                        Select data
@@ -83,7 +83,7 @@ Partial Public Class frm_main
         doc.Save(_settingsFilePath)
     End Sub
 
-    Private Sub ApplyEditorFontWithErrorHandling(sender As Object, e As EventArgs)
+    Private Sub ApplyEditorFontName(sender As Object, e As EventArgs)
         For Each tab As SuperTabItem In TabStrip.Tabs
             Dim tabPanel As SuperTabControlPanel = TryCast(tab.AttachedControl, SuperTabControlPanel)
             If tabPanel IsNot Nothing Then
@@ -111,7 +111,7 @@ Partial Public Class frm_main
 
     End Sub
 
-    Private Sub ApplyEditorFont(sender As Object, e As EventArgs)
+    Private Sub ApplyEditorFontSize(sender As Object, e As EventArgs)
         For Each tab As SuperTabItem In TabStrip.Tabs
             Dim tabPanel As SuperTabControlPanel = TryCast(tab.AttachedControl, SuperTabControlPanel)
             If tabPanel IsNot Nothing Then
@@ -129,12 +129,12 @@ Partial Public Class frm_main
             From data As XElement In doc.Elements(StringLookup.ln(-1050529342))
             Select data
         ' This handler stores only the size text. The family is stored by
-        ' ApplyEditorFontWithErrorHandling under a different element.
+        ' ApplyEditorFontName under a different element.
         xXMLdata(0).SetValue(SecondComboBox.Text)
         doc.Save(_settingsFilePath)
     End Sub
 
-    Private Sub ToggleNavigationPanel(sender As Object, e As EventArgs)
+    Private Sub ToggleBrowserDock(sender As Object, e As EventArgs)
         Dim doc As XElement = XElement.Load(_settingsFilePath)
         Dim xXMLdata = _
             From data As XElement In doc.Elements(StringLookup.ln(-1050529326))
@@ -166,7 +166,7 @@ Partial Public Class frm_main
         doc.Save(_settingsFilePath)
     End Sub
 
-    Private Sub ToggleOutlinePanel(sender As Object, e As EventArgs)
+    Private Sub ToggleColorDock(sender As Object, e As EventArgs)
         Dim doc As XElement = XElement.Load(_settingsFilePath)
 
         Dim xXMLdata = _
@@ -195,7 +195,7 @@ Partial Public Class frm_main
         doc.Save(_settingsFilePath)
     End Sub
 
-    Private Sub ToggleToolboxPanel(sender As Object, e As EventArgs)
+    Private Sub ToggleProjectDock(sender As Object, e As EventArgs)
         Dim doc As XElement = XElement.Load(_settingsFilePath)
 
         Dim xXMLdata = _
@@ -224,7 +224,7 @@ Partial Public Class frm_main
         doc.Save(_settingsFilePath)
     End Sub
 
-    Private Sub ToggleSnippetsPanel(sender As Object, e As EventArgs)
+    Private Sub ToggleSnippetsDock(sender As Object, e As EventArgs)
         Dim doc As XElement = XElement.Load(_settingsFilePath)
 
         Dim xXMLdata = _
@@ -253,7 +253,7 @@ Partial Public Class frm_main
         doc.Save(_settingsFilePath)
     End Sub
 
-    Private Sub ToggleProjectsPanel(sender As Object, e As EventArgs)
+    Private Sub ToggleReferencesDock(sender As Object, e As EventArgs)
         Dim doc As XElement = XElement.Load(_settingsFilePath)
 
         Dim xXMLdata = _
@@ -281,7 +281,7 @@ Partial Public Class frm_main
         doc.Save(_settingsFilePath)
     End Sub
 
-    Private Sub ToggleFindPanel(sender As Object, e As EventArgs)
+    Private Sub ToggleSearchDock(sender As Object, e As EventArgs)
         ' When the find panel is already showing, the input only gets focus. The button state
         ' and the setting are left alone, so the hide branch runs only while the container is
         ' hidden.
@@ -390,7 +390,7 @@ Partial Public Class frm_main
         mnuOptions_editorTabs_top.Checked = False
     End Sub
 
-    Private Sub SetTabStripBottom(sender As Object, e As EventArgs)
+    Private Sub SetTabStripTop(sender As Object, e As EventArgs)
         Dim objCheck = mnuOptions_editorTabs_top.Checked
         ' When this item is already checked, nothing happens, and the settings file is not
         ' written.
@@ -413,7 +413,7 @@ Partial Public Class frm_main
 
     End Sub
 
-    Private Sub SetTabStripLeft(sender As Object, e As EventArgs)
+    Private Sub SetTabStripRight(sender As Object, e As EventArgs)
         Dim objCheck = mnuOptions_editorTabs_right.Checked
         If objCheck = True Then
 
@@ -430,7 +430,7 @@ Partial Public Class frm_main
 
     End Sub
 
-    Private Sub SetTabStripRight(sender As Object, e As EventArgs)
+    Private Sub SetTabStripBottom(sender As Object, e As EventArgs)
         Dim objCheck = mnuOptions_editorTabs_bottom.Checked
         If objCheck = True Then
 
@@ -447,7 +447,7 @@ Partial Public Class frm_main
 
     End Sub
 
-    Private Sub SetTabStripTop(sender As Object, e As EventArgs)
+    Private Sub SetTabStripLeft(sender As Object, e As EventArgs)
         Dim objCheck = mnuOptions_editorTabs_left.Checked
         If objCheck = True Then
 
@@ -467,7 +467,7 @@ Partial Public Class frm_main
 #End Region
 
 #Region "profiles"
-    Private Sub ChooseProjectFile(sender As Object, e As EventArgs)
+    Private Sub ChooseProjectDatabase(sender As Object, e As EventArgs)
         Dim objPic As OpenFileDialog = GetOpenDialog
         objPic.Title = StringLookup.ln(-1050529516)
         objPic.FileName = StringLookup.ln(-1050528062)

@@ -15,7 +15,7 @@ Imports System.Drawing.Drawing2D
 Partial Public Class frm_main
     Inherits Office2007Form
 
-    Private Sub ClearDefaultProject(sender As Object, e As BarClosingEventArgs)
+    Private Sub OnProjectDockClosing(sender As Object, e As BarClosingEventArgs)
         ' Runs while the bar closes: the button is unchecked and "False" is written to the
         ' project dock's element together.
         Me.ThirtiethButton.Checked = False
@@ -30,7 +30,7 @@ Partial Public Class frm_main
         xmlDoc.Save(_settingsFilePath)
     End Sub
 
-    Private Sub ChooseProjectFile2(sender As Object, e As EventArgs)
+    Private Sub NewProject(sender As Object, e As EventArgs)
 
         Dim xmlDoc As XElement
         xmlDoc = XElement.Load(_settingsFilePath)
@@ -64,7 +64,7 @@ Partial Public Class frm_main
         End If
     End Sub
 
-    Private Sub ReadSelectedTable(sender As Object, e As EventArgs)
+    Private Sub EditSelectedProject(sender As Object, e As EventArgs)
         With cbe_select_project
             If .Text = String.Empty Then
                 MessageBoxEx.Show(missname, prof1, MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -103,7 +103,7 @@ Partial Public Class frm_main
         End With
     End Sub
 
-    Private Sub ShowSelectedRecord(sender As Object, e As EventArgs)
+    Private Sub ShowSelectedProject(sender As Object, e As EventArgs)
         color_lbl_labels_white()
         Try
             ' Needs the combo to be bound to rows with all the columns read below. With
@@ -158,7 +158,7 @@ Partial Public Class frm_main
         pat = Nothing
     End Sub
 
-    Private Sub SaveRecord(sender As Object, e As EventArgs)
+    Private Sub SaveProject(sender As Object, e As EventArgs)
         ' And evaluates both sides; both are plain text checks, so nothing runs twice.
         If (txb_file_name.Text <> String.Empty) And (txb_file_path.Text <> String.Empty) Then
             Dim xmlDoc As XElement
@@ -285,7 +285,7 @@ Partial Public Class frm_main
         settings_cancel_file()
     End Sub
 
-    Private Sub ResetDefaultSnippet(sender As Object, e As BarClosingEventArgs)
+    Private Sub OnBrowserDockClosing(sender As Object, e As BarClosingEventArgs)
         GetNewTabButton.Checked = False
         Dim xmlDoc As XElement
         xmlDoc = XElement.Load(_settingsFilePath)
@@ -354,19 +354,19 @@ Partial Public Class frm_main
         web_doc.Navigate(txb_web_doc_url.Text)
     End Sub
 
-    Private Sub SetDefaultAcceptButton(sender As Object, e As EventArgs)
+    Private Sub SetIeAcceptButton(sender As Object, e As EventArgs)
         Me.AcceptButton = btn_project_go
     End Sub
 
-    Private Sub ClearDefaultAcceptButton(sender As Object, e As EventArgs)
+    Private Sub ClearIeAcceptButton(sender As Object, e As EventArgs)
         Me.AcceptButton = Nothing
     End Sub
 
-    Private Sub SetAlternateAcceptButton(sender As Object, e As EventArgs)
+    Private Sub SetGeckoAcceptButton(sender As Object, e As EventArgs)
         Me.AcceptButton = btn_new_web_doc_OK
     End Sub
 
-    Private Sub ClearAlternateAcceptButton(sender As Object, e As EventArgs)
+    Private Sub ClearGeckoAcceptButton(sender As Object, e As EventArgs)
         Me.AcceptButton = Nothing
     End Sub
 
@@ -400,7 +400,7 @@ Partial Public Class frm_main
         lblRulerValue_doc.Text = String.Empty
     End Sub
 
-    Private Sub SetRulerScaleSmall(sender As Object, e As EventArgs)
+    Private Sub SetPixelScale(sender As Object, e As EventArgs)
         clear_ruler_conmnu()
         conmnu_px_web_docs.Checked = True
         ' The same scale mode goes to both rulers so they stay in step.
@@ -415,7 +415,7 @@ Partial Public Class frm_main
         xmlDoc.Save(_settingsFilePath)
     End Sub
 
-    Private Sub SetRulerScaleLarge(sender As Object, e As EventArgs)
+    Private Sub SetMillimetreScale(sender As Object, e As EventArgs)
         clear_ruler_conmnu()
         conmnu_mm_wdocs.Checked = True
         ruler_web_doc.ScaleMode = CType(3, enumScaleMode)

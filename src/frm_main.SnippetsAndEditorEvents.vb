@@ -7,7 +7,7 @@ Partial Public Class frm_main
 
 
 
-    Private Sub OnBarClosing(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.BarClosingEventArgs)
+    Private Sub OnSnippetsDockClosing(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.BarClosingEventArgs)
         tab_browser.Checked = False
         Dim xdoc As XElement = XElement.Load(_settingsFilePath)
         Dim mainNav = From tabs As XElement In xdoc.Elements(StringLookup.ln(-1050529398)) Select tabs

@@ -7,11 +7,11 @@ Imports System.Xml
 Partial Public Class frm_main
     Inherits Office2007Form
     ''' <summary>
-    ''' Menu handler that opens the ASP starter file in a new tab. The [as] brackets are needed
-    ''' because As is a keyword. The steps run in order: read the file, create the tab, configure
-    ''' the editor, apply toggles, attach handlers, load highlighting, then show it.
+    ''' Menu handler that opens the ASP starter file in a new tab. The steps run in order: read the
+    ''' file, create the tab, configure the editor, apply toggles, attach handlers, load
+    ''' highlighting, then show it.
     ''' </summary>
-    Private Sub OpenFirstEditorTab(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub OpenAspStarter(ByVal sender As Object, ByVal e As EventArgs)
         ' The file is read before the tab is created, so if this call throws, no tab has been
         ' added yet.
         Dim htmlsample = LoadDecrypted(BaseFolder & "\Files\asp.asp") 'retrieve the contents of the file to be loaded
@@ -92,9 +92,9 @@ Partial Public Class frm_main
     End Sub
     ''' <summary>
     ''' Opens the HTML5 starter in a new tab, with the same steps and Html.xml highlighting as
-    ''' OpenFirstEditorTab.
+    ''' OpenAspStarter.
     ''' </summary>
-    Private Sub OpenSecondEditorTab(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub OpenHtml5Starter(ByVal sender As Object, ByVal e As EventArgs)
         Dim htmlsample = LoadDecrypted(BaseFolder & "\Files\Html5.html") 'retrieve the contents of the file to be loaded
         Dim newTab = TabStrip().CreateTab("Html5") 'create a new Tab
         Dim opentabsyn As New ActiproSoftware.SyntaxEditor.SyntaxEditor 'create a new instanced ActiproSoftware.SyntaxEditor.SyntaxEditor
@@ -144,9 +144,9 @@ Partial Public Class frm_main
     End Sub
     ''' <summary>
     ''' Opens the HTML starter in a new tab, with the same steps and Html.xml highlighting as
-    ''' OpenFirstEditorTab.
+    ''' OpenAspStarter.
     ''' </summary>
-    Private Sub OpenThirdEditorTab(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub OpenHtmlStarter(ByVal sender As Object, ByVal e As EventArgs)
         Dim htmlsample = LoadDecrypted(BaseFolder & "\Files\html.html") 'retrieve the contents of the file to be loaded
         Dim newTab = TabStrip().CreateTab("Html") 'create a new Tab
         Dim opentabsyn As New ActiproSoftware.SyntaxEditor.SyntaxEditor 'create a new instanced ActiproSoftware.SyntaxEditor.SyntaxEditor
@@ -198,7 +198,7 @@ Partial Public Class frm_main
     ''' Same editor setup as the methods above, but without the DoEvents call, so no other message
     ''' runs during setup.
     ''' </summary>
-    Private Sub OpenFourthEditorTab(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub OpenStarter4(ByVal sender As Object, ByVal e As EventArgs)
         Dim htmlsample = LoadDecrypted(BaseFolder & "") 'retrieve the contents of the file to be loaded
         Dim newTab = TabStrip().CreateTab("") 'create a new Tab
         Dim opentabsyn As New ActiproSoftware.SyntaxEditor.SyntaxEditor 'create a new instanced ActiproSoftware.SyntaxEditor.SyntaxEditor
@@ -248,7 +248,7 @@ Partial Public Class frm_main
     ''' Same editor setup as the methods above, but without the DoEvents call, so no other message
     ''' runs during setup.
     ''' </summary>
-    Private Sub OpenFifthEditorTab(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub OpenStarter5(ByVal sender As Object, ByVal e As EventArgs)
         Dim htmlsample = LoadDecrypted(BaseFolder & "") 'retrieve the contents of the file to be loaded
         Dim newTab = TabStrip().CreateTab("") 'create a new Tab
         Dim opentabsyn As New ActiproSoftware.SyntaxEditor.SyntaxEditor 'create a new instanced ActiproSoftware.SyntaxEditor.SyntaxEditor
@@ -298,7 +298,7 @@ Partial Public Class frm_main
     ''' Opens the NSIS starter with nsis_bk.xml highlighting. Unlike the first three methods it does
     ''' not call DoEvents, so setup runs without interruption.
     ''' </summary>
-    Private Sub OpenSixthEditorTab(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub OpenNsisStarter(ByVal sender As Object, ByVal e As EventArgs)
         Dim htmlsample = LoadDecrypted(BaseFolder & "\Files\nsis.nsi") 'retrieve the contents of the file to be loaded
         Dim newTab = TabStrip().CreateTab("Nsis") 'create a new Tab
         Dim opentabsyn As New ActiproSoftware.SyntaxEditor.SyntaxEditor 'create a new instanced ActiproSoftware.SyntaxEditor.SyntaxEditor
@@ -348,9 +348,9 @@ Partial Public Class frm_main
         FirstLabel().Text = "Nsis file openned successfully"
     End Sub
     ''' <summary>
-    ''' Opens the PHP starter with php.xml highlighting, using the same steps as OpenSixthEditorTab.
+    ''' Opens the PHP starter with php.xml highlighting, using the same steps as OpenNsisStarter.
     ''' </summary>
-    Private Sub OpenSeventhEditorTab(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub OpenPhpStarter(ByVal sender As Object, ByVal e As EventArgs)
         Dim htmlsample = LoadDecrypted(BaseFolder & "\Files\php.php") 'retrieve the contents of the file to be loaded
         Dim newTab = TabStrip().CreateTab("Php") 'create a new Tab
         Dim opentabsyn As New ActiproSoftware.SyntaxEditor.SyntaxEditor 'create a new instanced ActiproSoftware.SyntaxEditor.SyntaxEditor
@@ -401,9 +401,9 @@ Partial Public Class frm_main
     End Sub
     ''' <summary>
     ''' Opens the Python starter with python_bk.xml highlighting, using the same steps as
-    ''' OpenSixthEditorTab.
+    ''' OpenNsisStarter.
     ''' </summary>
-    Private Sub OpenEighthEditorTab(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub OpenPythonStarter(ByVal sender As Object, ByVal e As EventArgs)
         Dim htmlsample = LoadDecrypted(BaseFolder & "\Files\python.py") 'retrieve the contents of the file to be loaded
         Dim newTab = TabStrip().CreateTab("Python") 'create a new Tab
         Dim opentabsyn As New ActiproSoftware.SyntaxEditor.SyntaxEditor 'create a new instanced ActiproSoftware.SyntaxEditor.SyntaxEditor
@@ -453,9 +453,9 @@ Partial Public Class frm_main
         FirstLabel().Text = "Python file openned successfully"
     End Sub
     ''' <summary>
-    ''' Same editor setup as OpenSixthEditorTab, including the highlighting load before the Add.
+    ''' Same editor setup as OpenNsisStarter, including the highlighting load before the Add.
     ''' </summary>
-    Private Sub OpenNinthEditorTab(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub OpenStarter9(ByVal sender As Object, ByVal e As EventArgs)
         Dim htmlsample = LoadDecrypted(BaseFolder & "") 'retrieve the contents of the file to be loaded
         Dim newTab = TabStrip().CreateTab("") 'create a new Tab
         Dim opentabsyn As New ActiproSoftware.SyntaxEditor.SyntaxEditor 'create a new instanced ActiproSoftware.SyntaxEditor.SyntaxEditor

@@ -52,11 +52,11 @@ Partial Public Class frm_main
         My.Forms.frm_about.ShowDialog()
     End Sub
 
-    Private Sub ShowOptionsDialog2(sender As Object, e As EventArgs)
+    Private Sub ShowCodeCompletionOptions(sender As Object, e As EventArgs)
         My.Forms.frm_options.ShowDialog()
     End Sub
 
-    Private Sub SelectStyleSix(sender As Object, e As EventArgs)
+    Private Sub SelectOffice2010BlueStyle(sender As Object, e As EventArgs)
         ' Clears every style check mark first; doing this after setting the check would remove the
         ' new one too.
         uncheck_mnuStyle()
@@ -73,7 +73,7 @@ Partial Public Class frm_main
         settings.Save(_settingsFilePath)
     End Sub
 
-    Private Sub SelectStyleFive(sender As Object, e As EventArgs)
+    Private Sub SelectWindows7BlueStyle(sender As Object, e As EventArgs)
         uncheck_mnuStyle()
         ThirtyThirdButton.Checked = True
         AppStyleManager.ManagerStyle = eStyle.Windows7Blue
@@ -83,7 +83,7 @@ Partial Public Class frm_main
         settings.Save(_settingsFilePath)
     End Sub
 
-    Private Sub SelectStyleEight(sender As Object, e As EventArgs)
+    Private Sub SelectVisualStudio2010BlueStyle(sender As Object, e As EventArgs)
         uncheck_mnuStyle()
         StyleEightButton.Checked = True
         AppStyleManager.ManagerStyle = eStyle.VisualStudio2010Blue
@@ -93,7 +93,7 @@ Partial Public Class frm_main
         settings.Save(_settingsFilePath)
     End Sub
 
-    Private Sub SelectStyleFour(sender As Object, e As EventArgs)
+    Private Sub SelectOffice2010SilverStyle(sender As Object, e As EventArgs)
         uncheck_mnuStyle()
         ThirtyFourthButton.Checked = True
         AppStyleManager.ManagerStyle = eStyle.Office2010Silver
@@ -103,7 +103,7 @@ Partial Public Class frm_main
         settings.Save(_settingsFilePath)
     End Sub
 
-    Private Sub SelectStyleThree(sender As Object, e As EventArgs)
+    Private Sub SelectOffice2007VistaGlassStyle(sender As Object, e As EventArgs)
         uncheck_mnuStyle()
         ThirtyFifthButton.Checked = True
         AppStyleManager.ManagerStyle = eStyle.Office2007VistaGlass
@@ -113,7 +113,7 @@ Partial Public Class frm_main
         settings.Save(_settingsFilePath)
     End Sub
 
-    Private Sub SelectStyleSeven(sender As Object, e As EventArgs)
+    Private Sub SelectOffice2010BlackStyle(sender As Object, e As EventArgs)
         uncheck_mnuStyle()
         ThirtySixthButton.Checked = True
         AppStyleManager.ManagerStyle = eStyle.Office2010Black

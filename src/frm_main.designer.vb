@@ -2046,95 +2046,95 @@ Partial Class frm_main
         AddHandler Me.mnuFile_print.Click, AddressOf PrintDocument
         AddHandler Me.mnuFile_printpreview.Click, AddressOf PrintPreviewDocument
         AddHandler Me.mnuFile_pagesetup.Click, AddressOf ShowPageSetup
-        AddHandler Me.mnuFile_printsettings.Click, AddressOf ShowOptionsDialog
+        AddHandler Me.mnuFile_printsettings.Click, AddressOf ShowPrintOptions
         AddHandler Me.ButtonItem1.Click, AddressOf PrintAllSyntaxEditors
         AddHandler Me.mnuFile_exit.Click, AddressOf ExitApplication
-        AddHandler Me.mnuInsert_doctype_html5.Click, AddressOf InsertSnippet1IntoTabs
-        AddHandler Me.mnuInsert_doctype_401_frame.Click, AddressOf InsertSnippet2IntoTabs
-        AddHandler Me.mnuInsert_doctype_401_strict.Click, AddressOf InsertSnippet3IntoTabs
-        AddHandler Me.mnuInsert_doctype_401_trans.Click, AddressOf InsertSnippet4IntoTabs
-        AddHandler Me.mnuInsert_doctype_xhtml_frame.Click, AddressOf InsertSnippet5IntoTabs
-        AddHandler Me.mnuInsert_doctype_xhtml_strict.Click, AddressOf InsertSnippet6IntoTabs
-        AddHandler Me.mnuInsert_doctype_xhtml_trans.Click, AddressOf InsertSnippet7IntoTabs
-        AddHandler Me.mnuInsert_doctype_xhtml11.Click, AddressOf InsertSnippet8IntoTabs
+        AddHandler Me.mnuInsert_doctype_html5.Click, AddressOf InsertDoctypeHtml5
+        AddHandler Me.mnuInsert_doctype_401_frame.Click, AddressOf InsertDoctype401Frame
+        AddHandler Me.mnuInsert_doctype_401_strict.Click, AddressOf InsertDoctype401Strict
+        AddHandler Me.mnuInsert_doctype_401_trans.Click, AddressOf InsertDoctype401Trans
+        AddHandler Me.mnuInsert_doctype_xhtml_frame.Click, AddressOf InsertDoctypeXhtmlFrame
+        AddHandler Me.mnuInsert_doctype_xhtml_strict.Click, AddressOf InsertDoctypeXhtmlStrict
+        AddHandler Me.mnuInsert_doctype_xhtml_trans.Click, AddressOf InsertDoctypeXhtmlTrans
+        AddHandler Me.mnuInsert_doctype_xhtml11.Click, AddressOf InsertDoctypeXhtml11
         AddHandler Me.mnuInsert_comment.Click, AddressOf InsertMarkupAtSelection
         AddHandler Me.mnuInsert_folder.Click, AddressOf InsertPersonalFolderPathIntoTabs
-        AddHandler Me.mnuEdit_htaccess.Click, AddressOf CreateEditorTab
-        AddHandler Me.mnuEdit_css_template.Click, AddressOf CreateLanguageEditorTab1
-        AddHandler Me.mnuEdit_lorem_template.Click, AddressOf CreateLanguageEditorTab2
-        AddHandler Me.mnuEdit_js_template.Click, AddressOf CreateLanguageEditorTab3
-        AddHandler Me.mnuEdit_php_template.Click, AddressOf CreateLanguageEditorTab4
-        AddHandler Me.mnuEdit_xml_template.Click, AddressOf CreateLanguageEditorTab5
-        AddHandler Me.mnuEdit_starter_asp.Click, AddressOf OpenFirstEditorTab
-        AddHandler Me.mnuEdit_starter_html5.Click, AddressOf OpenSecondEditorTab
-        AddHandler Me.mnuEdit_starter_html.Click, AddressOf OpenThirdEditorTab
-        AddHandler Me.mnuEdit_starter_4.Click, AddressOf OpenFourthEditorTab
-        AddHandler Me.mnuEdit_starter_5.Click, AddressOf OpenFifthEditorTab
-        AddHandler Me.mnuEdit_starter_nsis.Click, AddressOf OpenSixthEditorTab
-        AddHandler Me.mnuEdit_starter_php.Click, AddressOf OpenSeventhEditorTab
-        AddHandler Me.mnuEdit_starter_python.Click, AddressOf OpenEighthEditorTab
-        AddHandler Me.mnuEdit_starter_9.Click, AddressOf OpenNinthEditorTab
+        AddHandler Me.mnuEdit_htaccess.Click, AddressOf OpenHtaccessTemplate
+        AddHandler Me.mnuEdit_css_template.Click, AddressOf OpenCssTemplate
+        AddHandler Me.mnuEdit_lorem_template.Click, AddressOf OpenLoremTemplate
+        AddHandler Me.mnuEdit_js_template.Click, AddressOf OpenJsTemplate
+        AddHandler Me.mnuEdit_php_template.Click, AddressOf OpenPhpTemplate
+        AddHandler Me.mnuEdit_xml_template.Click, AddressOf OpenXmlTemplate
+        AddHandler Me.mnuEdit_starter_asp.Click, AddressOf OpenAspStarter
+        AddHandler Me.mnuEdit_starter_html5.Click, AddressOf OpenHtml5Starter
+        AddHandler Me.mnuEdit_starter_html.Click, AddressOf OpenHtmlStarter
+        AddHandler Me.mnuEdit_starter_4.Click, AddressOf OpenStarter4
+        AddHandler Me.mnuEdit_starter_5.Click, AddressOf OpenStarter5
+        AddHandler Me.mnuEdit_starter_nsis.Click, AddressOf OpenNsisStarter
+        AddHandler Me.mnuEdit_starter_php.Click, AddressOf OpenPhpStarter
+        AddHandler Me.mnuEdit_starter_python.Click, AddressOf OpenPythonStarter
+        AddHandler Me.mnuEdit_starter_9.Click, AddressOf OpenStarter9
         AddHandler Me.mnuEdit_entry.Click, AddressOf OpenFormIfTextEntered
-        AddHandler Me.mnuEdit_project.Click, AddressOf ReadSelectedTable
-        AddHandler Me.mnuEdit_project_delete.Click, AddressOf RebuildDatabase
+        AddHandler Me.mnuEdit_project.Click, AddressOf EditSelectedProject
+        AddHandler Me.mnuEdit_project_delete.Click, AddressOf DeleteSelectedProject
         AddHandler Me.mnuEditor_line.Click, AddressOf ToggleLineHighlighting
         AddHandler Me.mnuEditor_indentation.Click, AddressOf ToggleIndentationGuides
         AddHandler Me.mnuEditor_linenumbers.Click, AddressOf ToggleLineNumberMargin
         AddHandler Me.mnuEditor_tabs.Click, AddressOf ToggleTabsToSpaces
         AddHandler Me.mnuEditor_wordwrap.Click, AddressOf ToggleWordWrap
-        AddHandler Me.mnuEditor_glyphs.Click, AddressOf ToggleWordWrap2
-        AddHandler Me.mnuOptions_clock.Click, AddressOf ToggleItemEnabled
-        AddHandler Me.mnu_cbo_font.SelectedIndexChanged, AddressOf ApplyEditorFontWithErrorHandling
-        AddHandler Me.mnu_cbo_fontsize.SelectedIndexChanged, AddressOf ApplyEditorFont
-        AddHandler Me.mnuEditor_langCSS.Click, AddressOf LoadFirstLanguage
-        AddHandler Me.mnuEditor_langHTML.Click, AddressOf LoadSecondLanguage
-        AddHandler Me.mnuEditor_langJS.Click, AddressOf LoadThirdLanguage
-        AddHandler Me.mnuEditor_langPHP.Click, AddressOf LoadFourthLanguage
-        AddHandler Me.mnuEditor_langXML.Click, AddressOf LoadFifthLanguage
-        AddHandler Me.mnuEditor_intellisense.Click, AddressOf ShowOptionsDialog2
-        AddHandler Me.conmnu_xsyn_editor_intellisense.Click, AddressOf ShowOptionsDialog2
-        AddHandler Me.mnuWindow_browsermanager.Click, AddressOf ToggleNavigationPanel
-        AddHandler Me.mnuWindow_colormanager.Click, AddressOf ToggleOutlinePanel
-        AddHandler Me.mnuWindow_projectmanager.Click, AddressOf ToggleToolboxPanel
-        AddHandler Me.mnuWindow_snippitmanager.Click, AddressOf ToggleSnippetsPanel
-        AddHandler Me.mnuWindow_referencelist.Click, AddressOf ToggleProjectsPanel
-        AddHandler Me.mnuWindow_search.Click, AddressOf ToggleFindPanel
+        AddHandler Me.mnuEditor_glyphs.Click, AddressOf ToggleWordWrapGlyphs
+        AddHandler Me.mnuOptions_clock.Click, AddressOf ToggleEncodingOption
+        AddHandler Me.mnu_cbo_font.SelectedIndexChanged, AddressOf ApplyEditorFontName
+        AddHandler Me.mnu_cbo_fontsize.SelectedIndexChanged, AddressOf ApplyEditorFontSize
+        AddHandler Me.mnuEditor_langCSS.Click, AddressOf LoadCssLanguage
+        AddHandler Me.mnuEditor_langHTML.Click, AddressOf LoadHtmlLanguage
+        AddHandler Me.mnuEditor_langJS.Click, AddressOf LoadJsLanguage
+        AddHandler Me.mnuEditor_langPHP.Click, AddressOf LoadPhpLanguage
+        AddHandler Me.mnuEditor_langXML.Click, AddressOf LoadXmlLanguage
+        AddHandler Me.mnuEditor_intellisense.Click, AddressOf ShowCodeCompletionOptions
+        AddHandler Me.conmnu_xsyn_editor_intellisense.Click, AddressOf ShowCodeCompletionOptions
+        AddHandler Me.mnuWindow_browsermanager.Click, AddressOf ToggleBrowserDock
+        AddHandler Me.mnuWindow_colormanager.Click, AddressOf ToggleColorDock
+        AddHandler Me.mnuWindow_projectmanager.Click, AddressOf ToggleProjectDock
+        AddHandler Me.mnuWindow_snippitmanager.Click, AddressOf ToggleSnippetsDock
+        AddHandler Me.mnuWindow_referencelist.Click, AddressOf ToggleReferencesDock
+        AddHandler Me.mnuWindow_search.Click, AddressOf ToggleSearchDock
         AddHandler Me.mnuOptions_expl_rowselect.Click, AddressOf ToggleFullRowSelect
         AddHandler Me.mnuOptions_expl_lines.Click, AddressOf ToggleTreeLines
-        AddHandler Me.mnuOptions_editorTabs_top.Click, AddressOf SetTabStripBottom
-        AddHandler Me.mnuOptions_editorTabs_right.Click, AddressOf SetTabStripLeft
-        AddHandler Me.mnuOptions_editorTabs_bottom.Click, AddressOf SetTabStripRight
-        AddHandler Me.mnuOptions_editorTabs_left.Click, AddressOf SetTabStripTop
-        AddHandler Me.mnuOptions_proj_path.Click, AddressOf ChooseProjectFile
-        AddHandler Me.mnuOptions_lang.Click, AddressOf ShowSecondaryForm
-        AddHandler Me.mnuStyle_blue.Click, AddressOf SelectStyleSix
-        AddHandler Me.mnuStyle_win7.Click, AddressOf SelectStyleFive
-        AddHandler Me.mnuStyle_darkblue.Click, AddressOf SelectStyleEight
-        AddHandler Me.mnuStyle_silver.Click, AddressOf SelectStyleFour
-        AddHandler Me.mnuStyle_vista.Click, AddressOf SelectStyleThree
-        AddHandler Me.mnuStyle_black.Click, AddressOf SelectStyleSeven
+        AddHandler Me.mnuOptions_editorTabs_top.Click, AddressOf SetTabStripTop
+        AddHandler Me.mnuOptions_editorTabs_right.Click, AddressOf SetTabStripRight
+        AddHandler Me.mnuOptions_editorTabs_bottom.Click, AddressOf SetTabStripBottom
+        AddHandler Me.mnuOptions_editorTabs_left.Click, AddressOf SetTabStripLeft
+        AddHandler Me.mnuOptions_proj_path.Click, AddressOf ChooseProjectDatabase
+        AddHandler Me.mnuOptions_lang.Click, AddressOf ShowSettingsWindow
+        AddHandler Me.mnuStyle_blue.Click, AddressOf SelectOffice2010BlueStyle
+        AddHandler Me.mnuStyle_win7.Click, AddressOf SelectWindows7BlueStyle
+        AddHandler Me.mnuStyle_darkblue.Click, AddressOf SelectVisualStudio2010BlueStyle
+        AddHandler Me.mnuStyle_silver.Click, AddressOf SelectOffice2010SilverStyle
+        AddHandler Me.mnuStyle_vista.Click, AddressOf SelectOffice2007VistaGlassStyle
+        AddHandler Me.mnuStyle_black.Click, AddressOf SelectOffice2010BlackStyle
         AddHandler Me.mnuHelp_help.Click, AddressOf OpenAppFolder
         AddHandler Me.mnuHelp_update.Click, AddressOf CheckVersion
         AddHandler Me.mnuHelp_about.Click, AddressOf ShowAboutDialog
-        AddHandler Me.dock_project.Closing, AddressOf ClearDefaultProject
-        AddHandler Me.dock_browser.Closing, AddressOf ResetDefaultSnippet
-        AddHandler Me.dock_color.Closing, AddressOf ResetXmlSetting
-        AddHandler Me.dock_references.Closing, AddressOf OnSettingsBarClosing
-        AddHandler Me.dock_snippit.Closing, AddressOf OnBarClosing
-        AddHandler Me.dock_search.Closing, AddressOf HandleBarClosing
-        AddHandler Me.project_toolbar_project_new.Click, AddressOf ChooseProjectFile2
-        AddHandler Me.project_toolbar_project_edit.Click, AddressOf ReadSelectedTable
-        AddHandler Me.project_toolbar_project_delete.Click, AddressOf RebuildDatabase
-        AddHandler Me.project_cbo_projects.SelectionChangeCommitted, AddressOf ShowSelectedRecord
+        AddHandler Me.dock_project.Closing, AddressOf OnProjectDockClosing
+        AddHandler Me.dock_browser.Closing, AddressOf OnBrowserDockClosing
+        AddHandler Me.dock_color.Closing, AddressOf OnColorDockClosing
+        AddHandler Me.dock_references.Closing, AddressOf OnReferencesDockClosing
+        AddHandler Me.dock_snippit.Closing, AddressOf OnSnippetsDockClosing
+        AddHandler Me.dock_search.Closing, AddressOf OnSearchDockClosing
+        AddHandler Me.project_toolbar_project_new.Click, AddressOf NewProject
+        AddHandler Me.project_toolbar_project_edit.Click, AddressOf EditSelectedProject
+        AddHandler Me.project_toolbar_project_delete.Click, AddressOf DeleteSelectedProject
+        AddHandler Me.project_cbo_projects.SelectionChangeCommitted, AddressOf ShowSelectedProject
         AddHandler Me.project_btn_project_folder.Click, AddressOf BrowseFolder
-        AddHandler Me.project_btn_project_oksave.Click, AddressOf SaveRecord
+        AddHandler Me.project_btn_project_oksave.Click, AddressOf SaveProject
         AddHandler Me.project_btn_project_cancel.Click, AddressOf CancelProjectSettings
         AddHandler Me.project_split_new.ExpandedChanged, AddressOf OnExpandedChanged
         AddHandler Me.project_cbo_file_extension.SelectedIndexChanged, AddressOf ToggleEnabledForSelection
         AddHandler Me.project_btn_file_ok.Click, AddressOf CreateDocumentEntry
         AddHandler Me.project_btn_file_cancel.Click, AddressOf CancelFileSettings
         AddHandler Me.explorer_tree.BeforeExpand, AddressOf ExpandFolderTree
-        AddHandler Me.explorer_tree.BeforeCollapse, AddressOf LoadSubNodes
+        AddHandler Me.explorer_tree.BeforeCollapse, AddressOf CollapseFolderNode
         AddHandler Me.explorer_tree.NodeMouseDoubleClick, AddressOf OpenTabOnNodeClick
         AddHandler Me.explorer_tree.NodeMouseClick, AddressOf ShowFilePreview
         AddHandler Me.explorer_tree.MouseUp, AddressOf UpdateContextMenu
@@ -2155,7 +2155,7 @@ Partial Class frm_main
         AddHandler Me.conmnu_expl_collapse.Click, AddressOf CollapseTree
         AddHandler Me.conmnu_expl_openlocation.Click, AddressOf OpenPathInExplorer
         AddHandler Me.conmnu_expl_search.Click, AddressOf ShowSearchResults
-        AddHandler Me.conmnu_expl_file.Click, AddressOf ResetSettingsFile
+        AddHandler Me.conmnu_expl_file.Click, AddressOf NewFileFromExplorer
         AddHandler Me.conmnu_xsyn.PopupOpen, AddressOf OnEditorPopupOpening
         AddHandler Me.conmnu_xsyn.PopupClose, AddressOf ClearEditMenuState
         AddHandler Me.conmnu_xsyn_undo.Click, AddressOf UndoActiveEditor
@@ -2186,10 +2186,10 @@ Partial Class frm_main
         AddHandler Me.browser_ie.DocumentCompleted, AddressOf UpdateUrlAfterLoad
         AddHandler Me.nav_bar_btn_ff.Click, AddressOf NavigateGecko
         AddHandler Me.nav_bar_btn_ie.Click, AddressOf NavigateWebBrowser
-        AddHandler Me.nav_bar_txt_ff.Enter, AddressOf SetAlternateAcceptButton
-        AddHandler Me.nav_bar_txt_ff.Leave, AddressOf ClearAlternateAcceptButton
-        AddHandler Me.nav_bar_txt_ie.Enter, AddressOf SetDefaultAcceptButton
-        AddHandler Me.nav_bar_txt_ie.Leave, AddressOf ClearDefaultAcceptButton
+        AddHandler Me.nav_bar_txt_ff.Enter, AddressOf SetGeckoAcceptButton
+        AddHandler Me.nav_bar_txt_ff.Leave, AddressOf ClearGeckoAcceptButton
+        AddHandler Me.nav_bar_txt_ie.Enter, AddressOf SetIeAcceptButton
+        AddHandler Me.nav_bar_txt_ie.Leave, AddressOf ClearIeAcceptButton
         AddHandler Me.Ruler1.MouseEnter, AddressOf EnableHorizontalRulerTracking
         AddHandler Me.VRuler1.MouseEnter, AddressOf EnableVerticalRulerTracking
         AddHandler Me.Ruler1.HooverValue, AddressOf ShowRulerHoverText
@@ -2198,52 +2198,52 @@ Partial Class frm_main
         AddHandler Me.browser_ff.MouseLeave, AddressOf DisableBothRulerTracking
         AddHandler Me.Ruler1.MouseLeave, AddressOf DisableBothRulerTracking
         AddHandler Me.VRuler1.MouseLeave, AddressOf DisableBothRulerTracking
-        AddHandler Me.conmnu_px_web_docs.Click, AddressOf SetRulerScaleSmall
-        AddHandler Me.conmnu_mm_wdocs.Click, AddressOf SetRulerScaleLarge
+        AddHandler Me.conmnu_px_web_docs.Click, AddressOf SetPixelScale
+        AddHandler Me.conmnu_mm_wdocs.Click, AddressOf SetMillimetreScale
         AddHandler Me.RulerCMToolStripMenuItem.Click, AddressOf SetMetricScale
         AddHandler Me.RulerCMToolStripMenuItem1.Click, AddressOf SetMetricScale
         AddHandler Me.RulerInchesToolStripMenuItem.Click, AddressOf SetImperialScale
         AddHandler Me.RulerInchesToolStripMenuItem1.Click, AddressOf SetImperialScale
-        AddHandler Me.color_btn_add_appcolor1.Click, AddressOf SaveFirstEntry
-        AddHandler Me.color_lbl_appcolor1.Click, AddressOf InsertTextIntoTabs1
-        AddHandler Me.color_btn_del_appcolor1.Click, AddressOf ClearAndSaveEntry
-        AddHandler Me.color_txt_appcolor1.TextChanged, AddressOf ApplyHtmlColorToControlOne
-        AddHandler Me.color_btn_add_appcolor2.Click, AddressOf SaveSecondEntry
-        AddHandler Me.color_lbl_appcolor2.Click, AddressOf InsertTextIntoTabs2
-        AddHandler Me.color_btn_del_appcolor2.Click, AddressOf SaveFirstFieldToDb
-        AddHandler Me.color_txt_appcolor2.TextChanged, AddressOf ApplyHtmlColorToControlTwo
-        AddHandler Me.color_btn_add_appcolor3.Click, AddressOf SaveThirdEntry
-        AddHandler Me.color_lbl_appcolor3.Click, AddressOf InsertTextIntoTabs3
-        AddHandler Me.color_btn_del_appcolor3.Click, AddressOf SaveSecondFieldToDb
-        AddHandler Me.color_txt_appcolor3.TextChanged, AddressOf ApplyHtmlColorToControlThree
-        AddHandler Me.color_btn_add_appcolor4.Click, AddressOf SaveFourthEntry
-        AddHandler Me.color_lbl_appcolor4.Click, AddressOf InsertTextIntoTabs4
-        AddHandler Me.color_btn_del_appcolor4.Click, AddressOf SaveThirdFieldToDb
-        AddHandler Me.color_txt_appcolor4.TextChanged, AddressOf ApplyHtmlColorToControlFour
-        AddHandler Me.color_btn_add_appcolor5.Click, AddressOf SaveFifthEntry
-        AddHandler Me.color_lbl_appcolor5.Click, AddressOf InsertTextIntoTabs5
-        AddHandler Me.color_btn_del_appcolor5.Click, AddressOf SaveFourthFieldToDb
-        AddHandler Me.color_txt_appcolor5.TextChanged, AddressOf ApplyHtmlColorToControlFive
-        AddHandler Me.color_btn_add_appcolor6.Click, AddressOf SaveSixthEntry
-        AddHandler Me.color_lbl_appcolor6.Click, AddressOf InsertTextIntoTabs6
-        AddHandler Me.color_btn_del_appcolor6.Click, AddressOf SaveFifthFieldToDb
-        AddHandler Me.color_txt_appcolor6.TextChanged, AddressOf ApplyHtmlColorToControlSix
-        AddHandler Me.color_btn_add_appcolor7.Click, AddressOf SaveSeventhEntry
-        AddHandler Me.color_lbl_appcolor7.Click, AddressOf InsertTextIntoTabs7
-        AddHandler Me.color_btn_del_appcolor7.Click, AddressOf SaveSixthFieldToDb
-        AddHandler Me.color_txt_appcolor7.TextChanged, AddressOf ApplyHtmlColorToControlSeven
-        AddHandler Me.color_btn_add_appcolor8.Click, AddressOf SaveEighthEntry
-        AddHandler Me.color_lbl_appcolor8.Click, AddressOf InsertTextIntoTabs8
-        AddHandler Me.color_btn_del_appcolor8.Click, AddressOf SaveSeventhFieldToDb
-        AddHandler Me.color_txt_appcolor8.TextChanged, AddressOf ApplyHtmlColorToControlEight
-        AddHandler Me.color_btn_add_appcolor9.Click, AddressOf SaveNinthEntry
-        AddHandler Me.color_lbl_appcolor9.Click, AddressOf InsertTextIntoTabs9
-        AddHandler Me.color_btn_del_appcolor9.Click, AddressOf SaveEighthFieldToDb
-        AddHandler Me.color_txt_appcolor9.TextChanged, AddressOf ApplyHtmlColorToControlNine
-        AddHandler Me.color_btn_add_appcolor10.Click, AddressOf SaveTenthEntry
-        AddHandler Me.color_lbl_appcolor10.Click, AddressOf InsertTextIntoTabs10
-        AddHandler Me.color_btn_del_appcolor10.Click, AddressOf SaveNinthFieldToDb
-        AddHandler Me.color_txt_appcolor10.TextChanged, AddressOf ApplyBackColorFromInput
+        AddHandler Me.color_btn_add_appcolor1.Click, AddressOf SaveAppColor1
+        AddHandler Me.color_lbl_appcolor1.Click, AddressOf InsertAppColor1
+        AddHandler Me.color_btn_del_appcolor1.Click, AddressOf ClearAppColor1
+        AddHandler Me.color_txt_appcolor1.TextChanged, AddressOf PreviewAppColor1
+        AddHandler Me.color_btn_add_appcolor2.Click, AddressOf SaveAppColor2
+        AddHandler Me.color_lbl_appcolor2.Click, AddressOf InsertAppColor2
+        AddHandler Me.color_btn_del_appcolor2.Click, AddressOf ClearAppColor2
+        AddHandler Me.color_txt_appcolor2.TextChanged, AddressOf PreviewAppColor2
+        AddHandler Me.color_btn_add_appcolor3.Click, AddressOf SaveAppColor3
+        AddHandler Me.color_lbl_appcolor3.Click, AddressOf InsertAppColor3
+        AddHandler Me.color_btn_del_appcolor3.Click, AddressOf ClearAppColor3
+        AddHandler Me.color_txt_appcolor3.TextChanged, AddressOf PreviewAppColor3
+        AddHandler Me.color_btn_add_appcolor4.Click, AddressOf SaveAppColor4
+        AddHandler Me.color_lbl_appcolor4.Click, AddressOf InsertAppColor4
+        AddHandler Me.color_btn_del_appcolor4.Click, AddressOf ClearAppColor4
+        AddHandler Me.color_txt_appcolor4.TextChanged, AddressOf PreviewAppColor4
+        AddHandler Me.color_btn_add_appcolor5.Click, AddressOf SaveAppColor5
+        AddHandler Me.color_lbl_appcolor5.Click, AddressOf InsertAppColor5
+        AddHandler Me.color_btn_del_appcolor5.Click, AddressOf ClearAppColor5
+        AddHandler Me.color_txt_appcolor5.TextChanged, AddressOf PreviewAppColor5
+        AddHandler Me.color_btn_add_appcolor6.Click, AddressOf SaveAppColor6
+        AddHandler Me.color_lbl_appcolor6.Click, AddressOf InsertAppColor6
+        AddHandler Me.color_btn_del_appcolor6.Click, AddressOf ClearAppColor6
+        AddHandler Me.color_txt_appcolor6.TextChanged, AddressOf PreviewAppColor6
+        AddHandler Me.color_btn_add_appcolor7.Click, AddressOf SaveAppColor7
+        AddHandler Me.color_lbl_appcolor7.Click, AddressOf InsertAppColor7
+        AddHandler Me.color_btn_del_appcolor7.Click, AddressOf ClearAppColor7
+        AddHandler Me.color_txt_appcolor7.TextChanged, AddressOf PreviewAppColor7
+        AddHandler Me.color_btn_add_appcolor8.Click, AddressOf SaveAppColor8
+        AddHandler Me.color_lbl_appcolor8.Click, AddressOf InsertAppColor8
+        AddHandler Me.color_btn_del_appcolor8.Click, AddressOf ClearAppColor8
+        AddHandler Me.color_txt_appcolor8.TextChanged, AddressOf PreviewAppColor8
+        AddHandler Me.color_btn_add_appcolor9.Click, AddressOf SaveAppColor9
+        AddHandler Me.color_lbl_appcolor9.Click, AddressOf InsertAppColor9
+        AddHandler Me.color_btn_del_appcolor9.Click, AddressOf ClearAppColor9
+        AddHandler Me.color_txt_appcolor9.TextChanged, AddressOf PreviewAppColor9
+        AddHandler Me.color_btn_add_appcolor10.Click, AddressOf SaveAppColor10
+        AddHandler Me.color_lbl_appcolor10.Click, AddressOf InsertAppColor10
+        AddHandler Me.color_btn_del_appcolor10.Click, AddressOf ClearAppColor10
+        AddHandler Me.color_txt_appcolor10.TextChanged, AddressOf PreviewAppColor10
         Me.ResumeLayout(False)
     End Sub
 End Class
