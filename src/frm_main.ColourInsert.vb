@@ -241,7 +241,7 @@ Partial Public Class frm_main
     ''' the panel as closed even if the file update below throws.
     ''' </summary>
     Private Sub OnReferencesDockClosing(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.BarClosingEventArgs)
-        itemc_laby1.Checked = False
+        mnuWindow_referencelist.Checked = False
         ' The whole file is loaded and saved again on every close, and only one element
         ' changes.
         Dim xmlDoc As XElement = XElement.Load(_settingsFilePath)

@@ -15,7 +15,7 @@ Partial Public Class frm_main
     Private Sub OnColorDockClosing(ByVal sender As Object, ByVal e As EventArgs)
         ' The button is unchecked first, so it stays unchecked even if loading or saving the file
         ' below throws.
-        TwentyNinthButton.Checked = False
+        mnuWindow_colormanager.Checked = False
 
         Dim xmlfile As XElement = XElement.Load(_settingsFilePath)
         ' Only direct children of the root with the dock's name are matched. Indexing with (0)

@@ -76,28 +76,28 @@ Partial Public Class frm_main
                         .Document.LineModificationMarkingEnabled = True
                         ' CSng throws on non-numeric size text. The Catch below then reports it,
                         ' and no tab has been created yet.
-                        .Font = New Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
+                        .Font = New Font(mnu_cbo_font.Text, CSng(mnu_cbo_fontsize.Text))
                         .Tag = Path.GetFullPath(tagString(0))
                         .Text = openfile
 
-                        If GetOpenButton.Checked = True Then
+                        If mnuEditor_line.Checked = True Then
                             .CurrentLineHighlightingVisible = True
                         End If
-                        If GetCloseButton.Checked = True Then
+                        If mnuEditor_linenumbers.Checked = True Then
                             .LineNumberMarginVisible = True
                         End If
-                        If GetSaveButton.Checked = True Then
+                        If mnuEditor_wordwrap.Checked = True Then
                             .WordWrap = WordWrapType.Word
                         End If
                         ' Guides are only ever switched off here. When the button is checked, the
                         ' control keeps its default.
-                        If GetBackButton.Checked = False Then
+                        If mnuEditor_indentation.Checked = False Then
                             .IndentationGuidesVisible = False
                         End If
-                        If GetForwardButton.Checked = True Then
+                        If mnuEditor_glyphs.Checked = True Then
                             .WordWrapGlyphVisible = True
                         End If
-                        If GetViewButton.Checked = True Then
+                        If mnuEditor_tabs.Checked = True Then
                             .Document.AutoConvertTabsToSpaces = True
                         End If
                         .RendererResolved.CurrentLineHighlightExtendsToMargins = (True)
@@ -122,7 +122,7 @@ Partial Public Class frm_main
                     ' ".xslt" does not end with ".xsl", so only one XSL language loads per file.
                     If TabStrip.SelectedTab.Text.ToLower.EndsWith(".html") Then
 
-                        FirstLabel.Text = "HTML"
+                        sbar_lbl_doctype.Text = "HTML"
                         xSyn.Document.LoadLanguageFromXml _
                           (Application.StartupPath & "\langs.xml", 0)
                         Change_format_language.Text = "Format Html"
@@ -131,7 +131,7 @@ Partial Public Class frm_main
 
                     If TabStrip.SelectedTab.Text.ToLower.EndsWith(".htm") Then
 
-                        FirstLabel.Text = "HTML"
+                        sbar_lbl_doctype.Text = "HTML"
                         xSyn.Document.LoadLanguageFromXml _
                           (Application.StartupPath & "\langs.xml", 0)
                         Change_format_language.Text = "Format Html"
@@ -139,35 +139,35 @@ Partial Public Class frm_main
                     End If
 
                     If TabStrip.SelectedTab.Text.ToLower.EndsWith(".css") Then
-                        FirstLabel.Text = "CSS"
+                        sbar_lbl_doctype.Text = "CSS"
                         xSyn.Document.LoadLanguageFromXml _
                           (Application.StartupPath & "\langsX.xml", 0)
                     End If
 
                     If TabStrip.SelectedTab.Text.ToLower.EndsWith(".xml") _
                         Then
-                        FirstLabel.Text = "XML"
+                        sbar_lbl_doctype.Text = "XML"
                         xSyn.Document.LoadLanguageFromXml _
                           (Application.StartupPath & "\langsX.xml", 0)
                     End If
 
                     If TabStrip.SelectedTab.Text.ToLower.EndsWith(".xsl") _
                         Then
-                        FirstLabel.Text = "XSL"
+                        sbar_lbl_doctype.Text = "XSL"
                         xSyn.Document.LoadLanguageFromXml _
                           (Application.StartupPath & "\langsX.xml", 0)
                     End If
 
                     If TabStrip.SelectedTab.Text _
                         .ToLower.EndsWith(".xslt") Then
-                        FirstLabel.Text = "XSLT"
+                        sbar_lbl_doctype.Text = "XSLT"
                         xSyn.Document.LoadLanguageFromXml _
                           (Application.StartupPath & "\langsX.xml", 0)
                     End If
 
                     If TabStrip.SelectedTab.Text.ToLower.EndsWith(".js") _
                         Then
-                        FirstLabel.Text = "Js"
+                        sbar_lbl_doctype.Text = "Js"
                         xSyn.Document.LoadLanguageFromXml _
                           (Application.StartupPath & "\langsX.xml", 0)
                     End If
@@ -175,10 +175,10 @@ Partial Public Class frm_main
                     ' .con, .net and .sql files load no syntax language here.
                     If TabStrip.SelectedTab.Text.ToLower _
                         .EndsWith(".con") Then
-                        FirstLabel.Text = "Webstract Config"
+                        sbar_lbl_doctype.Text = "Webstract Config"
                     End If
 
-                    SecondLabel.Text = String.Empty
+                    sbar_lbl_editor_line.Text = String.Empty
 
                     Me.Text = BaseTitle & " - " & filename
 
@@ -195,7 +195,7 @@ Partial Public Class frm_main
 
                     ' Both browser previews navigate only while the toolbar is visible and the
                     ' file is HTML or XML.
-                    If GetToolBar.Visible = True Then
+                    If dock_browser.Visible = True Then
 
                         If TabStrip.SelectedTab.Text.ToLower _
                              .EndsWith(".html") Or
@@ -204,8 +204,8 @@ Partial Public Class frm_main
                            TabStrip.SelectedTab.Text.ToLower _
                              .EndsWith(".xml") Then
 
-                            GetPageBrowser.Navigate(CStr(xSyn.Tag))
-                            asndr.Navigate(CStr(xSyn.Tag))
+                            browser_ie.Navigate(CStr(xSyn.Tag))
+                            browser_ff.Navigate(CStr(xSyn.Tag))
 
                             xSynList = FindMatches _
                               ("SPECIAL_PATTERNS", xSyn.Text)
@@ -213,7 +213,7 @@ Partial Public Class frm_main
                             ' Each match overwrites the toolbar text, so only the last one stays.
                             ' With no matches the text is left unchanged.
                             For Each subStrings As String In xSynList
-                                GetToolBar.Text = "<token>   " _
+                                dock_browser.Text = "<token>   " _
                                     & subStrings
                             Next
 
@@ -355,7 +355,7 @@ Partial Public Class frm_main
 
         ' Unlike the project cancel, the refresh button's state decides whether the sync buttons
         ' come back.
-        If GetRefreshButton.Enabled = False Then
+        If mnuFile_save.Enabled = False Then
 
             Btn_sync_newsync.Enabled = False
             Btn_sync_newlinked.Enabled = False
@@ -379,12 +379,12 @@ Partial Public Class frm_main
     ''' </summary>
     Public Sub uncheck_mnuStyle()
 
-        AbapToolStripMenuItem.Checked = False
-        ThirtyThirdButton.Checked = False
-        BASHToolStripMenuItem.Checked = False
-        ThirtyFourthButton.Checked = False
-        ThirtySixthButton.Checked = False
-        ThirtyFifthButton.Checked = False
+        mnuStyle_blue.Checked = False
+        mnuStyle_win7.Checked = False
+        mnuStyle_darkblue.Checked = False
+        mnuStyle_silver.Checked = False
+        mnuStyle_black.Checked = False
+        mnuStyle_vista.Checked = False
 
     End Sub
 

@@ -122,7 +122,7 @@ Partial Public Class frm_main
 #Region "Set Database Path"
 
     Public Sub set_database_path()
-        With GetOpenDialog
+        With open_file_dialog
 
             .Title = "Please specify the database"
             .FileName = "database.sdf"

@@ -133,8 +133,8 @@ Partial Public Class frm_main
             .Dock = DockStyle.Fill
             ' CSng parses the size with the current culture and throws on non-numeric text, and a
             ' size of zero or less makes the Font constructor throw, so neither is used.
-            If IsNumeric(SecondComboBox.Text) AndAlso CSng(SecondComboBox.Text) > 0 Then
-                .Font = New System.Drawing.Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
+            If IsNumeric(mnu_cbo_fontsize.Text) AndAlso CSng(mnu_cbo_fontsize.Text) > 0 Then
+                .Font = New System.Drawing.Font(mnu_cbo_font.Text, CSng(mnu_cbo_fontsize.Text))
             Else
                 ' A size that is no number, or not above zero, leaves the editor's own font.
                 MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -142,12 +142,12 @@ Partial Public Class frm_main
             .Text = LoadDecrypted(BaseFolder & StringLookup.GetString(-1050525991))
             ' These options only switch features on. An unchecked box leaves the editor's default
             ' rather than turning the feature off.
-            If GetOpenButton.Checked = True Then .CurrentLineHighlightingVisible = True
-            If GetCloseButton.Checked = True Then .LineNumberMarginVisible = True
-            If GetSaveButton.Checked = True Then .WordWrap = CType(-1, ActiproSoftware.SyntaxEditor.WordWrapType)
-            If GetBackButton.Checked = True Then .IndentationGuidesVisible = True
-            If GetForwardButton.Checked = True Then .WordWrapGlyphVisible = True
-            If GetViewButton.Checked = True Then .Document.AutoConvertTabsToSpaces = True
+            If mnuEditor_line.Checked = True Then .CurrentLineHighlightingVisible = True
+            If mnuEditor_linenumbers.Checked = True Then .LineNumberMarginVisible = True
+            If mnuEditor_wordwrap.Checked = True Then .WordWrap = CType(-1, ActiproSoftware.SyntaxEditor.WordWrapType)
+            If mnuEditor_indentation.Checked = True Then .IndentationGuidesVisible = True
+            If mnuEditor_glyphs.Checked = True Then .WordWrapGlyphVisible = True
+            If mnuEditor_tabs.Checked = True Then .Document.AutoConvertTabsToSpaces = True
         End With
         ' Only selection and focus handlers are attached here. The language tabs also wire
         ' KeyTyping, KeyTyped and the editor context menu.
@@ -159,7 +159,7 @@ Partial Public Class frm_main
         ' The tab is selected before Focus is called because a control on a hidden tab page is not
         ' visible and cannot take focus.
         TabStrip.SelectedTab = si
-        FirstLabel.Text = StringLookup.GetString(-1050492700)
+        sbar_lbl_doctype.Text = StringLookup.GetString(-1050492700)
         ta1.Focus()
     End Sub
 
@@ -196,25 +196,25 @@ Partial Public Class frm_main
             ' run here, including one that opens another tab, before this editor is configured or
             ' added.
             Call Application.DoEvents()
-            If IsNumeric(SecondComboBox.Text) AndAlso CSng(SecondComboBox.Text) > 0 Then
-                .Font = New System.Drawing.Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
+            If IsNumeric(mnu_cbo_fontsize.Text) AndAlso CSng(mnu_cbo_fontsize.Text) > 0 Then
+                .Font = New System.Drawing.Font(mnu_cbo_font.Text, CSng(mnu_cbo_fontsize.Text))
             Else
                 ' A size that is no number, or not above zero, leaves the editor's own font.
                 MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-            .LineNumberMarginVisible = GetCloseButton.Checked
+            .LineNumberMarginVisible = mnuEditor_linenumbers.Checked
             .SplitType = CType(1, ActiproSoftware.SyntaxEditor.SyntaxEditorSplitType)
             .Text = content
             ' Tag holds the path the text was read from. It must be built from the same key as the
             ' LoadDecrypted call above, or the two will disagree.
             .Tag = BaseFolder & StringLookup.GetString(-1050526100)
             EditorContextMenuBar.SetContextMenuEx(ta1, EditorContextMenu)
-            If GetOpenButton.Checked = True Then .CurrentLineHighlightingVisible = True
-            If GetCloseButton.Checked = True Then .LineNumberMarginVisible = True
-            If GetSaveButton.Checked = True Then .WordWrap = CType(-1, ActiproSoftware.SyntaxEditor.WordWrapType)
-            If GetBackButton.Checked = True Then .IndentationGuidesVisible = True
-            If GetForwardButton.Checked = True Then .WordWrapGlyphVisible = True
-            If GetViewButton.Checked = True Then .Document.AutoConvertTabsToSpaces = True
+            If mnuEditor_line.Checked = True Then .CurrentLineHighlightingVisible = True
+            If mnuEditor_linenumbers.Checked = True Then .LineNumberMarginVisible = True
+            If mnuEditor_wordwrap.Checked = True Then .WordWrap = CType(-1, ActiproSoftware.SyntaxEditor.WordWrapType)
+            If mnuEditor_indentation.Checked = True Then .IndentationGuidesVisible = True
+            If mnuEditor_glyphs.Checked = True Then .WordWrapGlyphVisible = True
+            If mnuEditor_tabs.Checked = True Then .Document.AutoConvertTabsToSpaces = True
         End With
         AddHandler ta1.SelectionChanged, AddressOf xSynSelectionChange
         AddHandler ta1.GotFocus, AddressOf xSynGotFocus
@@ -225,7 +225,7 @@ Partial Public Class frm_main
         ta1.Document.LoadLanguageFromXml(Application.StartupPath & StringLookup.GetString(-1050490939), 0)
         si.AttachedControl.Controls.Add(ta1)
         TabStrip.SelectedTab = si
-        FirstLabel.Text = StringLookup.GetString(-1050526117)
+        sbar_lbl_doctype.Text = StringLookup.GetString(-1050526117)
     End Sub
 
     Private Sub OpenLoremTemplate(ByVal sender As Object, ByVal e As EventArgs)
@@ -234,23 +234,23 @@ Partial Public Class frm_main
         Dim ta1 As New ActiproSoftware.SyntaxEditor.SyntaxEditor
         With ta1
             .Dock = DockStyle.Fill
-            If IsNumeric(SecondComboBox.Text) AndAlso CSng(SecondComboBox.Text) > 0 Then
-                .Font = New System.Drawing.Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
+            If IsNumeric(mnu_cbo_fontsize.Text) AndAlso CSng(mnu_cbo_fontsize.Text) > 0 Then
+                .Font = New System.Drawing.Font(mnu_cbo_font.Text, CSng(mnu_cbo_fontsize.Text))
             Else
                 ' A size that is no number, or not above zero, leaves the editor's own font.
                 MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-            .LineNumberMarginVisible = GetCloseButton.Checked
+            .LineNumberMarginVisible = mnuEditor_linenumbers.Checked
             .SplitType = CType(1, ActiproSoftware.SyntaxEditor.SyntaxEditorSplitType)
             .Text = content
             .Tag = BaseFolder & StringLookup.GetString(-1050526163)
             EditorContextMenuBar.SetContextMenuEx(ta1, EditorContextMenu)
-            If GetOpenButton.Checked = True Then .CurrentLineHighlightingVisible = True
-            If GetCloseButton.Checked = True Then .LineNumberMarginVisible = True
-            If GetSaveButton.Checked = True Then .WordWrap = CType(-1, ActiproSoftware.SyntaxEditor.WordWrapType)
-            If GetBackButton.Checked = True Then .IndentationGuidesVisible = True
-            If GetForwardButton.Checked = True Then .WordWrapGlyphVisible = True
-            If GetViewButton.Checked = True Then .Document.AutoConvertTabsToSpaces = True
+            If mnuEditor_line.Checked = True Then .CurrentLineHighlightingVisible = True
+            If mnuEditor_linenumbers.Checked = True Then .LineNumberMarginVisible = True
+            If mnuEditor_wordwrap.Checked = True Then .WordWrap = CType(-1, ActiproSoftware.SyntaxEditor.WordWrapType)
+            If mnuEditor_indentation.Checked = True Then .IndentationGuidesVisible = True
+            If mnuEditor_glyphs.Checked = True Then .WordWrapGlyphVisible = True
+            If mnuEditor_tabs.Checked = True Then .Document.AutoConvertTabsToSpaces = True
         End With
         AddHandler ta1.SelectionChanged, AddressOf xSynSelectionChange
         AddHandler ta1.GotFocus, AddressOf xSynGotFocus
@@ -259,7 +259,7 @@ Partial Public Class frm_main
         ta1.Document.LoadLanguageFromXml(Application.StartupPath & StringLookup.GetString(-1050490939), 0)
         si.AttachedControl.Controls.Add(ta1)
         TabStrip.SelectedTab = si
-        FirstLabel.Text = StringLookup.GetString(-1050525718)
+        sbar_lbl_doctype.Text = StringLookup.GetString(-1050525718)
     End Sub
 
     Private Sub OpenJsTemplate(ByVal sender As Object, ByVal e As EventArgs)
@@ -268,23 +268,23 @@ Partial Public Class frm_main
         Dim ta1 As New ActiproSoftware.SyntaxEditor.SyntaxEditor
         With ta1
             .Dock = DockStyle.Fill
-            If IsNumeric(SecondComboBox.Text) AndAlso CSng(SecondComboBox.Text) > 0 Then
-                .Font = New System.Drawing.Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
+            If IsNumeric(mnu_cbo_fontsize.Text) AndAlso CSng(mnu_cbo_fontsize.Text) > 0 Then
+                .Font = New System.Drawing.Font(mnu_cbo_font.Text, CSng(mnu_cbo_fontsize.Text))
             Else
                 ' A size that is no number, or not above zero, leaves the editor's own font.
                 MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-            .LineNumberMarginVisible = GetCloseButton.Checked
+            .LineNumberMarginVisible = mnuEditor_linenumbers.Checked
             .SplitType = CType(1, ActiproSoftware.SyntaxEditor.SyntaxEditorSplitType)
             .Text = content
             .Tag = BaseFolder & StringLookup.GetString(-1050525752)
             EditorContextMenuBar.SetContextMenuEx(ta1, EditorContextMenu)
-            If GetOpenButton.Checked = True Then .CurrentLineHighlightingVisible = True
-            If GetCloseButton.Checked = True Then .LineNumberMarginVisible = True
-            If GetSaveButton.Checked = True Then .WordWrap = CType(-1, ActiproSoftware.SyntaxEditor.WordWrapType)
-            If GetBackButton.Checked = True Then .IndentationGuidesVisible = True
-            If GetForwardButton.Checked = True Then .WordWrapGlyphVisible = True
-            If GetViewButton.Checked = True Then .Document.AutoConvertTabsToSpaces = True
+            If mnuEditor_line.Checked = True Then .CurrentLineHighlightingVisible = True
+            If mnuEditor_linenumbers.Checked = True Then .LineNumberMarginVisible = True
+            If mnuEditor_wordwrap.Checked = True Then .WordWrap = CType(-1, ActiproSoftware.SyntaxEditor.WordWrapType)
+            If mnuEditor_indentation.Checked = True Then .IndentationGuidesVisible = True
+            If mnuEditor_glyphs.Checked = True Then .WordWrapGlyphVisible = True
+            If mnuEditor_tabs.Checked = True Then .Document.AutoConvertTabsToSpaces = True
         End With
         AddHandler ta1.SelectionChanged, AddressOf xSynSelectionChange
         AddHandler ta1.GotFocus, AddressOf xSynGotFocus
@@ -293,7 +293,7 @@ Partial Public Class frm_main
         ta1.Document.LoadLanguageFromXml(Application.StartupPath & StringLookup.GetString(-1050490939), 0)
         si.AttachedControl.Controls.Add(ta1)
         TabStrip.SelectedTab = si
-        FirstLabel.Text = StringLookup.GetString(-1050525769)
+        sbar_lbl_doctype.Text = StringLookup.GetString(-1050525769)
     End Sub
 
     Private Sub OpenPhpTemplate(ByVal sender As Object, ByVal e As EventArgs)
@@ -303,23 +303,23 @@ Partial Public Class frm_main
         With ta1
             .Dock = DockStyle.Fill
             Call Application.DoEvents()
-            If IsNumeric(SecondComboBox.Text) AndAlso CSng(SecondComboBox.Text) > 0 Then
-                .Font = New System.Drawing.Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
+            If IsNumeric(mnu_cbo_fontsize.Text) AndAlso CSng(mnu_cbo_fontsize.Text) > 0 Then
+                .Font = New System.Drawing.Font(mnu_cbo_font.Text, CSng(mnu_cbo_fontsize.Text))
             Else
                 ' A size that is no number, or not above zero, leaves the editor's own font.
                 MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-            .LineNumberMarginVisible = GetCloseButton.Checked
+            .LineNumberMarginVisible = mnuEditor_linenumbers.Checked
             .SplitType = CType(1, ActiproSoftware.SyntaxEditor.SyntaxEditorSplitType)
             .Text = content
             .Tag = BaseFolder & StringLookup.GetString(-1050525801)
             EditorContextMenuBar.SetContextMenuEx(ta1, EditorContextMenu)
-            If GetOpenButton.Checked = True Then .CurrentLineHighlightingVisible = True
-            If GetCloseButton.Checked = True Then .LineNumberMarginVisible = True
-            If GetSaveButton.Checked = True Then .WordWrap = CType(-1, ActiproSoftware.SyntaxEditor.WordWrapType)
-            If GetBackButton.Checked = True Then .IndentationGuidesVisible = True
-            If GetForwardButton.Checked = True Then .WordWrapGlyphVisible = True
-            If GetViewButton.Checked = True Then .Document.AutoConvertTabsToSpaces = True
+            If mnuEditor_line.Checked = True Then .CurrentLineHighlightingVisible = True
+            If mnuEditor_linenumbers.Checked = True Then .LineNumberMarginVisible = True
+            If mnuEditor_wordwrap.Checked = True Then .WordWrap = CType(-1, ActiproSoftware.SyntaxEditor.WordWrapType)
+            If mnuEditor_indentation.Checked = True Then .IndentationGuidesVisible = True
+            If mnuEditor_glyphs.Checked = True Then .WordWrapGlyphVisible = True
+            If mnuEditor_tabs.Checked = True Then .Document.AutoConvertTabsToSpaces = True
         End With
         AddHandler ta1.SelectionChanged, AddressOf xSynSelectionChange
         AddHandler ta1.GotFocus, AddressOf xSynGotFocus
@@ -328,7 +328,7 @@ Partial Public Class frm_main
         ta1.Document.LoadLanguageFromXml(Application.StartupPath & StringLookup.GetString(-1050490939), 0)
         si.AttachedControl.Controls.Add(ta1)
         TabStrip.SelectedTab = si
-        FirstLabel.Text = StringLookup.GetString(-1050525860)
+        sbar_lbl_doctype.Text = StringLookup.GetString(-1050525860)
     End Sub
 
     Private Sub OpenXmlTemplate(ByVal sender As Object, ByVal e As EventArgs)
@@ -338,23 +338,23 @@ Partial Public Class frm_main
         With ta1
             .Dock = DockStyle.Fill
             Call Application.DoEvents()
-            If IsNumeric(SecondComboBox.Text) AndAlso CSng(SecondComboBox.Text) > 0 Then
-                .Font = New System.Drawing.Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
+            If IsNumeric(mnu_cbo_fontsize.Text) AndAlso CSng(mnu_cbo_fontsize.Text) > 0 Then
+                .Font = New System.Drawing.Font(mnu_cbo_font.Text, CSng(mnu_cbo_fontsize.Text))
             Else
                 ' A size that is no number, or not above zero, leaves the editor's own font.
                 MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-            .LineNumberMarginVisible = GetCloseButton.Checked
+            .LineNumberMarginVisible = mnuEditor_linenumbers.Checked
             .SplitType = CType(1, ActiproSoftware.SyntaxEditor.SyntaxEditorSplitType)
             .Text = content
             .Tag = BaseFolder & StringLookup.GetString(-1050525898)
             EditorContextMenuBar.SetContextMenuEx(ta1, EditorContextMenu)
-            If GetOpenButton.Checked = True Then .CurrentLineHighlightingVisible = True
-            If GetCloseButton.Checked = True Then .LineNumberMarginVisible = True
-            If GetSaveButton.Checked = True Then .WordWrap = CType(-1, ActiproSoftware.SyntaxEditor.WordWrapType)
-            If GetBackButton.Checked = True Then .IndentationGuidesVisible = True
-            If GetForwardButton.Checked = True Then .WordWrapGlyphVisible = True
-            If GetViewButton.Checked = True Then .Document.AutoConvertTabsToSpaces = True
+            If mnuEditor_line.Checked = True Then .CurrentLineHighlightingVisible = True
+            If mnuEditor_linenumbers.Checked = True Then .LineNumberMarginVisible = True
+            If mnuEditor_wordwrap.Checked = True Then .WordWrap = CType(-1, ActiproSoftware.SyntaxEditor.WordWrapType)
+            If mnuEditor_indentation.Checked = True Then .IndentationGuidesVisible = True
+            If mnuEditor_glyphs.Checked = True Then .WordWrapGlyphVisible = True
+            If mnuEditor_tabs.Checked = True Then .Document.AutoConvertTabsToSpaces = True
         End With
         AddHandler ta1.SelectionChanged, AddressOf xSynSelectionChange
         AddHandler ta1.GotFocus, AddressOf xSynGotFocus
@@ -363,7 +363,7 @@ Partial Public Class frm_main
         ta1.Document.LoadLanguageFromXml(Application.StartupPath & StringLookup.GetString(-1050490939), 0)
         si.AttachedControl.Controls.Add(ta1)
         TabStrip.SelectedTab = si
-        FirstLabel.Text = StringLookup.GetString(-1050526471)
+        sbar_lbl_doctype.Text = StringLookup.GetString(-1050526471)
     End Sub
 #End Region
 End Class

@@ -76,7 +76,7 @@ Partial Public Class frm_main
 
                         conn.Close()
 
-                        FolderTree.Nodes.Clear()
+                        explorer_tree.Nodes.Clear()
 
                         ' This is cleared after rebinding, so the combo shows no project once the
                         ' list is refilled.
@@ -124,7 +124,7 @@ Partial Public Class frm_main
 
                         conn.Close()
 
-                        FolderTree.Nodes.Clear()
+                        explorer_tree.Nodes.Clear()
 
                         cmb_Projects.Text = String.Empty
 
@@ -236,9 +236,9 @@ Partial Public Class frm_main
         ' level of the file.
         Dim elements = From ele In xmlDoc.Elements(StringLookup.ln(-1050529629)) Select ele
 
-        If OpenButton.Checked = True Then
+        If mnuEditor_line.Checked = True Then
 
-            OpenButton.Checked = False
+            mnuEditor_line.Checked = False
 
             ' Every toggle writes this lookup value for off and the paired one for on, so all
             ' display settings share one format.
@@ -263,7 +263,7 @@ Partial Public Class frm_main
 
         Else
 
-            OpenButton.Checked = True
+            mnuEditor_line.Checked = True
 
             elements(0).SetValue(StringLookup.ln(-1050492643))
 
@@ -293,8 +293,8 @@ Partial Public Class frm_main
     Private Sub ToggleIndentationGuides(ByVal sender As Object, ByVal e As EventArgs)
         Dim xmlDoc = XElement.Load(_settingsFilePath)
         Dim elements = From ele In xmlDoc.Elements(StringLookup.ln(-1050529609)) Select ele
-        If Me.BackButton.Checked = True Then
-            BackButton.Checked = False
+        If Me.mnuEditor_indentation.Checked = True Then
+            mnuEditor_indentation.Checked = False
             elements(0).SetValue(StringLookup.ln(-1050527102))
 
 
@@ -318,7 +318,7 @@ Partial Public Class frm_main
 
         Else
 
-            BackButton.Checked = True
+            mnuEditor_indentation.Checked = True
             elements(0).SetValue(StringLookup.ln(-1050492643))
 
 
@@ -348,8 +348,8 @@ Partial Public Class frm_main
         Dim xmlDoc = XElement.Load(_settingsFilePath)
         Dim elements = From ele In xmlDoc.Elements(StringLookup.ln(-1050529659)) Select ele
 
-        If Me.CloseButton.Checked = True Then
-            CloseButton.Checked = False
+        If Me.mnuEditor_linenumbers.Checked = True Then
+            mnuEditor_linenumbers.Checked = False
 
             elements(0).SetValue(StringLookup.ln(-1050527102))
 
@@ -371,7 +371,7 @@ Partial Public Class frm_main
 
         Else
 
-            CloseButton.Checked = True
+            mnuEditor_linenumbers.Checked = True
             elements(0).SetValue(StringLookup.ln(-1050492643))
 
 
@@ -402,8 +402,8 @@ Partial Public Class frm_main
         Dim xmlDoc = XElement.Load(_settingsFilePath)
         Dim elements = From ele In xmlDoc.Elements(StringLookup.ln(-1050529685)) Select ele
 
-        If Me.ViewButton.Checked = True Then
-            ViewButton.Checked = False
+        If Me.mnuEditor_tabs.Checked = True Then
+            mnuEditor_tabs.Checked = False
             elements(0).SetValue(StringLookup.ln(-1050527102))
 
             For Each item As SuperTabItem In TabStrip.Tabs
@@ -425,7 +425,7 @@ Partial Public Class frm_main
         Else
 
 
-            ViewButton.Checked = True
+            mnuEditor_tabs.Checked = True
             elements(0).SetValue(StringLookup.ln(-1050492643))
 
             For Each item As SuperTabItem In TabStrip.Tabs
@@ -460,13 +460,13 @@ Partial Public Class frm_main
         Dim elements = From ele In xmlDoc.Elements(StringLookup.ln(-1050529670)) Select ele
         Dim wordelements = From ele In xmlDoc.Elements(StringLookup.ln(-1050529675)) Select ele
 
-        If Me.SaveButton.Checked = True Then
+        If Me.mnuEditor_wordwrap.Checked = True Then
 
-            Me.SaveButton.Checked = False
+            Me.mnuEditor_wordwrap.Checked = False
 
-            ' Only turning wrapping off clears ForwardButton and the wrap glyph. Turning it on
+            ' Only turning wrapping off clears mnuEditor_glyphs and the wrap glyph. Turning it on
             ' leaves both as they are.
-            Me.ForwardButton.Checked = False
+            Me.mnuEditor_glyphs.Checked = False
             elements(0).SetValue(StringLookup.ln(-1050527102))
             wordelements(0).SetValue(StringLookup.ln(-1050527102))
 
@@ -489,7 +489,7 @@ Partial Public Class frm_main
 
         Else
 
-            Me.SaveButton.Checked = True
+            Me.mnuEditor_wordwrap.Checked = True
             elements(0).SetValue(StringLookup.ln(-1050492643))
             For Each item As SuperTabItem In TabStrip.Tabs
                 Dim tabasp As SuperTabControlPanel = TryCast(item.AttachedControl, SuperTabControlPanel)

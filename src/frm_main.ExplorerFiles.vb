@@ -53,8 +53,8 @@ Partial Public Class frm_main
             With txtEditor
                 .Dock = DockStyle.Fill
                 ' CSng throws on size text that is no number, so such text is not used.
-                If IsNumeric(SecondComboBox.Text) AndAlso CSng(SecondComboBox.Text) > 0 Then
-                    .Font = New Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
+                If IsNumeric(mnu_cbo_fontsize.Text) AndAlso CSng(mnu_cbo_fontsize.Text) > 0 Then
+                    .Font = New Font(mnu_cbo_font.Text, CSng(mnu_cbo_fontsize.Text))
                 Else
                     ' A size that is no number, or not above zero, leaves the editor's own font.
                     MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -63,24 +63,24 @@ Partial Public Class frm_main
                 ' This full path is the key that the open-tab check, the delete check and the
                 ' browser preview all use. It must stay in the form BuildFullPath returns.
                 .Tag = BuildFullPath(e.Node)
-                If GetOpenButton.Checked = True Then
+                If mnuEditor_line.Checked = True Then
                     .CurrentLineHighlightingVisible = True
                 End If
-                If GetCloseButton.Checked = True Then
+                If mnuEditor_linenumbers.Checked = True Then
                     .LineNumberMarginVisible = True
                 End If
-                If GetSaveButton.Checked = True Then
+                If mnuEditor_wordwrap.Checked = True Then
                     .WordWrap = CType(-1, WordWrapType)
                 End If
                 ' This only ever turns the guides off; when the button is checked, the editor's
                 ' own default applies.
-                If GetBackButton.Checked = False Then
+                If mnuEditor_indentation.Checked = False Then
                     .IndentationGuidesVisible = False
                 End If
-                If GetForwardButton.Checked = True Then
+                If mnuEditor_glyphs.Checked = True Then
                     .WordWrapGlyphVisible = True
                 End If
-                If GetViewButton.Checked = True Then
+                If mnuEditor_tabs.Checked = True Then
                     .Document.AutoConvertTabsToSpaces = True
                 End If
                 .RendererResolved.CurrentLineHighlightExtendsToMargins = True
@@ -97,31 +97,31 @@ Partial Public Class frm_main
             ' These are separate Ifs, not ElseIf. When a name matches more than one suffix, the
             ' last matching block decides the label and the language.
             If TabStrip.SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492742)) Then
-                FirstLabel.Text = StringLookup.ln(-1050492710)
+                sbar_lbl_doctype.Text = StringLookup.ln(-1050492710)
                 txtEditor.Document.LoadLanguageFromXml(Application.StartupPath & StringLookup.ln(-1050490939), 0)
             End If
             If (TabStrip.SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492721))) Then
-                FirstLabel.Text = StringLookup.ln(-1050492710)
+                sbar_lbl_doctype.Text = StringLookup.ln(-1050492710)
                 txtEditor.Document.LoadLanguageFromXml(Application.StartupPath & StringLookup.ln(-1050490939), 0)
             End If
             If (TabStrip.SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492148))) Then
-                FirstLabel.Text = StringLookup.ln(-1050492133)
+                sbar_lbl_doctype.Text = StringLookup.ln(-1050492133)
                 txtEditor.Document.LoadLanguageFromXml(Application.StartupPath & StringLookup.ln(-1050490973), 0)
             End If
             If (TabStrip.SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492421))) Then
-                FirstLabel.Text = StringLookup.ln(-1050491000)
+                sbar_lbl_doctype.Text = StringLookup.ln(-1050491000)
                 txtEditor.Document.LoadLanguageFromXml(Application.StartupPath & StringLookup.ln(-1050490987), 0)
             End If
             If (TabStrip.SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492746))) Then
-                FirstLabel.Text = StringLookup.ln(-1050492788)
+                sbar_lbl_doctype.Text = StringLookup.ln(-1050492788)
                 txtEditor.Document.LoadLanguageFromXml(Application.StartupPath & StringLookup.ln(-1050491022), 0)
             End If
             If (TabStrip.SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492771))) Then
-                FirstLabel.Text = StringLookup.ln(-1050492823)
+                sbar_lbl_doctype.Text = StringLookup.ln(-1050492823)
                 txtEditor.Document.LoadLanguageFromXml(Application.StartupPath & StringLookup.ln(-1050491022), 0)
             End If
             If (TabStrip.SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492850))) Then
-                FirstLabel.Text = StringLookup.ln(-1050492859)
+                sbar_lbl_doctype.Text = StringLookup.ln(-1050492859)
                 txtEditor.Document.LoadLanguageFromXml(Application.StartupPath & StringLookup.ln(-1050491041), 0)
             End If
 
@@ -133,34 +133,34 @@ Partial Public Class frm_main
             AddHandler txtEditor.KeyTyped, AddressOf xSynKeyTyped
 
             If TabStrip.SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050485559)) Then
-                FirstLabel.Text = StringLookup.ln(-1050491132)
+                sbar_lbl_doctype.Text = StringLookup.ln(-1050491132)
             End If
 
             If TabStrip.SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492870)) Then
-                FirstLabel.Text = StringLookup.ln(-1050492879)
+                sbar_lbl_doctype.Text = StringLookup.ln(-1050492879)
             End If
 
             If TabStrip.SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492742)) Or TabStrip.SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492721)) Or TabStrip.SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492421)) Then
-                If GetToolBar.Visible = True Then
+                If dock_browser.Visible = True Then
                     ' The prefix goes in front of the path only when the named process runs at
                     ' least once and the path contains the given text. Otherwise the browsers get
                     ' the bare file path.
                     If ProcessesRunning(StringLookup.ln(-1050492426)) >= 1 And CStr(txtEditor.Tag).ToString.ToLower().Contains(StringLookup.ln(-1050492478)) Then
-                        GetPageBrowser.Navigate(StringLookup.ln(-1050492463) & CStr(txtEditor.Tag))
-                        SecondBrowser.Navigate(StringLookup.ln(-1050492463) & CStr(txtEditor.Tag))
+                        browser_ie.Navigate(StringLookup.ln(-1050492463) & CStr(txtEditor.Tag))
+                        browser_ff.Navigate(StringLookup.ln(-1050492463) & CStr(txtEditor.Tag))
                     Else
                         ' From here to the end of the method any runtime error is skipped and
                         ' execution goes on with the next statement. Failures in navigation, link
                         ' matching, the combo box or the focus call therefore stay silent.
                         On Error Resume Next
-                        GetPageBrowser.Navigate(CStr(txtEditor.Tag))
-                        SecondBrowser.Navigate(CStr(txtEditor.Tag))
+                        browser_ie.Navigate(CStr(txtEditor.Tag))
+                        browser_ff.Navigate(CStr(txtEditor.Tag))
                     End If
                     Dim GetLinks As List(Of String) = FindMatches(StringLookup.ln(-1050500217), txtEditor.Text)
                     ' Each match overwrites the toolbar text, so only the last match is left. With
                     ' no matches the text stays unchanged.
                     For Each Item As String In GetLinks
-                        GetToolBar.Text = StringLookup.ln(-1050492487) & Item
+                        dock_browser.Text = StringLookup.ln(-1050492487) & Item
                     Next
 
                 End If
@@ -191,13 +191,13 @@ Partial Public Class frm_main
 
         Me.AcceptButton = btn_save_settings
 
-        ButtonX3.AutoHide = False
-        ButtonX3.Visible = True
+        dock_project.AutoHide = False
+        dock_project.Visible = True
 
-        save_settings_tab.Visible = True
-        Viewer_controls.Visible = True
+        dock_project_container.Visible = True
+        dock_project_panel.Visible = True
 
-        ThirtiethButton.Checked = True
+        mnuWindow_projectmanager.Checked = True
 
         ' _settingsFilePath must already point to an existing file, or XElement.Load throws.
         Dim settingsXml = XElement.Load(_settingsFilePath)
@@ -240,7 +240,7 @@ Partial Public Class frm_main
             Tab_Panel_Control = TryCast(xTab.AttachedControl, SuperTabControlPanel)
             If Not Tab_Panel_Control Is Nothing Then
                 For Each sinform In Tab_Panel_Control.Controls
-                    If GetFolderTree.SelectedNode IsNot Nothing AndAlso CStr(sinform.Tag) = BuildFullPath(GetFolderTree.SelectedNode) Then
+                    If explorer_tree.SelectedNode IsNot Nothing AndAlso CStr(sinform.Tag) = BuildFullPath(explorer_tree.SelectedNode) Then
                         TabStrip.SelectedTab = xTab
                         Exit Sub
                     End If
@@ -249,50 +249,50 @@ Partial Public Class frm_main
         Next
 
         ' With an empty tree, or no node selected, a message is shown instead of opening anything.
-        If GetFolderTree.Nodes.Count > 0 AndAlso GetFolderTree.SelectedNode IsNot Nothing Then
-            If GetFolderTree.SelectedNode.Text.EndsWith(StringLookup.ln(-1050492148)) Or GetFolderTree.SelectedNode.Text.EndsWith(StringLookup.ln(-1050492742)) Or GetFolderTree.SelectedNode.Text.EndsWith(StringLookup.ln(-1050485559)) Or GetFolderTree.SelectedNode.Text.EndsWith(StringLookup.ln(-1050492721)) Or GetFolderTree.SelectedNode.Text.EndsWith(StringLookup.ln(-1050492746)) Or GetFolderTree.SelectedNode.Text.EndsWith(StringLookup.ln(-1050492771)) Or GetFolderTree.SelectedNode.Text.EndsWith(StringLookup.ln(-1050492421)) Or GetFolderTree.SelectedNode.Text.EndsWith(StringLookup.ln(-1050492870)) Or GetFolderTree.SelectedNode.Text.EndsWith(StringLookup.ln(-1050492850)) Then
+        If explorer_tree.Nodes.Count > 0 AndAlso explorer_tree.SelectedNode IsNot Nothing Then
+            If explorer_tree.SelectedNode.Text.EndsWith(StringLookup.ln(-1050492148)) Or explorer_tree.SelectedNode.Text.EndsWith(StringLookup.ln(-1050492742)) Or explorer_tree.SelectedNode.Text.EndsWith(StringLookup.ln(-1050485559)) Or explorer_tree.SelectedNode.Text.EndsWith(StringLookup.ln(-1050492721)) Or explorer_tree.SelectedNode.Text.EndsWith(StringLookup.ln(-1050492746)) Or explorer_tree.SelectedNode.Text.EndsWith(StringLookup.ln(-1050492771)) Or explorer_tree.SelectedNode.Text.EndsWith(StringLookup.ln(-1050492421)) Or explorer_tree.SelectedNode.Text.EndsWith(StringLookup.ln(-1050492870)) Or explorer_tree.SelectedNode.Text.EndsWith(StringLookup.ln(-1050492850)) Then
 
                 Dim Xpath As String
-                Xpath = BuildFullPath(GetFolderTree.SelectedNode)
+                Xpath = BuildFullPath(explorer_tree.SelectedNode)
 
                 Dim xdoc As String
                 xdoc = IO.File.ReadAllText(Xpath)
 
                 Dim create_new_tab As SuperTabItem
-                create_new_tab = TabStrip.CreateTab(GetFolderTree.SelectedNode.Text)
+                create_new_tab = TabStrip.CreateTab(explorer_tree.SelectedNode.Text)
 
                 With txtEditor
                     .Dock = DockStyle.Fill
-                    If IsNumeric(SecondComboBox.Text) AndAlso CSng(SecondComboBox.Text) > 0 Then
-                        .Font = New Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
+                    If IsNumeric(mnu_cbo_fontsize.Text) AndAlso CSng(mnu_cbo_fontsize.Text) > 0 Then
+                        .Font = New Font(mnu_cbo_font.Text, CSng(mnu_cbo_fontsize.Text))
                     Else
                         ' A size that is no number, or not above zero, leaves the editor's own font.
                         MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
                     .Text = xdoc
-                    .Tag = BuildFullPath(GetFolderTree.SelectedNode)
+                    .Tag = BuildFullPath(explorer_tree.SelectedNode)
 
-                    If GetOpenButton.Checked = True Then
+                    If mnuEditor_line.Checked = True Then
                         .CurrentLineHighlightingVisible = True
                     End If
 
-                    If GetCloseButton.Checked = True Then
+                    If mnuEditor_linenumbers.Checked = True Then
                         .LineNumberMarginVisible = True
                     End If
 
-                    If GetSaveButton.Checked = True Then
+                    If mnuEditor_wordwrap.Checked = True Then
                         .WordWrap = CType(-1, WordWrapType)
                     End If
 
-                    If GetBackButton.Checked = True Then
+                    If mnuEditor_indentation.Checked = True Then
                         .IndentationGuidesVisible = True
                     End If
 
-                    If GetForwardButton.Checked = True Then
+                    If mnuEditor_glyphs.Checked = True Then
                         .WordWrapGlyphVisible = True
                     End If
 
-                    If GetViewButton.Checked = True Then
+                    If mnuEditor_tabs.Checked = True Then
                         .Document.AutoConvertTabsToSpaces = True
                     End If
 
@@ -304,31 +304,31 @@ Partial Public Class frm_main
                 SystemSyntaxEditor.SetContextMenuEx(txtEditor, Me.RightClickOnEditor)
 
                 If TabStrip.SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492742)) Then
-                    FirstLabel.Text = StringLookup.ln(-1050492710)
+                    sbar_lbl_doctype.Text = StringLookup.ln(-1050492710)
                     txtEditor.Document.LoadLanguageFromXml(Application.StartupPath & StringLookup.ln(-1050490939), 0)
                 End If
                 If (TabStrip.SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492721))) Then
-                    FirstLabel.Text = StringLookup.ln(-1050492710)
+                    sbar_lbl_doctype.Text = StringLookup.ln(-1050492710)
                     txtEditor.Document.LoadLanguageFromXml(Application.StartupPath & StringLookup.ln(-1050490939), 0)
                 End If
                 If (TabStrip.SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492148))) Then
-                    FirstLabel.Text = StringLookup.ln(-1050492133)
+                    sbar_lbl_doctype.Text = StringLookup.ln(-1050492133)
                     txtEditor.Document.LoadLanguageFromXml(Application.StartupPath & StringLookup.ln(-1050490973), 0)
                 End If
                 If (TabStrip.SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492421))) Then
-                    FirstLabel.Text = StringLookup.ln(-1050491000)
+                    sbar_lbl_doctype.Text = StringLookup.ln(-1050491000)
                     txtEditor.Document.LoadLanguageFromXml(Application.StartupPath & StringLookup.ln(-1050490987), 0)
                 End If
                 If (TabStrip.SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492746))) Then
-                    FirstLabel.Text = StringLookup.ln(-1050492788)
+                    sbar_lbl_doctype.Text = StringLookup.ln(-1050492788)
                     txtEditor.Document.LoadLanguageFromXml(Application.StartupPath & StringLookup.ln(-1050491022), 0)
                 End If
                 If (TabStrip.SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492771))) Then
-                    FirstLabel.Text = StringLookup.ln(-1050492823)
+                    sbar_lbl_doctype.Text = StringLookup.ln(-1050492823)
                     txtEditor.Document.LoadLanguageFromXml(Application.StartupPath & StringLookup.ln(-1050491022), 0)
                 End If
                 If (TabStrip.SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492850))) Then
-                    FirstLabel.Text = StringLookup.ln(-1050492859)
+                    sbar_lbl_doctype.Text = StringLookup.ln(-1050492859)
                     txtEditor.Document.LoadLanguageFromXml(Application.StartupPath & StringLookup.ln(-1050491041), 0)
                 End If
 
@@ -338,25 +338,25 @@ Partial Public Class frm_main
                 AddHandler txtEditor.KeyTyped, AddressOf xSynKeyTyped
 
                 If TabStrip.SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050485559)) Then
-                    FirstLabel.Text = StringLookup.ln(-1050491132)
+                    sbar_lbl_doctype.Text = StringLookup.ln(-1050491132)
                 End If
 
                 If TabStrip.SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492870)) Then
-                    FirstLabel.Text = StringLookup.ln(-1050492879)
+                    sbar_lbl_doctype.Text = StringLookup.ln(-1050492879)
                 End If
 
                 If TabStrip.SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492742)) Or TabStrip.SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492721)) Or TabStrip.SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492421)) Then
-                    If GetToolBar.Visible = True Then
+                    If dock_browser.Visible = True Then
                         ' From here to the end of the method any runtime error is skipped and
                         ' execution goes on with the next statement. This covers the link matching
                         ' and the focus call too.
                         On Error Resume Next
-                        GetPageBrowser.Navigate(CStr(txtEditor.Tag))
-                        SecondBrowser.Navigate(CStr(txtEditor.Tag))
+                        browser_ie.Navigate(CStr(txtEditor.Tag))
+                        browser_ff.Navigate(CStr(txtEditor.Tag))
 
                         Dim GetLinks As List(Of String) = FindMatches(StringLookup.ln(-1050500217), txtEditor.Text)
                         For Each Item As String In GetLinks
-                            GetToolBar.Text = StringLookup.ln(-1050492487) & Item
+                            dock_browser.Text = StringLookup.ln(-1050492487) & Item
                         Next
                     End If
 
@@ -380,7 +380,7 @@ Partial Public Class frm_main
     Private Sub RenameSelectedNode(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         Dim xFilesExplorerTree As TreeView
-        xFilesExplorerTree = Me.GetFolderTree
+        xFilesExplorerTree = Me.explorer_tree
 
         Try
             xFilesExplorerTree.LabelEdit = True
@@ -409,8 +409,8 @@ Partial Public Class frm_main
 
         ' it can only expand or collapse all the files if there is already loaded files into the treeview, 
 
-        If GetFolderTree.Nodes.Count > 0 Then
-            GetFolderTree.CollapseAll()
+        If explorer_tree.Nodes.Count > 0 Then
+            explorer_tree.CollapseAll()
         End If
 
     End Sub
@@ -419,8 +419,8 @@ Partial Public Class frm_main
 
         ' it can only expand or collapse all the files if there is already loaded files into the treeview, 
 
-        If GetFolderTree.Nodes.Count > 0 Then
-            GetFolderTree.ExpandAll()
+        If explorer_tree.Nodes.Count > 0 Then
+            explorer_tree.ExpandAll()
         End If
 
     End Sub
@@ -451,10 +451,10 @@ Partial Public Class frm_main
     Public Sub delete_files_folders()
 
         ' lets check if there is an already selected item.
-        If GetFolderTree.SelectedNode Is Nothing Then
+        If explorer_tree.SelectedNode Is Nothing Then
         Else
             ' delete the file-folder confirmation here.
-            Dim Subpath As FileAttributes = DirectCast(GetFolderTree.SelectedNode.Tag, NodeData).attb
+            Dim Subpath As FileAttributes = DirectCast(explorer_tree.SelectedNode.Tag, NodeData).attb
 
             Try
 
@@ -469,7 +469,7 @@ Partial Public Class frm_main
                         ' first check if the file is opened in a tab before removing it - do not want the program to crash.
                         If Not xSuperTabControlPanel Is Nothing Then
                             For Each Xsin In xSuperTabControlPanel.Controls
-                                If CStr(Xsin.Tag) = BuildFullPath(GetFolderTree.SelectedNode) Then
+                                If CStr(Xsin.Tag) = BuildFullPath(explorer_tree.SelectedNode) Then
                                     MessageBoxEx.Show(StringLookup.ln(-1050529847), StringLookup.ln(-1050529907), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                                     ' select the actived tab that contains the file that you try to remove.
                                     TabStrip.SelectedTab = Xtab
@@ -486,13 +486,13 @@ Partial Public Class frm_main
                             ' Without the recursive flag only an empty folder can be removed. A
                             ' non-empty one throws, the Catch shows the message and the node stays
                             ' in the tree.
-                            Directory.Delete(BuildFullPath(GetFolderTree.SelectedNode))
+                            Directory.Delete(BuildFullPath(explorer_tree.SelectedNode))
                             ' The node is removed only after the delete succeeded, so the tree
                             ' never drops an item that is still on disk.
-                            GetFolderTree.SelectedNode.Remove()
+                            explorer_tree.SelectedNode.Remove()
                         Else
-                            IO.File.Delete(BuildFullPath(GetFolderTree.SelectedNode))
-                            GetFolderTree.SelectedNode.Remove()
+                            IO.File.Delete(BuildFullPath(explorer_tree.SelectedNode))
+                            explorer_tree.SelectedNode.Remove()
                         End If
                     End If
 
@@ -500,11 +500,11 @@ Partial Public Class frm_main
 
                     If MessageBoxEx.Show(StringLookup.ln(-1050529889), StringLookup.ln(-1050529907), MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2) = System.Windows.Forms.DialogResult.OK Then
                         If (Subpath And FileAttributes.Directory) = FileAttributes.Directory Then
-                            Directory.Delete(BuildFullPath(GetFolderTree.SelectedNode))
-                            GetFolderTree.SelectedNode.Remove()
+                            Directory.Delete(BuildFullPath(explorer_tree.SelectedNode))
+                            explorer_tree.SelectedNode.Remove()
                         Else
-                            IO.File.Delete(BuildFullPath(GetFolderTree.SelectedNode))
-                            GetFolderTree.SelectedNode.Remove()
+                            IO.File.Delete(BuildFullPath(explorer_tree.SelectedNode))
+                            explorer_tree.SelectedNode.Remove()
                         End If
                     End If
 
@@ -521,7 +521,7 @@ Partial Public Class frm_main
 
     Private Sub StartNodeDrag(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ItemDragEventArgs)
         ' The TreeNode itself is the drag data, with Move as the only allowed effect.
-        Me.GetFolderTree.DoDragDrop(e.Item, DragDropEffects.Move)
+        Me.explorer_tree.DoDragDrop(e.Item, DragDropEffects.Move)
     End Sub
 
     Private Sub UpdateDragTarget(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs)
@@ -538,14 +538,14 @@ Partial Public Class frm_main
             mousePointl = New System.Drawing.Point(e.X, e.Y)
 
             ' e.X and e.Y are screen coordinates, and GetNodeAt needs client coordinates.
-            mousePos = Me.GetFolderTree.PointToClient(mousePointl)
-            Node = Me.GetFolderTree.GetNodeAt(mousePos)
+            mousePos = Me.explorer_tree.PointToClient(mousePointl)
+            Node = Me.explorer_tree.GetNodeAt(mousePos)
 
             ' Over empty space the selection is cleared, so a drop there hands Nothing to MoveItem
             ' as the target.
             If Node Is Nothing Then
                 e.Effect = DragDropEffects.Move
-                Me.GetFolderTree.SelectedNode = Nothing
+                Me.explorer_tree.SelectedNode = Nothing
             Else
                 ' The node's Tag must be a NodeData, or DirectCast throws.
                 Attribs = DirectCast(Node.Tag, NodeData).attb
@@ -553,7 +553,7 @@ Partial Public Class frm_main
                 e.Effect = DragDropEffects.Move
                 ' The drop target travels through SelectedNode. HandleNodeDrop reads it back
                 ' instead of finding the node under the mouse again.
-                Me.GetFolderTree.SelectedNode = Node
+                Me.explorer_tree.SelectedNode = Node
 
             End If
         End If
@@ -565,7 +565,7 @@ Partial Public Class frm_main
         If e.Data.GetDataPresent(StringLookup.ln(-1050529957), True) Then
             Dim node As TreeNode = CType(e.Data.GetData(StringLookup.ln(-1050529957)), TreeNode)
             ' The target is the node UpdateDragTarget selected, or Nothing over empty space.
-            MoveItem(node, Me.GetFolderTree.SelectedNode)
+            MoveItem(node, Me.explorer_tree.SelectedNode)
         End If
     End Sub
 

@@ -11,7 +11,7 @@ Partial Public Class frm_main
         If target Is Nothing Then
             ' A null target means the top level of the tree, whose root folder path is kept in the
             ' tree's Tag.
-            targetDir = CStr(GetFolderTree().Tag)
+            targetDir = CStr(explorer_tree.Tag)
         Else
             targetDir = BuildFullPath(target)
         End If
@@ -30,27 +30,27 @@ Partial Public Class frm_main
             End Try
             ' BeginUpdate and EndUpdate bracket the whole reparent and selection so the tree
             ' repaints only once.
-            GetFolderTree().BeginUpdate()
+            explorer_tree.BeginUpdate()
             If node.Parent Is Nothing Then
                 ' A TreeNode must leave its old collection before it can be added to another, so
                 ' detaching comes first in every branch.
-                GetFolderTree().Nodes.Remove(node)
+                explorer_tree.Nodes.Remove(node)
             Else
                 node.Parent.Nodes.Remove(node)
             End If
             If target Is Nothing Then
-                GetFolderTree().Nodes.Add(node)
-                GetFolderTree().SelectedNode = node
+                explorer_tree.Nodes.Add(node)
+                explorer_tree.SelectedNode = node
             ElseIf HasDummyChild(target) Then
                 target.Expand()
-                GetFolderTree().SelectedNode = FindChildByItemName(target, data.al)
+                explorer_tree.SelectedNode = FindChildByItemName(target, data.al)
             Else
                 If Not target.IsExpanded Then target.Expand()
                 target.Nodes.Add(node)
-                GetFolderTree().SelectedNode = node
+                explorer_tree.SelectedNode = node
             End If
-            GetFolderTree().SelectedNode.EnsureVisible()
-            GetFolderTree().EndUpdate()
+            explorer_tree.SelectedNode.EnsureVisible()
+            explorer_tree.EndUpdate()
         End If
     End Sub
 
@@ -79,12 +79,12 @@ Partial Public Class frm_main
     ''' </summary>
     Private Sub CollapseFolderNode(sender As Object, e As TreeViewCancelEventArgs)
         Me.Cursor = Cursors.WaitCursor
-        GetFolderTree().BeginUpdate()
+        explorer_tree.BeginUpdate()
         e.Node.Nodes.Clear()
         AddPlaceholderNode(e.Node)
         e.Node.ImageIndex = 0
         e.Node.SelectedImageIndex = 0
-        GetFolderTree().EndUpdate()
+        explorer_tree.EndUpdate()
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -94,10 +94,10 @@ Partial Public Class frm_main
         If HasDummyChild(e.Node) Then
             Dim folderPath As String = BuildFullPath(e.Node)
             Me.Cursor = Cursors.WaitCursor
-            GetFolderTree().BeginUpdate()
+            explorer_tree.BeginUpdate()
             e.Node.Nodes.Clear()
             FillExplorerTree(folderPath, e.Node)
-            GetFolderTree().EndUpdate()
+            explorer_tree.EndUpdate()
             e.Node.ImageIndex = 1
             e.Node.SelectedImageIndex = 1
             Me.Cursor = Cursors.Default
@@ -123,7 +123,7 @@ Partial Public Class frm_main
             DevComponents.DotNetBar.MessageBoxEx.Show(StringLookup.ln(-1050531453), StringLookup.ln(-1050531484), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
         Else
             searchText = Trim(explorer_txt_search.Text)
-            With GetFolderTree()
+            With explorer_tree
                 ' Everything is expanded before the search so that folders still holding a
                 ' placeholder get their real children and can be matched.
                 .ExpandAll()
@@ -166,8 +166,8 @@ Partial Public Class frm_main
         If fileName.EndsWith(StringLookup.ln(-1050531489)) Or fileName.EndsWith(StringLookup.ln(-1050531542)) Or fileName.EndsWith(StringLookup.ln(-1050531551)) Or fileName.EndsWith(StringLookup.ln(-1050531524)) Or fileName.EndsWith(StringLookup.ln(-1050531573)) Or fileName.EndsWith(StringLookup.ln(-1050531577)) Or fileName.EndsWith(StringLookup.ln(-1050531566)) Then
             ' A preview loads only while the preview pane is expanded.
             If pnl_preview.Expanded Then
-                GetGeckoBrowser().Visible = False
-                With GetLogoPicture()
+                explorer_browser_preview.Visible = False
+                With explorer_image_preview
                     .Visible = True
                     ' The picture shown before is released, so its file is no longer held open.
                     If .Image IsNot Nothing Then .Image.Dispose()
@@ -176,16 +176,16 @@ Partial Public Class frm_main
             End If
         ElseIf fileName.EndsWith(StringLookup.ln(-1050530071)) Or fileName.EndsWith(StringLookup.ln(-1050530076)) Then
             If pnl_preview.Expanded Then
-                GetLogoPicture().Visible = False
-                GetGeckoBrowser().Visible = True
-                GetGeckoBrowser().Navigate(BuildFullPath(e.Node))
+                explorer_image_preview.Visible = False
+                explorer_browser_preview.Visible = True
+                explorer_browser_preview.Navigate(BuildFullPath(e.Node))
             End If
         Else
             ' Any other file type clears the image and blanks the browser, and Exit Sub skips the
             ' cleanup below.
-            If GetLogoPicture().Image IsNot Nothing Then GetLogoPicture().Image.Dispose()
-            GetLogoPicture().Image = Nothing
-            If GetGeckoBrowser().Visible Then GetGeckoBrowser().Navigate(StringLookup.ln(-1050492614))
+            If explorer_image_preview.Image IsNot Nothing Then explorer_image_preview.Image.Dispose()
+            explorer_image_preview.Image = Nothing
+            If explorer_browser_preview.Visible Then explorer_browser_preview.Navigate(StringLookup.ln(-1050492614))
             Exit Sub
         End If
         fileName = Nothing
@@ -193,7 +193,7 @@ Partial Public Class frm_main
 
     Private Sub UpdateContextMenu(sender As Object, e As MouseEventArgs)
         If e.Button = MouseButtons.Right Then
-            With GetFolderTree()
+            With explorer_tree
                 If .Nodes.Count > 0 Then
                     ' A right-click selects the node under the cursor, so the menu commands act on
                     ' it. Empty space leaves SelectedNode as Nothing.
@@ -252,23 +252,23 @@ Partial Public Class frm_main
             Case Keys.F5
                 load_files_explorer_tree()
             Case Keys.Alt Or Keys.Down
-                With GetFolderTree()
+                With explorer_tree
                     If .Nodes.Count > 0 Then .ExpandAll()
                 End With
             Case Keys.Alt Or Keys.Right
-                With GetFolderTree()
+                With explorer_tree
                     If .Nodes.Count > 0 Then .ExpandAll()
                 End With
             Case Keys.Alt Or Keys.Up
-                With GetFolderTree()
+                With explorer_tree
                     If .Nodes.Count > 0 Then .CollapseAll()
                 End With
             Case Keys.Alt Or Keys.Left
-                With GetFolderTree()
+                With explorer_tree
                     If .Nodes.Count > 0 Then .CollapseAll()
                 End With
             Case Keys.F2
-                With GetFolderTree()
+                With explorer_tree
                     Try
                         ' LabelEdit is switched on just for this edit. CommitNodeRename switches
                         ' it off again.
@@ -293,20 +293,20 @@ Partial Public Class frm_main
         ' also cancels.
         If e.Label = Nothing OrElse e.Label.Trim().Length = 0 Then
             e.CancelEdit = True
-            GetFolderTree().LabelEdit = False
+            explorer_tree.LabelEdit = False
         ElseIf e.Label <> String.Empty Then
             Try
                 ' The dot is allowed, so a name keeps its extension.
                 Dim _notallow_Chars() As Char = {"~", "#", "%", "&", "*", "{", "}", "\", ":", "<", ">", "?", "/", "+", "|"}
                 If e.Label.IndexOfAny(_notallow_Chars) = -1 Then
-                    Dim attr_folder As FileAttributes = DirectCast(GetFolderTree().SelectedNode.Tag, NodeData).am
+                    Dim attr_folder As FileAttributes = DirectCast(explorer_tree.SelectedNode.Tag, NodeData).am
                     If (attr_folder And FileAttributes.Directory) = FileAttributes.Directory Then
                         ' RenameDirectory and RenameFile take only the new name, not a full path.
                         My.Computer.FileSystem.RenameDirectory(BuildFullPath(e.Node), e.Label) 'Old Directory Name, New Directory Name
                     Else
                         My.Computer.FileSystem.RenameFile(BuildFullPath(e.Node), e.Label) 'Old File Name, New File Name
                     End If
-                    GetFolderTree().LabelEdit = False
+                    explorer_tree.LabelEdit = False
                     ' Open editors keep their file's full path in Tag. A tab whose editor matches
                     ' the renamed node gets the new name as its caption.
                     If TabStrip.Tabs.Count > 0 Then
@@ -341,7 +341,7 @@ Partial Public Class frm_main
                 Else
                     DevComponents.DotNetBar.MessageBoxEx.Show(ex.Message.ToString(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     e.CancelEdit = True
-                    GetFolderTree().LabelEdit = False
+                    explorer_tree.LabelEdit = False
                 End If
             End Try
         End If

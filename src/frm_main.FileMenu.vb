@@ -20,17 +20,17 @@ Partial Public Class frm_main
         Dim xSearchResult As List(Of String)
         Dim search As String
 
-        With GetOpenDialog()
+        With open_file_dialog
             .Title = StringLookup.ln(-1050491223)
             .FileName = String.Empty
             .Filter = StringLookup.ln(-1050491256)
         End With
 
-        If GetOpenDialog().ShowDialog = DialogResult.OK Then
+        If open_file_dialog.ShowDialog = DialogResult.OK Then
             Dim extension As String
             ' This holds the whole lower-cased path, not just the extension. Lowercasing makes the
             ' suffix tests below case-insensitive.
-            extension = GetOpenDialog().FileName.ToLower
+            extension = open_file_dialog.FileName.ToLower
 
             If extension.EndsWith(StringLookup.ln(-1050492870)) Or _
             extension.EndsWith(StringLookup.ln(-1050492771)) Or _
@@ -51,7 +51,7 @@ Partial Public Class frm_main
                             ' Duplicates are found by exact, case-sensitive comparison of the
                             ' stored full path against the chosen path. The same file reached
                             ' through a differently cased path opens a second tab.
-                            If CStr(xSynEdits.Tag) = GetOpenDialog().FileName Then
+                            If CStr(xSynEdits.Tag) = open_file_dialog.FileName Then
                                 TabStrip().SelectedTab = item
                                 Exit Sub
                             End If
@@ -59,19 +59,19 @@ Partial Public Class frm_main
                     End If
                 Next
 
-                If GetOpenDialog().FileName.ToLower.EndsWith(StringLookup.ln(-1050492922)) Then
-                    xFileContent = LoadDecrypted(GetOpenDialog().FileName)
+                If open_file_dialog.FileName.ToLower.EndsWith(StringLookup.ln(-1050492922)) Then
+                    xFileContent = LoadDecrypted(open_file_dialog.FileName)
                 Else
-                    xFileContent = File.ReadAllText(GetOpenDialog().FileName)
+                    xFileContent = File.ReadAllText(open_file_dialog.FileName)
                 End If
-                Dim tab As DevComponents.DotNetBar.SuperTabItem = TabStrip().CreateTab(Path.GetFileName(GetOpenDialog().FileName))
+                Dim tab As DevComponents.DotNetBar.SuperTabItem = TabStrip().CreateTab(Path.GetFileName(open_file_dialog.FileName))
 
                 With xSynEdit
                     .Dock = DockStyle.Fill
                     ' The font size is parsed from the combo text with CSng, which follows the
                     ' current culture. Non-numeric text would throw, so it is not used.
-                    If IsNumeric(SecondComboBox().Text) AndAlso CSng(SecondComboBox().Text) > 0 Then
-                        .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text))
+                    If IsNumeric(mnu_cbo_fontsize.Text) AndAlso CSng(mnu_cbo_fontsize.Text) > 0 Then
+                        .Font = New Font(mnu_cbo_font.Text, CSng(mnu_cbo_fontsize.Text))
                     Else
                         ' A size that is no number, or not above zero, leaves the editor's own font.
                         MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -80,23 +80,23 @@ Partial Public Class frm_main
                     ' Tag holds the full path and is the tab's identity. The duplicate check,
                     ' Save, and the browser previews all read it. An empty Tag means the text has
                     ' never been saved.
-                    .Tag = GetOpenDialog().FileName
-                    If GetOpenButton().Checked Then
+                    .Tag = open_file_dialog.FileName
+                    If mnuEditor_line.Checked Then
                         .CurrentLineHighlightingVisible = True
                     End If
-                    If GetCloseButton().Checked Then
+                    If mnuEditor_linenumbers.Checked Then
                         .LineNumberMarginVisible = True
                     End If
-                    If GetSaveButton().Checked Then
+                    If mnuEditor_wordwrap.Checked Then
                         .WordWrap = CType(-1, WordWrapType)
                     End If
-                    If GetBackButton().Checked Then
+                    If mnuEditor_indentation.Checked Then
                         .IndentationGuidesVisible = True
                     End If
-                    If GetForwardButton().Checked Then
+                    If mnuEditor_glyphs.Checked Then
                         .WordWrapGlyphVisible = True
                     End If
-                    If GetViewButton().Checked Then
+                    If mnuEditor_tabs.Checked Then
                         .Document.AutoConvertTabsToSpaces = True
                     End If
                 End With
@@ -113,59 +113,59 @@ Partial Public Class frm_main
                 ' The language is chosen from the tab text, which is the file name. This only
                 ' works because the new tab was selected above, so SelectedTab is this tab.
                 If TabStrip().SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492742)) Then
-                    FirstLabel().Text = StringLookup.ln(-1050492710)
+                    sbar_lbl_doctype.Text = StringLookup.ln(-1050492710)
                     ' The path is joined by plain concatenation, so the suffix string has to carry
                     ' its own leading separator. Two suffixes share this definition file.
                     xSynEdit.Document.LoadLanguageFromXml(Application.StartupPath + StringLookup.ln(-1050490939), 0)
                 End If
                 If TabStrip().SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492721)) Then
-                    FirstLabel().Text = StringLookup.ln(-1050492710)
+                    sbar_lbl_doctype.Text = StringLookup.ln(-1050492710)
                     xSynEdit.Document.LoadLanguageFromXml(Application.StartupPath + StringLookup.ln(-1050490939), 0)
                 End If
                 If TabStrip().SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492148)) Then
-                    FirstLabel().Text = StringLookup.ln(-1050492133)
+                    sbar_lbl_doctype.Text = StringLookup.ln(-1050492133)
                     xSynEdit.Document.LoadLanguageFromXml(Application.StartupPath + StringLookup.ln(-1050490973), 0)
                 End If
                 If TabStrip().SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492421)) Then
-                    FirstLabel().Text = StringLookup.ln(-1050491000)
+                    sbar_lbl_doctype.Text = StringLookup.ln(-1050491000)
                     xSynEdit.Document.LoadLanguageFromXml(Application.StartupPath + StringLookup.ln(-1050490987), 0)
                 End If
                 If TabStrip().SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492746)) Then
-                    FirstLabel().Text = StringLookup.ln(-1050492788)
+                    sbar_lbl_doctype.Text = StringLookup.ln(-1050492788)
                     xSynEdit.Document.LoadLanguageFromXml(Application.StartupPath + StringLookup.ln(-1050491022), 0)
                 End If
                 If TabStrip().SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492771)) Then
-                    FirstLabel().Text = StringLookup.ln(-1050492823)
+                    sbar_lbl_doctype.Text = StringLookup.ln(-1050492823)
                     xSynEdit.Document.LoadLanguageFromXml(Application.StartupPath + StringLookup.ln(-1050491022), 0)
                 End If
                 If TabStrip().SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492850)) Then
-                    FirstLabel().Text = StringLookup.ln(-1050492859)
+                    sbar_lbl_doctype.Text = StringLookup.ln(-1050492859)
                     xSynEdit.Document.LoadLanguageFromXml(Application.StartupPath + StringLookup.ln(-1050491041), 0)
                 End If
                 ' These three types get a status label but no language definition, so they open as
                 ' plain text.
                 If TabStrip().SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492922)) Then
-                    FirstLabel().Text = StringLookup.ln(-1050491100)
+                    sbar_lbl_doctype.Text = StringLookup.ln(-1050491100)
                 End If
                 If TabStrip().SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050485559)) Then
-                    FirstLabel().Text = StringLookup.ln(-1050491132)
+                    sbar_lbl_doctype.Text = StringLookup.ln(-1050491132)
                 End If
                 If TabStrip().SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492870)) Then
-                    FirstLabel().Text = StringLookup.ln(-1050492879)
+                    sbar_lbl_doctype.Text = StringLookup.ln(-1050492879)
                 End If
                 If TabStrip().SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492742)) Or TabStrip().SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492721)) Or TabStrip().SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492421)) Then
-                    If GetToolBar().Visible = True Then
+                    If dock_browser.Visible = True Then
                         ' On Error Resume Next stays in force until the procedure ends, so any
                         ' error from here on is skipped silently, including in the match loop, the
                         ' Modified reset and Focus.
                         On Error Resume Next
-                        GetPageBrowser().Navigate(CStr(xSynEdit.Tag))
-                        GetPreviewBrowser().Navigate(CStr(xSynEdit.Tag))
+                        browser_ie.Navigate(CStr(xSynEdit.Tag))
+                        browser_ff.Navigate(CStr(xSynEdit.Tag))
                         xSearchResult = FindMatches(StringLookup.ln(-1050500217), xSynEdit.Text)
                         ' Each match overwrites the toolbar text, so only the last match remains.
                         ' No matches leaves the text unchanged.
                         For Each search In xSearchResult
-                            GetToolBar().Text = StringLookup.ln(-1050492487) + search
+                            dock_browser.Text = StringLookup.ln(-1050492487) + search
                         Next
                     End If
                 End If
@@ -209,13 +209,13 @@ Partial Public Class frm_main
                     xSynEdits.Document.SaveFile(CStr(xSynEdits.Tag), LineTerminator.CarriageReturnNewline)
                 End If
                 xSynEdits.Document.Modified = False
-                GetRefreshButton().Enabled = False
-                GetPreviewBrowser().Reload()
-                GetPageBrowser().Refresh()
+                mnuFile_save.Enabled = False
+                browser_ff.Reload()
+                browser_ie.Refresh()
             Else
                 ' When several If blocks match, the last one sets the filter. When none match,
                 ' Filter keeps whatever this dialog object held before.
-                With GetSaveDialog()
+                With save_file_dialog
                     If TabStrip().SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492148)) Then
                         .Filter = StringLookup.ln(-1050491789)
                     End If
@@ -271,12 +271,12 @@ Partial Public Class frm_main
                 If TabStrip().SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492742)) Or _
                 TabStrip().SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492721)) Or _
                 TabStrip().SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492421)) Then
-                    If GetToolBar().Visible = True Then
+                    If dock_browser.Visible = True Then
                         ' On Error Resume Next stays in force through the search loop below and
                         ' for every later tab in this loop.
                         On Error Resume Next
-                        GetPageBrowser().Navigate(CStr(xSynEdits.Tag))
-                        GetPreviewBrowser().Navigate(CStr(xSynEdits.Tag))
+                        browser_ie.Navigate(CStr(xSynEdits.Tag))
+                        browser_ff.Navigate(CStr(xSynEdits.Tag))
                     End If
                 End If
             End If
@@ -284,7 +284,7 @@ Partial Public Class frm_main
             ' the saved text.
             xSearchResult = FindMatches(StringLookup.ln(-1050500217), xSynEdits.Text)
             For Each search In xSearchResult
-                GetToolBar().Text = StringLookup.ln(-1050492487) + search
+                dock_browser.Text = StringLookup.ln(-1050492487) + search
             Next
         Next
         Exit Sub
@@ -311,7 +311,7 @@ end_func:
 
         If TabStrip().Tabs.Count > 0 Then
             For Each xSynEdits In TabStrip().SelectedTab.AttachedControl.Controls
-                With GetSaveDialog()
+                With save_file_dialog
                     If TabStrip().SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492148)) Then
                         .Filter = StringLookup.ln(-1050491789)
                     End If
@@ -349,7 +349,7 @@ end_func:
                         If Path.GetDirectoryName(CStr(xSynEdits.Tag)) = StringLookup.ln(-1050527065) + GetFolderTextBox().Text Then
                             load_files_explorer_tree()
                         End If
-                        If GetToolBar().Visible = True Then
+                        If dock_browser.Visible = True Then
                             If TabStrip().SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492742)) Or _
                             TabStrip().SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492721)) Or _
                             TabStrip().SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492421)) Then
@@ -357,8 +357,8 @@ end_func:
                                 ' procedure, including the later tree reload, Focus and the match
                                 ' loop.
                                 On Error Resume Next
-                                GetPageBrowser().Navigate(CStr(xSynEdits.Tag))
-                                GetPreviewBrowser().Navigate(CStr(xSynEdits.Tag))
+                                browser_ie.Navigate(CStr(xSynEdits.Tag))
+                                browser_ff.Navigate(CStr(xSynEdits.Tag))
                             End If
                         End If
                     Else
@@ -371,7 +371,7 @@ end_func:
                 End With
                 xSearchResult = FindMatches(StringLookup.ln(-1050500217), xSynEdits.Text)
                 For Each search In xSearchResult
-                    GetToolBar().Text = StringLookup.ln(-1050492487) + search
+                    dock_browser.Text = StringLookup.ln(-1050492487) + search
                 Next
             Next
         Else

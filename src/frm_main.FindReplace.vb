@@ -14,7 +14,7 @@ Partial Public Class frm_main
         ' instigate the saving of the settings to the xml file
         Dim xdoc As XElement = XElement.Load(_settingsFilePath)
         Dim _settingsNodes = From qry In xdoc.Elements(StringLookup.ln(-1050529437))
-        chkbox_confirmquit.Checked = False
+        mnuWindow_search.Checked = False
         ' Indexing a LINQ query in VB returns Nothing when the root has no settings child, and
         ' SetValue then throws. SetValue replaces all of the element's content, so any child nodes
         ' under it are dropped.
@@ -23,7 +23,7 @@ Partial Public Class frm_main
         ' The form's AcceptButton is cleared so Enter no longer triggers a button once the bar has
         ' closed.
         AcceptButton = Nothing
-        chkbox_confirmquit.Checked = False
+        mnuWindow_search.Checked = False
     End Sub
 
     Public Sub load_snippets()

@@ -14,22 +14,22 @@ Partial Public Class frm_main
         btn_stop.Hide() 'hide stop Button
 
         'get capslock state
-        Dim lbl_capslock As DevComponents.DotNetBar.LabelItem = GetTitleLabel
+        Dim lbl_capslock As DevComponents.DotNetBar.LabelItem = sbar_lbl_caps
         ' The lock indicators are set once at load because the key handler only refreshes them
         ' after a key press. Bold means on and regular means off.
         If My.Computer.Keyboard.CapsLock = True Then
-            lbl_capslock.Font = New Font(bar_status.Font, FontStyle.Bold)
+            lbl_capslock.Font = New Font(sbar.Font, FontStyle.Bold)
         Else
-            lbl_capslock.Font = New Font(bar_status.Font, FontStyle.Regular)
+            lbl_capslock.Font = New Font(sbar.Font, FontStyle.Regular)
         End If
         lbl_capslock = Nothing 'release capslock object
 
         'get numlock state
-        Dim lbl_numlock As DevComponents.DotNetBar.LabelItem = GetCountLabel
+        Dim lbl_numlock As DevComponents.DotNetBar.LabelItem = sbar_lbl_num
         If My.Computer.Keyboard.NumLock = True Then
-            lbl_numlock.Font = New Font(bar_status.Font, FontStyle.Bold)
+            lbl_numlock.Font = New Font(sbar.Font, FontStyle.Bold)
         Else
-            lbl_numlock.Font = New Font(bar_status.Font, FontStyle.Regular)
+            lbl_numlock.Font = New Font(sbar.Font, FontStyle.Regular)
         End If
         lbl_numlock = Nothing 'release numlock object
 
@@ -110,35 +110,35 @@ Partial Public Class frm_main
         End If
 
         'get capslock state
-        Dim lbl_capslock As DevComponents.DotNetBar.LabelItem = GetTitleLabel
+        Dim lbl_capslock As DevComponents.DotNetBar.LabelItem = sbar_lbl_caps
         If My.Computer.Keyboard.CapsLock Then
-            lbl_capslock.Font = New Font(bar_status.Font, FontStyle.Bold)
+            lbl_capslock.Font = New Font(sbar.Font, FontStyle.Bold)
         Else
-            lbl_capslock.Font = New Font(bar_status.Font, FontStyle.Regular)
+            lbl_capslock.Font = New Font(sbar.Font, FontStyle.Regular)
         End If
         lbl_capslock = Nothing 'release capslock object
 
         'get numlock state
-        Dim lbl_numlock As DevComponents.DotNetBar.LabelItem = GetCountLabel
+        Dim lbl_numlock As DevComponents.DotNetBar.LabelItem = sbar_lbl_num
         If My.Computer.Keyboard.NumLock Then
-            lbl_numlock.Font = New Font(bar_status.Font, FontStyle.Bold)
+            lbl_numlock.Font = New Font(sbar.Font, FontStyle.Bold)
         Else
-            lbl_numlock.Font = New Font(bar_status.Font, FontStyle.Regular)
+            lbl_numlock.Font = New Font(sbar.Font, FontStyle.Regular)
         End If
         lbl_numlock = Nothing 'release numlock object
 
 
         'get insert state
         If e.KeyData = Keys.Insert Then
-            Dim lbl_textmode As DevComponents.DotNetBar.LabelItem = GetUrlLabel
+            Dim lbl_textmode As DevComponents.DotNetBar.LabelItem = sbar_lbl_ins
             ' Any label text other than "Overwrite" counts as Insert, so the first press always
             ' switches to Overwrite.
             If lbl_textmode.Text <> "Overwrite" Then
                 lbl_textmode.Text = "Overwrite"
-                lbl_textmode.Font = New Font(bar_status.Font, FontStyle.Bold)
+                lbl_textmode.Font = New Font(sbar.Font, FontStyle.Bold)
             Else
                 lbl_textmode.Text = "Insert"
-                lbl_textmode.Font = New Font(bar_status.Font, FontStyle.Regular)
+                lbl_textmode.Font = New Font(sbar.Font, FontStyle.Regular)
             End If
             lbl_textmode = Nothing
         End If
@@ -218,33 +218,33 @@ Partial Public Class frm_main
             ' not listed here, including .php, clear the label.
             Dim mylowtext As String = TabStrip.SelectedTab.Text.ToLower()
             If mylowtext.EndsWith(".txt") Then
-                FirstLabel.Text = "Text document"
+                sbar_lbl_doctype.Text = "Text document"
             Else
                 If mylowtext.EndsWith(".lua") Then
-                    FirstLabel.Text = "Lua script"
+                    sbar_lbl_doctype.Text = "Lua script"
                 Else
                     If mylowtext.EndsWith(".htm") Then
-                        FirstLabel.Text = "HTML document"
+                        sbar_lbl_doctype.Text = "HTML document"
                     Else
                         If mylowtext.EndsWith(".html") Then
-                            FirstLabel.Text = "HTML document"
+                            sbar_lbl_doctype.Text = "HTML document"
                         Else
                             If mylowtext.EndsWith(".sql") Then
-                                FirstLabel.Text = "SQL script"
+                                sbar_lbl_doctype.Text = "SQL script"
                             Else
                                 If mylowtext.EndsWith(".xml") Then
-                                    FirstLabel.Text = "XML document"
+                                    sbar_lbl_doctype.Text = "XML document"
                                 Else
                                     If mylowtext.EndsWith(".css") Then
-                                        FirstLabel.Text = "Style sheet"
+                                        sbar_lbl_doctype.Text = "Style sheet"
                                     Else
                                         If mylowtext.EndsWith(".py") Then
-                                            FirstLabel.Text = "Python script"
+                                            sbar_lbl_doctype.Text = "Python script"
                                         Else
                                             If mylowtext.EndsWith(".js") Then
-                                                FirstLabel.Text = "JavaScript file"
+                                                sbar_lbl_doctype.Text = "JavaScript file"
                                             Else
-                                                FirstLabel.Text = String.Empty
+                                                sbar_lbl_doctype.Text = String.Empty
                                             End If
                                         End If
                                     End If
@@ -261,21 +261,21 @@ Partial Public Class frm_main
                 stc = TabStrip.SelectedTab
                 'Looking for changes
                 If nm.Document.Modified = True Then
-                    GetRefreshButton.Enabled = True
+                    mnuFile_save.Enabled = True
                 End If
                 ' Tag holds the file path of the editor. CStr turns a Nothing tag into an empty
                 ' string, so unsaved documents skip the preview.
                 If CStr(nm.Tag) <> String.Empty Then
                     If stc.Text.ToLower.EndsWith(".html") = True Or stc.Text.ToLower.EndsWith(".htm") = True Or stc.Text.ToLower.EndsWith(".php") = True Then
-                        If GetToolBar.Visible = True Then
+                        If dock_browser.Visible = True Then
                             If ProcessesRunning("php-cgi") >= 1 And nm.Tag.ToString.ToLower.Contains("php") Then
-                                GetPageBrowser.Navigate("file://" & CStr(nm.Tag))
-                                WebBrowser3.Navigate("file://" & CStr(nm.Tag))
+                                browser_ie.Navigate("file://" & CStr(nm.Tag))
+                                browser_ff.Navigate("file://" & CStr(nm.Tag))
                             Else
                                 'Goto webpage
                                 On Error Resume Next
-                                GetPageBrowser.Navigate(CStr(nm.Tag))
-                                WebBrowser3.Navigate(CStr(nm.Tag))
+                                browser_ie.Navigate(CStr(nm.Tag))
+                                browser_ff.Navigate(CStr(nm.Tag))
                             End If
                             'Navigate to HREF tag entries
                             'Find HREF ENTRIES in source code editor
@@ -286,7 +286,7 @@ Partial Public Class frm_main
                             For Each locatehref As String In mywordlist
                                 ' Each match overwrites the toolbar text, so only the last href
                                 ' stays visible. With no matches the text is left as it was.
-                                GetToolBar.Text = "href=" & locatehref
+                                dock_browser.Text = "href=" & locatehref
                             Next
                         End If
                     End If
@@ -295,17 +295,17 @@ Partial Public Class frm_main
                 ' This recomputes the refresh button from the same flag, so the earlier enable
                 ' above has no lasting effect.
                 If nm.Document.Modified = True Then
-                    GetRefreshButton.Enabled = True
+                    mnuFile_save.Enabled = True
                 Else
-                    GetRefreshButton.Enabled = False
+                    mnuFile_save.Enabled = False
                 End If
-                Dim lbl_textmode As DevComponents.DotNetBar.LabelItem = GetUrlLabel
+                Dim lbl_textmode As DevComponents.DotNetBar.LabelItem = sbar_lbl_ins
                 If nm.OverwriteMode = True Then
                     lbl_textmode.Text = "Overwrite"
-                    lbl_textmode.Font = New Font(bar_status.Font, FontStyle.Bold)
+                    lbl_textmode.Font = New Font(sbar.Font, FontStyle.Bold)
                 Else
                     lbl_textmode.Text = "Insert"
-                    lbl_textmode.Font = New Font(bar_status.Font, FontStyle.Regular)
+                    lbl_textmode.Font = New Font(sbar.Font, FontStyle.Regular)
                 End If
                 lbl_textmode = Nothing
                 ' Focus returns to the editor of the newly selected tab.
@@ -323,7 +323,7 @@ Partial Public Class frm_main
             'Change application title
             Me.Text = BaseTitle & " - Untitled"
             'Disable Menuitem_2, Cut item
-            GetRefreshButton.Enabled = False
+            mnuFile_save.Enabled = False
             'Disable menuitem_2, Undo
             GetStopButton.Enabled = False
         Else
@@ -332,7 +332,7 @@ Partial Public Class frm_main
                 'Change application title
                 Me.Text = BaseTitle
                 'Disable menuitem_2, Cut item
-                GetRefreshButton.Enabled = False
+                mnuFile_save.Enabled = False
                 'Disable menuitem_2, undo
                 GetStopButton.Enabled = False
             End If
@@ -371,11 +371,11 @@ Partial Public Class frm_main
         '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''    
         'START ---- Restore webbrowser2 state to default, page not found
         '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
-        If GetToolBar.Visible = True Then
+        If dock_browser.Visible = True Then
             Dim selection As String
             selection = "about:blank"
-            WebBrowser3.Navigate(selection)
-            GetPageBrowser.Navigate(selection)
+            browser_ff.Navigate(selection)
+            browser_ie.Navigate(selection)
         Else
             Exit Sub
         End If
@@ -386,11 +386,11 @@ Partial Public Class frm_main
 
     Private Sub OnCreateFileClick(sender As Object, e As EventArgs)
         Me.AcceptButton = true_button 'set accept button to true_button
-        bar_settings.AutoHide = False 'disable expandable splitter
-        bar_settings.Visible = True 'toggle toolwindow
+        dock_project.AutoHide = False 'disable expandable splitter
+        dock_project.Visible = True 'toggle toolwindow
         mnu_toolwin_setting.Visible = True 'make menuitem visible
         mnu_toolwin_webbrowser.Visible = True 'make menuitem visible
-        ThirtiethButton.Checked = True 'check menuitem
+        mnuWindow_projectmanager.Checked = True 'check menuitem
 
         RecalcAllLayouts()
 
@@ -411,10 +411,10 @@ Partial Public Class frm_main
         'check database if it is valid
         If System.IO.File.Exists(xmlfilesetting.Descendants("database").Nodes()(0).ToString()) Then
             Me.AcceptButton = true_button_project 'set accept button to true_button_project
-            bar_settings.Visible = True 'toggle toolwindow
+            dock_project.Visible = True 'toggle toolwindow
             mnu_toolwin_setting.Visible = True 'make menuitem visible
             mnu_toolwin_webbrowser.Visible = True 'make menuitem visible
-            ThirtiethButton.Checked = True 'check menuitem
+            mnuWindow_projectmanager.Checked = True 'check menuitem
 
 
             ' The settings file is read again here, so filecontent is written to the current file

@@ -17,29 +17,29 @@ Partial Public Class frm_main
             .Dock = DockStyle.Fill
             ' CSng throws if the size combo's text is not a number, for example an empty string,
             ' so such text is not used.
-            If IsNumeric(Me.SecondComboBox.Text) AndAlso CSng(Me.SecondComboBox.Text) > 0 Then
-                .Font = New Font(Me.FirstComboBox.Text, CSng(Me.SecondComboBox.Text))
+            If IsNumeric(Me.mnu_cbo_fontsize.Text) AndAlso CSng(Me.mnu_cbo_fontsize.Text) > 0 Then
+                .Font = New Font(Me.mnu_cbo_font.Text, CSng(Me.mnu_cbo_fontsize.Text))
             Else
                 ' A size that is no number, or not above zero, leaves the editor's own font.
                 MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
             Me.conmnubar_xsyn.SetContextMenuEx(newxsyn, Me.conmnu_xsyn)
-            If Me.GetOpenButton().Checked Then
+            If Me.mnuEditor_line.Checked Then
                 .CurrentLineHighlightingVisible = True
             End If
-            If Me.GetCloseButton().Checked Then
+            If Me.mnuEditor_linenumbers.Checked Then
                 .LineNumberMarginVisible = True
             End If
-            If Me.GetSaveButton().Checked Then
+            If Me.mnuEditor_wordwrap.Checked Then
                 .WordWrap = CType(-1, WordWrapType)
             End If
-            If Not Me.GetBackButton().Checked Then
+            If Not Me.mnuEditor_indentation.Checked Then
                 .IndentationGuidesVisible = False
             End If
-            If Me.GetForwardButton().Checked Then
+            If Me.mnuEditor_glyphs.Checked Then
                 .WordWrapGlyphVisible = True
             End If
-            If Me.GetViewButton().Checked Then
+            If Me.mnuEditor_tabs.Checked Then
                 .Document.AutoConvertTabsToSpaces = True
             End If
             .RendererResolved.CurrentLineHighlightExtendsToMargins = True
@@ -57,41 +57,41 @@ Partial Public Class frm_main
         ' than one, the later block's label, template and language win. Matching is case-sensitive
         ' except for vbhtml, so "page.PHP" loads nothing.
         If Me.TabStrip.SelectedTab.Text.EndsWith(".css") Then
-            Me.FirstLabel.Text = "Css and Css3"
+            Me.sbar_lbl_doctype.Text = "Css and Css3"
             newxsyn.Document.LoadLanguageFromXml(Application.StartupPath & "\langs\css.xml", 0)
         End If
         If Me.TabStrip.SelectedTab.Text.EndsWith(".html") Then
-            Me.FirstLabel.Text = "HTML"
+            Me.sbar_lbl_doctype.Text = "HTML"
             newxsyn.Document.LoadLanguageFromXml(Application.StartupPath & "\langs\html.xml", 0)
         End If
 
         ' There is no leading dot here or for "aspx", so any title ending in those letters
         ' matches, for example "myphp".
         If Me.TabStrip.SelectedTab.Text.EndsWith("php") Then
-            Me.FirstLabel.Text = "Php5"
+            Me.sbar_lbl_doctype.Text = "Php5"
             newxsyn.Text = LoadDecrypted(BaseFolder & "\default_templates\phpdefault.txt")
             newxsyn.Document.LoadLanguageFromXml(Application.StartupPath & "\langs\php.xml", 0)
         End If
 
         If Me.TabStrip.SelectedTab.Text.EndsWith("aspx") Then
-            Me.FirstLabel.Text = "AspDotNet"
+            Me.sbar_lbl_doctype.Text = "AspDotNet"
             newxsyn.Text = LoadDecrypted(BaseFolder & "\default_templates\aspdefault.txt")
             newxsyn.Document.LoadLanguageFromXml(Application.StartupPath & "\langs\aspx.xml", 0)
         End If
 
         If Me.TabStrip.SelectedTab.Text.EndsWith(".xml") Then
-            Me.FirstLabel.Text = "Xml and Html"
+            Me.sbar_lbl_doctype.Text = "Xml and Html"
             newxsyn.Text = LoadDecrypted(BaseFolder & "\default_templates\xmldefault.txt")
             newxsyn.Document.LoadLanguageFromXml(Application.StartupPath & "\langs\xml.xml", 0)
         End If
 
         If Me.TabStrip.SelectedTab.Text.ToLower.EndsWith("vbhtml") Then
-            Me.FirstLabel.Text = "xhtml"
+            Me.sbar_lbl_doctype.Text = "xhtml"
             newxsyn.Document.LoadLanguageFromXml(Application.StartupPath & "\langs\xml.xml", 0)
         End If
 
         If Me.TabStrip.SelectedTab.Text.EndsWith(".java") Then
-            Me.FirstLabel.Text = "Class File"
+            Me.sbar_lbl_doctype.Text = "Class File"
             newxsyn.Text = LoadDecrypted(BaseFolder & "")
             newxsyn.Document.LoadLanguageFromXml(Application.StartupPath & "\langs\classfile.xml", 0)
         End If

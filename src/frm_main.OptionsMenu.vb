@@ -12,13 +12,13 @@ Partial Public Class frm_main
         Dim doc As XElement = XElement.Load(_settingsFilePath)
         Dim xXMLdata = From data As XElement In doc.Elements(StringLookup.ln(-1050529675))
                        Select data
-        Dim toolbarCheck = GetSaveButton.Checked
-        ' Only when GetSaveButton is checked does anything change. Otherwise only a message is
+        Dim toolbarCheck = mnuEditor_wordwrap.Checked
+        ' Only when mnuEditor_wordwrap is checked does anything change. Otherwise only a message is
         ' shown, and neither the menu state nor the settings file is touched.
         If toolbarCheck = False Then
             MessageBoxEx.Show(StringLookup.ln(-1050529722), StringLookup.ln(-1050506557), MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
-            Dim objMenuItem = GetForwardButton
+            Dim objMenuItem = mnuEditor_glyphs
             Dim objAdded As Boolean = objMenuItem.Checked
             If objAdded = True Then
                 objMenuItem.Checked = False
@@ -72,12 +72,12 @@ Partial Public Class frm_main
             ' The first value is written on the branch that turns the option off. Every toggle
             ' handler uses the same pair.
             xXMLdata(0).SetValue(StringLookup.ln(-1050527102))
-            clockLabel.Enabled = False
+            cmb_prj_textencoding.Enabled = False
         Else
             objMenuItem.Checked = True
             toolStrip_clock.Checked = True
             xXMLdata(0).SetValue(StringLookup.ln(-1050492643))
-            clockLabel.Enabled = True
+            cmb_prj_textencoding.Enabled = True
         End If
         objMenuItem = Nothing
         doc.Save(_settingsFilePath)
@@ -93,7 +93,7 @@ Partial Public Class frm_main
                     For Each myControl As SyntaxEditor In tabPanel.Controls
                         ' CSng follows the current culture, so "10.5" becomes 10.5 only where
                         ' "." is the decimal mark. Non-numeric text throws.
-                        myControl.Font = New Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
+                        myControl.Font = New Font(mnu_cbo_font.Text, CSng(mnu_cbo_fontsize.Text))
 
                     Next
                 Catch ex As Exception
@@ -106,7 +106,7 @@ Partial Public Class frm_main
         Dim doc As XElement = XElement.Load(_settingsFilePath)
         Dim xXMLdata = From data As XElement In doc.Elements(StringLookup.ln(-1050529294))
                        Select data
-        xXMLdata(0).SetValue(FirstComboBox.Text)
+        xXMLdata(0).SetValue(mnu_cbo_font.Text)
         doc.Save(_settingsFilePath)
 
     End Sub
@@ -119,7 +119,7 @@ Partial Public Class frm_main
 
                     ' There is no Try here, so a non-numeric size throws before the size is
                     ' saved. The settings file keeps its old value.
-                    myControl.Font = New Font(FirstComboBox.Text, CSng(SecondComboBox.Text))
+                    myControl.Font = New Font(mnu_cbo_font.Text, CSng(mnu_cbo_fontsize.Text))
 
                 Next
             End If
@@ -130,7 +130,7 @@ Partial Public Class frm_main
             Select data
         ' This handler stores only the size text. The family is stored by
         ' ApplyEditorFontName under a different element.
-        xXMLdata(0).SetValue(SecondComboBox.Text)
+        xXMLdata(0).SetValue(mnu_cbo_fontsize.Text)
         doc.Save(_settingsFilePath)
     End Sub
 
@@ -141,22 +141,22 @@ Partial Public Class frm_main
             Select data
 
         ' AutoHide is cleared before the visibility change, on both branches.
-        GetToolBar.AutoHide = False
+        dock_browser.AutoHide = False
 
-        Dim objMenuItem = GetNewTabButton
+        Dim objMenuItem = mnuWindow_browsermanager
         Dim objAdded As Boolean = objMenuItem.Checked
         If objAdded = True Then
             objMenuItem.Checked = False
             ' Bar, dock item and container are switched together so they never disagree.
-            Me.GetToolBar.Visible = False
-            Me.GetDockItem.Visible = False
-            Me.GetDockContainer.Visible = False
+            Me.dock_browser.Visible = False
+            Me.dock_browser_container.Visible = False
+            Me.dock_browser_panel.Visible = False
             xXMLdata(0).SetValue(StringLookup.ln(-1050527102))
         Else
             objMenuItem.Checked = True
-            Me.GetToolBar.Visible = True
-            Me.GetDockItem.Visible = True
-            Me.GetDockContainer.Visible = True
+            Me.dock_browser.Visible = True
+            Me.dock_browser_container.Visible = True
+            Me.dock_browser_panel.Visible = True
             xXMLdata(0).SetValue(StringLookup.ln(-1050492643))
         End If
         objMenuItem = Nothing
@@ -173,21 +173,21 @@ Partial Public Class frm_main
             From data As XElement In doc.Elements(StringLookup.ln(-1050529369))
             Select data
 
-        outlineBar.AutoHide = False
+        dock_color.AutoHide = False
 
-        Dim objMenuItem = TwentyNinthButton
+        Dim objMenuItem = mnuWindow_colormanager
         Dim objAdded As Boolean = objMenuItem.Checked
         If objAdded = True Then
             objMenuItem.Checked = False
-            Me.outlineBar.Visible = False
-            Me.outlineDockItem.Visible = False
-            Me.outlineDockContainer.Visible = False
+            Me.dock_color.Visible = False
+            Me.dock_color_container.Visible = False
+            Me.dock_color_panel.Visible = False
             xXMLdata(0).SetValue(StringLookup.ln(-1050527102))
         Else
             objMenuItem.Checked = True
-            Me.outlineBar.Visible = True
-            Me.outlineDockItem.Visible = True
-            Me.outlineDockContainer.Visible = True
+            Me.dock_color.Visible = True
+            Me.dock_color_container.Visible = True
+            Me.dock_color_panel.Visible = True
             xXMLdata(0).SetValue(StringLookup.ln(-1050492643))
         End If
         objMenuItem = Nothing
@@ -202,21 +202,21 @@ Partial Public Class frm_main
             From data As XElement In doc.Elements(StringLookup.ln(-1050492664))
             Select data
 
-        toolboxBar.AutoHide = False
+        dock_project.AutoHide = False
 
-        Dim objMenuItem = ThirtiethButton
+        Dim objMenuItem = mnuWindow_projectmanager
         Dim objAdded As Boolean = objMenuItem.Checked
         If objAdded = True Then
             objMenuItem.Checked = False
-            Me.toolboxBar.Visible = False
-            Me.toolboxDockItem.Visible = False
-            Me.toolboxDockContainer.Visible = False
+            Me.dock_project.Visible = False
+            Me.dock_project_container.Visible = False
+            Me.dock_project_panel.Visible = False
             xXMLdata(0).SetValue(StringLookup.ln(-1050527102))
         Else
             objMenuItem.Checked = True
-            Me.toolboxBar.Visible = True
-            Me.toolboxDockItem.Visible = True
-            Me.toolboxDockContainer.Visible = True
+            Me.dock_project.Visible = True
+            Me.dock_project_container.Visible = True
+            Me.dock_project_panel.Visible = True
             xXMLdata(0).SetValue(StringLookup.ln(-1050492643))
         End If
         objMenuItem = Nothing
@@ -231,21 +231,21 @@ Partial Public Class frm_main
             From data As XElement In doc.Elements(StringLookup.ln(-1050529398))
             Select data
 
-        snippetsBar.AutoHide = False
+        dock_snippit.AutoHide = False
 
-        Dim objMenuItem = snippetsButton
+        Dim objMenuItem = mnuWindow_snippitmanager
         Dim objAdded As Boolean = objMenuItem.Checked
         If objAdded = True Then
             objMenuItem.Checked = False
-            Me.snippetsBar.Visible = False
-            Me.snippetsDockItem.Visible = False
-            Me.snippetsDockContainer.Visible = False
+            Me.dock_snippit.Visible = False
+            Me.dock_snippit_container.Visible = False
+            Me.dock_snippit_panel.Visible = False
             xXMLdata(0).SetValue(StringLookup.ln(-1050527102))
         Else
             objMenuItem.Checked = True
-            Me.snippetsBar.Visible = True
-            Me.snippetsDockItem.Visible = True
-            Me.snippetsDockContainer.Visible = True
+            Me.dock_snippit.Visible = True
+            Me.dock_snippit_container.Visible = True
+            Me.dock_snippit_panel.Visible = True
             xXMLdata(0).SetValue(StringLookup.ln(-1050492643))
         End If
         objMenuItem = Nothing
@@ -260,20 +260,20 @@ Partial Public Class frm_main
             From data As XElement In doc.Elements(StringLookup.ln(-1050529377))
             Select data
 
-        Dim objMenuItem = projectsButton
+        Dim objMenuItem = mnuWindow_referencelist
         Dim objAdded As Boolean = objMenuItem.Checked
         If objAdded = True Then
             objMenuItem.Checked = False
             ' Hiding only calls Hide on the bar, while showing sets the bar, dock item and
             ' container visible and relays out the container before the shared relayout.
-            Me.projectsBar.Hide()
+            Me.dock_references.Hide()
             xXMLdata(0).SetValue(StringLookup.ln(-1050527102))
         Else
             objMenuItem.Checked = True
-            Me.projectsBar.Visible = True
-            Me.projectsDockItem.Visible = True
-            Me.projectsDockContainer.Visible = True
-            Me.projectsDockContainer.RecalcLayout()
+            Me.dock_references.Visible = True
+            Me.dock_refer_container.Visible = True
+            Me.dock_refer_panel.Visible = True
+            Me.dock_refer_panel.RecalcLayout()
             xXMLdata(0).SetValue(StringLookup.ln(-1050492643))
         End If
         objMenuItem = Nothing
@@ -285,7 +285,7 @@ Partial Public Class frm_main
         ' When the find panel is already showing, the input only gets focus. The button state
         ' and the setting are left alone, so the hide branch runs only while the container is
         ' hidden.
-        If Me.findDockContainer.Visible = True Then
+        If Me.dock_search_panel.Visible = True Then
             findInput.Focus()
         Else
             Dim doc As XElement = XElement.Load(_settingsFilePath)
@@ -294,16 +294,16 @@ Partial Public Class frm_main
                 From data As XElement In doc.Elements(StringLookup.ln(-1050529437))
                 Select data
 
-            If findButton.Checked = True Then
-                findButton.Checked = False
-                Me.findBar.Hide()
+            If mnuWindow_search.Checked = True Then
+                mnuWindow_search.Checked = False
+                Me.dock_search.Hide()
                 xXMLdata(0).SetValue(StringLookup.ln(-1050527102))
             Else
-                findButton.Checked = True
-                Me.findBar.Visible = True
-                Me.findDockItem.Visible = True
-                Me.findDockContainer.Visible = True
-                findButton.Checked = True
+                mnuWindow_search.Checked = True
+                Me.dock_search.Visible = True
+                Me.dock_search_container.Visible = True
+                Me.dock_search_panel.Visible = True
+                mnuWindow_search.Checked = True
                 RecalcAllLayouts()
                 xXMLdata(0).SetValue(StringLookup.ln(-1050492643))
                 findInput.Focus()
@@ -320,14 +320,14 @@ Partial Public Class frm_main
     ''' on.
     ''' </summary>
     Private Sub RecalcAllLayouts()
-        topSearchPanel.RecalcLayout()
-        snippetsPanel.RecalcLayout()
-        projectsPanel.RecalcLayout()
-        favoritesPanel.RecalcLayout()
-        outputPanel.RecalcLayout()
-        commandLinePanel.RecalcLayout()
-        framesPanel.RecalcLayout()
-        ProfileTabsPanel.RecalcLayout()
+        dock_top.RecalcLayout()
+        dock_panel_left.RecalcLayout()
+        dock_left.RecalcLayout()
+        dock_right.RecalcLayout()
+        dock_bottom.RecalcLayout()
+        dock_panel_bottom.RecalcLayout()
+        dock_panel_top.RecalcLayout()
+        dock_panel_right.RecalcLayout()
 
     End Sub
 
@@ -342,13 +342,13 @@ Partial Public Class frm_main
         Dim objAdded As Boolean = objMenuItem.Checked
         If objAdded = True Then
             objMenuItem.Checked = False
-            GetFolderTree.FullRowSelect = False
+            explorer_tree.FullRowSelect = False
             ' The save happens inside each branch rather than once after the If.
             xXMLdata(0).SetValue(StringLookup.ln(-1050527102))
             doc.Save(_settingsFilePath)
         Else
             objMenuItem.Checked = True
-            GetFolderTree.FullRowSelect = True
+            explorer_tree.FullRowSelect = True
 
             xXMLdata(0).SetValue(StringLookup.ln(-1050492643))
             doc.Save(_settingsFilePath)
@@ -367,12 +367,12 @@ Partial Public Class frm_main
         Dim objAdded As Boolean = objMenuItem.Checked
         If objAdded = True Then
             objMenuItem.Checked = False
-            GetFolderTree.ShowLines = False
+            explorer_tree.ShowLines = False
             xXMLdata(0).SetValue(StringLookup.ln(-1050527102))
             doc.Save(_settingsFilePath)
         Else
             objMenuItem.Checked = True
-            GetFolderTree.ShowLines = True
+            explorer_tree.ShowLines = True
             xXMLdata(0).SetValue(StringLookup.ln(-1050492643))
             doc.Save(_settingsFilePath)
         End If
@@ -468,7 +468,7 @@ Partial Public Class frm_main
 
 #Region "profiles"
     Private Sub ChooseProjectDatabase(sender As Object, e As EventArgs)
-        Dim objPic As OpenFileDialog = GetOpenDialog
+        Dim objPic As OpenFileDialog = open_file_dialog
         objPic.Title = StringLookup.ln(-1050529516)
         objPic.FileName = StringLookup.ln(-1050528062)
         objPic.Filter = StringLookup.ln(-1050528042)

@@ -18,7 +18,7 @@ Partial Public Class frm_main
     Private Sub OnProjectDockClosing(sender As Object, e As BarClosingEventArgs)
         ' Runs while the bar closes: the button is unchecked and "False" is written to the
         ' project dock's element together.
-        Me.ThirtiethButton.Checked = False
+        Me.mnuWindow_projectmanager.Checked = False
         Dim xmlDoc As XElement
         ' The settings file is loaded from disk and saved whole on each change. A value
         ' written by another handler since the last load is kept.
@@ -41,7 +41,7 @@ Partial Public Class frm_main
             settings_create_project()
         Else
             If MessageBoxEx.Show(nof1, titf1, MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = DialogResult.OK Then
-                With GetOpenDialog
+                With open_file_dialog
                     .Title = titf2
                     .FileName = FileName
                     .Filter = extbf1
@@ -71,10 +71,10 @@ Partial Public Class frm_main
             ElseIf .Items.Count = 0 Then
                 MessageBoxEx.Show(missprofile, prof1, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Else
-                btndockprojprop.AutoHide = False
-                btndockprojprop.Visible = True
-                dockbarprojprop.Visible = True
-                btndockfiles.Visible = True
+                dock_project.AutoHide = False
+                dock_project.Visible = True
+                dock_project_container.Visible = True
+                dock_project_panel.Visible = True
                 ' Project settings are saved before the database read, so they are saved even
                 ' when the query fails.
                 settings_save_project()
@@ -149,11 +149,11 @@ Partial Public Class frm_main
     End Sub
 
     Private Sub BrowseFolder(sender As Object, e As EventArgs)
-        Dim pat As FolderBrowserDialog = BrowserDialog
+        Dim pat As FolderBrowserDialog = browse_folder_dialog
         If pat.ShowDialog() = DialogResult.OK Then
             txb_file_path.Text = pat.SelectedPath
         End If
-        ' This clears only the local reference; BrowserDialog itself is kept. Cancelling
+        ' This clears only the local reference; browse_folder_dialog itself is kept. Cancelling
         ' leaves the path text unchanged.
         pat = Nothing
     End Sub
@@ -286,7 +286,7 @@ Partial Public Class frm_main
     End Sub
 
     Private Sub OnBrowserDockClosing(sender As Object, e As BarClosingEventArgs)
-        GetNewTabButton.Checked = False
+        mnuWindow_browsermanager.Checked = False
         Dim xmlDoc As XElement
         xmlDoc = XElement.Load(_settingsFilePath)
         Dim valueCollection = From data In xmlDoc.Elements(StringLookup.ln(-1050529326)) Select data
@@ -307,14 +307,14 @@ Partial Public Class frm_main
     End Function
 
     Private Sub ShowCurrentUrl(sender As Object, e As EventArgs)
-        txb_web_doc_url.Text = web_doc.Document.Url.ToString
+        txb_web_doc_url.Text = browser_ff.Document.Url.ToString
     End Sub
 
     Private Sub UpdateGeckoProgress(ByVal sender As Object, ByVal e As GeckoProgressEventArgs)
         Dim progressBar As ProgressBarItem = progess_web_doc
         progressBar.Visible = True
         ' Relayout after making the bar visible, so the toolstrip makes room for it.
-        toolstrip_web_doc.RecalcLayout()
+        dock_browser.RecalcLayout()
 
         ' Maximum is assigned before Value, so the value is set against the new range.
         progressBar.Maximum = e.MaximumProgress
@@ -331,7 +331,7 @@ Partial Public Class frm_main
     Private Sub UpdateWebProgress(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserProgressChangedEventArgs)
         Dim progressBar As ProgressBarItem = progress_web_doc2
         progressBar.Visible = True
-        toolstrip_web_doc.RecalcLayout()
+        dock_browser.RecalcLayout()
 
         progressBar.Maximum = e.MaximumProgress
 
@@ -343,15 +343,15 @@ Partial Public Class frm_main
     End Sub
 
     Private Sub UpdateUrlAfterLoad(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs)
-        txb_web_doc_url2.Text = GetPageBrowser.Document.Url.ToString
+        txb_web_doc_url2.Text = browser_ie.Document.Url.ToString
     End Sub
 
     Private Sub NavigateWebBrowser(sender As Object, e As EventArgs)
-        GetPageBrowser.Navigate(txb_web_doc_url2.Text)
+        browser_ie.Navigate(txb_web_doc_url2.Text)
     End Sub
 
     Private Sub NavigateGecko(sender As Object, e As EventArgs)
-        web_doc.Navigate(txb_web_doc_url.Text)
+        browser_ff.Navigate(txb_web_doc_url.Text)
     End Sub
 
     Private Sub SetIeAcceptButton(sender As Object, e As EventArgs)

@@ -22,55 +22,55 @@ Partial Public Class frm_main
         Select Case xmlDoc.Descendants(StringLookup.ln(-1050497687)).Nodes.ElementAtOrDefault(0).ToString
 
             Case StringLookup.ln(-1050528000)
-                Me.StyleManager1.ManagerStyle = DevComponents.DotNetBar.eStyle.Windows7Blue
+                Me.styler.ManagerStyle = DevComponents.DotNetBar.eStyle.Windows7Blue
                 Call uncheck_mnuStyle()
-                ThirtyThirdButton.Checked = True
+                mnuStyle_win7.Checked = True
 
             Case StringLookup.ln(-1050527969)
-                Me.StyleManager1.ManagerStyle = DevComponents.DotNetBar.eStyle.VisualStudio2010Blue
+                Me.styler.ManagerStyle = DevComponents.DotNetBar.eStyle.VisualStudio2010Blue
                 Call uncheck_mnuStyle()
-                mnuStyle_visualstudio2010blue.Checked = True
+                mnuStyle_darkblue.Checked = True
 
             Case StringLookup.ln(-1050527948)
-                Me.StyleManager1.ManagerStyle = DevComponents.DotNetBar.eStyle.Office2010Blue
+                Me.styler.ManagerStyle = DevComponents.DotNetBar.eStyle.Office2010Blue
                 Call uncheck_mnuStyle()
-                mnuStyle_office2010blue.Checked = True
+                mnuStyle_blue.Checked = True
 
             Case StringLookup.ln(-1050528530)
-                Me.StyleManager1.ManagerStyle = DevComponents.DotNetBar.eStyle.Office2010Silver
+                Me.styler.ManagerStyle = DevComponents.DotNetBar.eStyle.Office2010Silver
                 Call uncheck_mnuStyle()
-                ThirtyFourthButton.Checked = True
+                mnuStyle_silver.Checked = True
 
             Case StringLookup.ln(-1050528521)
-                Me.StyleManager1.ManagerStyle = DevComponents.DotNetBar.eStyle.Office2010Black
+                Me.styler.ManagerStyle = DevComponents.DotNetBar.eStyle.Office2010Black
                 Call uncheck_mnuStyle()
-                ThirtySixthButton.Checked = True
+                mnuStyle_black.Checked = True
 
             Case StringLookup.ln(-1050528517)
-                Me.StyleManager1.ManagerStyle = DevComponents.DotNetBar.eStyle.Office2007VistaGlass
+                Me.styler.ManagerStyle = DevComponents.DotNetBar.eStyle.Office2007VistaGlass
                 Call uncheck_mnuStyle()
-                ThirtyFifthButton.Checked = True
+                mnuStyle_vista.Checked = True
 
         End Select
 
         If xmlDoc.Descendants(StringLookup.ln(-1050529629)).Nodes.ElementAtOrDefault(0).ToString = StringLookup.ln(-1050492643) Then
-            GetOpenButton.Checked = True
+            mnuEditor_line.Checked = True
         End If
 
         If xmlDoc.Descendants(StringLookup.ln(-1050529659)).Nodes.ElementAtOrDefault(0).ToString = StringLookup.ln(-1050492643) Then
-            GetCloseButton.Checked = True
+            mnuEditor_linenumbers.Checked = True
         End If
 
         If xmlDoc.Descendants(StringLookup.ln(-1050529670)).Nodes.ElementAtOrDefault(0).ToString = StringLookup.ln(-1050492643) Then
-            GetSaveButton.Checked = True
+            mnuEditor_wordwrap.Checked = True
         End If
 
         If xmlDoc.Descendants(StringLookup.ln(-1050529609)).Nodes.ElementAtOrDefault(0).ToString = StringLookup.ln(-1050492643) Then
-            GetBackButton.Checked = True
+            mnuEditor_indentation.Checked = True
         End If
 
         If xmlDoc.Descendants(StringLookup.ln(-1050529675)).Nodes.ElementAtOrDefault(0).ToString = StringLookup.ln(-1050492643) Then
-            GetForwardButton.Checked = True
+            mnuEditor_glyphs.Checked = True
         End If
 
         If xmlDoc.Descendants(StringLookup.ln(-1050529777)).Nodes.ElementAtOrDefault(0).ToString = StringLookup.ln(-1050492643) Then
@@ -80,64 +80,64 @@ Partial Public Class frm_main
         End If
 
         If xmlDoc.Descendants(StringLookup.ln(-1050529685)).Nodes.ElementAtOrDefault(0).ToString = StringLookup.ln(-1050492643) Then
-            GetViewButton.Checked = True
+            mnuEditor_tabs.Checked = True
         End If
 
         If xmlDoc.Descendants(StringLookup.ln(-1050529326)).Nodes.ElementAtOrDefault(0).ToString = StringLookup.ln(-1050492643) Then
-            GetNewTabButton.Checked = True
-            GetToolBar.AutoHide = False
-            GetToolBar.Visible = True
-            GetDockContainer.Visible = True
-            GetDockItem.Visible = True
+            mnuWindow_browsermanager.Checked = True
+            dock_browser.AutoHide = False
+            dock_browser.Visible = True
+            dock_browser_panel.Visible = True
+            dock_browser_container.Visible = True
         Else
-            GetToolBar.Visible = False
+            dock_browser.Visible = False
         End If
 
         If xmlDoc.Descendants(StringLookup.ln(-1050529369)).Nodes.ElementAtOrDefault(0).ToString = StringLookup.ln(-1050492643) Then
-            TwentyNinthButton.Checked = True
-            SecondBar.AutoHide = False
-            SecondBar.Visible = True
-            SecondDockContainer.Visible = True
-            SecondDockItem.Visible = True
+            mnuWindow_colormanager.Checked = True
+            dock_color.AutoHide = False
+            dock_color.Visible = True
+            dock_color_panel.Visible = True
+            dock_color_container.Visible = True
         Else
-            SecondBar.Visible = False
+            dock_color.Visible = False
         End If
 
         If xmlDoc.Descendants(StringLookup.ln(-1050492664)).Nodes.ElementAtOrDefault(0).ToString = StringLookup.ln(-1050492643) Then
-            ThirtiethButton.Checked = True
-            ThirdBar.AutoHide = False
-            ThirdBar.Visible = True
-            ThirdDockContainer.Visible = True
-            ThirdDockItem.Visible = True
+            mnuWindow_projectmanager.Checked = True
+            dock_project.AutoHide = False
+            dock_project.Visible = True
+            dock_project_panel.Visible = True
+            dock_project_container.Visible = True
         Else
-            ThirdBar.Visible = False
+            dock_project.Visible = False
         End If
 
         If xmlDoc.Descendants(StringLookup.ln(-1050529377)).Nodes.ElementAtOrDefault(0).ToString = StringLookup.ln(-1050492643) Then
-            FourthBarButton.Checked = True
-            FourthBar.Visible = True
-            FourthDockContainer.Visible = True
-            FourthDockItem.Visible = True
+            mnuWindow_referencelist.Checked = True
+            dock_references.Visible = True
+            dock_refer_panel.Visible = True
+            dock_refer_container.Visible = True
         Else
-            FourthBar.Visible = False
+            dock_references.Visible = False
         End If
 
         If xmlDoc.Descendants(StringLookup.ln(-1050529398)).Nodes.ElementAtOrDefault(0).ToString = StringLookup.ln(-1050492643) Then
-            FifthBarButton.Checked = True
-            FifthBar.Visible = True
-            FifthDockContainer.Visible = True
-            FifthDockItem.Visible = True
+            mnuWindow_snippitmanager.Checked = True
+            dock_snippit.Visible = True
+            dock_snippit_panel.Visible = True
+            dock_snippit_container.Visible = True
         Else
-            FifthBar.Visible = False
+            dock_snippit.Visible = False
         End If
 
         If xmlDoc.Descendants(StringLookup.ln(-1050529437)).Nodes.ElementAtOrDefault(0).ToString = StringLookup.ln(-1050492643) Then
-            SixthBarButton.Checked = True
-            SixthBar.Visible = True
-            SixthDockContainer.Visible = True
-            SixthDockItem.Visible = True
+            mnuWindow_search.Checked = True
+            dock_search.Visible = True
+            dock_search_panel.Visible = True
+            dock_search_container.Visible = True
         Else
-            SixthBar.Visible = False
+            dock_search.Visible = False
         End If
 
         Select Case xmlDoc.Descendants(StringLookup.ln(-1050529452)).Nodes.ElementAtOrDefault(0).ToString
@@ -157,18 +157,18 @@ Partial Public Class frm_main
 
         If xmlDoc.Descendants(StringLookup.ln(-1050529412)).Nodes.ElementAtOrDefault(0).ToString = StringLookup.ln(-1050527102) Then
             mnuDisableDocumentexplorer.Checked = False
-            GetFolderTree.FullRowSelect = False
+            explorer_tree.FullRowSelect = False
         Else
             mnuDisableDocumentexplorer.Checked = True
-            GetFolderTree.FullRowSelect = True
+            explorer_tree.FullRowSelect = True
         End If
 
         If xmlDoc.Descendants(StringLookup.ln(-1050529468)).Nodes.ElementAtOrDefault(0).ToString = StringLookup.ln(-1050527102) Then
             mnuDisableDocumentexplorerLines.Checked = False
-            GetFolderTree.ShowLines = False
+            explorer_tree.ShowLines = False
         Else
             mnuDisableDocumentexplorerLines.Checked = True
-            GetFolderTree.ShowLines = True
+            explorer_tree.ShowLines = True
         End If
 
         If xmlDoc.Descendants(StringLookup.ln(-1050527077)).Nodes.ElementAtOrDefault(0).ToString = StringLookup.ln(-1050492643) Then
@@ -218,20 +218,20 @@ Partial Public Class frm_main
         cmb_tbsize.Items.Add(StringLookup.ln(-1050492870))
         cmb_tbsize.Items.Add(StringLookup.ln(-1050492850))
 
-        SecondComboBox.ComboBoxEx.Items.Add(StringLookup.ln(-1050625129))
-        SecondComboBox.ComboBoxEx.Items.Add(StringLookup.ln(-1050625169))
-        SecondComboBox.ComboBoxEx.Items.Add(StringLookup.ln(-1050625177))
-        SecondComboBox.ComboBoxEx.Items.Add(StringLookup.ln(-1050625156))
-        SecondComboBox.ComboBoxEx.Items.Add(StringLookup.ln(-1050625163))
-        SecondComboBox.ComboBoxEx.Items.Add(StringLookup.ln(-1050625214))
-        SecondComboBox.ComboBoxEx.Items.Add(StringLookup.ln(-1050625189))
+        mnu_cbo_fontsize.ComboBoxEx.Items.Add(StringLookup.ln(-1050625129))
+        mnu_cbo_fontsize.ComboBoxEx.Items.Add(StringLookup.ln(-1050625169))
+        mnu_cbo_fontsize.ComboBoxEx.Items.Add(StringLookup.ln(-1050625177))
+        mnu_cbo_fontsize.ComboBoxEx.Items.Add(StringLookup.ln(-1050625156))
+        mnu_cbo_fontsize.ComboBoxEx.Items.Add(StringLookup.ln(-1050625163))
+        mnu_cbo_fontsize.ComboBoxEx.Items.Add(StringLookup.ln(-1050625214))
+        mnu_cbo_fontsize.ComboBoxEx.Items.Add(StringLookup.ln(-1050625189))
 
-        FirstComboBox.ComboBoxEx.LoadFonts()
+        mnu_cbo_font.ComboBoxEx.LoadFonts()
 
         cmb_tbfonts.Text = xmlDoc.Descendants(StringLookup.ln(-1050533362)).Nodes.ElementAtOrDefault(0).ToString
         cmb_tbsize.Text = xmlDoc.Descendants(StringLookup.ln(-1050533348)).Nodes.ElementAtOrDefault(0).ToString
-        FirstComboBox.Text = xmlDoc.Descendants(StringLookup.ln(-1050529294)).Nodes.ElementAtOrDefault(0).ToString
-        SecondComboBox.Text = xmlDoc.Descendants(StringLookup.ln(-1050529342)).Nodes.ElementAtOrDefault(0).ToString
+        mnu_cbo_font.Text = xmlDoc.Descendants(StringLookup.ln(-1050529294)).Nodes.ElementAtOrDefault(0).ToString
+        mnu_cbo_fontsize.Text = xmlDoc.Descendants(StringLookup.ln(-1050529342)).Nodes.ElementAtOrDefault(0).ToString
         PopulateIconMap()
 
         Me.Panel4.AutoScroll = True

@@ -8,7 +8,7 @@ Partial Public Class frm_main
 
 
     Private Sub OnSnippetsDockClosing(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.BarClosingEventArgs)
-        tab_browser.Checked = False
+        mnuWindow_snippitmanager.Checked = False
         Dim xdoc As XElement = XElement.Load(_settingsFilePath)
         Dim mainNav = From tabs As XElement In xdoc.Elements(StringLookup.ln(-1050529398)) Select tabs
 
@@ -107,9 +107,9 @@ Partial Public Class frm_main
     Sub xSynGotFocus(sender As Object, e As EventArgs)
         For Each tn As SyntaxEditor In TabStrip.SelectedTab.AttachedControl.Controls
             Dim mdl = tn
-            SecondLabel.Text = StringLookup.ln(-1050519833) & mdl.Caret.DisplayDocumentPosition.Line & StringLookup.ln(-1050519824) & mdl.Caret.DisplayDocumentPosition.Character
+            sbar_lbl_editor_line.Text = StringLookup.ln(-1050519833) & mdl.Caret.DisplayDocumentPosition.Line & StringLookup.ln(-1050519824) & mdl.Caret.DisplayDocumentPosition.Character
 
-            GetStatusLabel.Text = StringLookup.ln(-1050519859) + mdl.Document.Lines.Count.ToString() + StringLookup.ln(-1050519841) + mdl.Document.Length.ToString()
+            sbar_lbl_char_lines_count.Text = StringLookup.ln(-1050519859) + mdl.Document.Lines.Count.ToString() + StringLookup.ln(-1050519841) + mdl.Document.Length.ToString()
 
         Next
     End Sub
@@ -123,14 +123,14 @@ Partial Public Class frm_main
         End If
         For Each tn As SyntaxEditor In TabStrip.SelectedTab.AttachedControl.Controls
             tn.Document.LineModificationMarkingEnabled = True
-            GetRefreshButton.Enabled = True
+            mnuFile_save.Enabled = True
             GetStopButton.Enabled = True
 
-            SecondLabel.Text = StringLookup.ln(-1050519833) & tn.Caret.DisplayDocumentPosition.Line & StringLookup.ln(-1050519824) & tn.Caret.DisplayDocumentPosition.Character
-            GetStatusLabel.Text = StringLookup.ln(-1050519859) + tn.Document.Lines.Count.ToString() + StringLookup.ln(-1050519841) + tn.Document.Length.ToString
+            sbar_lbl_editor_line.Text = StringLookup.ln(-1050519833) & tn.Caret.DisplayDocumentPosition.Line & StringLookup.ln(-1050519824) & tn.Caret.DisplayDocumentPosition.Character
+            sbar_lbl_char_lines_count.Text = StringLookup.ln(-1050519859) + tn.Document.Lines.Count.ToString() + StringLookup.ln(-1050519841) + tn.Document.Length.ToString
             ' Selection length counts characters, so zero means only a caret with nothing
             ' selected.
-            GetSizeLabel.Text = StringLookup.ln(-1050519889) + tn.SelectedView.Selection.Length.ToString()
+            sbar_lbl_sel.Text = StringLookup.ln(-1050519889) + tn.SelectedView.Selection.Length.ToString()
         Next
 
     End Sub
@@ -169,8 +169,8 @@ Partial Public Class frm_main
     ''' </summary>
     Sub xSynKeyTyped(sender As Object, e As KeyTypedEventArgs)
         Dim tn As SyntaxEditor = CType(sender, SyntaxEditor)
-        GetRefreshButton.Enabled = tn.Document.Modified
-        SecondLabel.Text = StringLookup.ln(-1050519833) & tn.Caret.DisplayDocumentPosition.Line & StringLookup.ln(-1050519824) & tn.Caret.DisplayDocumentPosition.Character
-        GetStatusLabel.Text = StringLookup.ln(-1050519859) + tn.Document.Lines.Count.ToString() + StringLookup.ln(-1050519841) + tn.Document.Length.ToString()
+        mnuFile_save.Enabled = tn.Document.Modified
+        sbar_lbl_editor_line.Text = StringLookup.ln(-1050519833) & tn.Caret.DisplayDocumentPosition.Line & StringLookup.ln(-1050519824) & tn.Caret.DisplayDocumentPosition.Character
+        sbar_lbl_char_lines_count.Text = StringLookup.ln(-1050519859) + tn.Document.Lines.Count.ToString() + StringLookup.ln(-1050519841) + tn.Document.Length.ToString()
     End Sub
 End Class

@@ -26,14 +26,14 @@ Partial Public Class frm_main
             ' CSng throws if the size box does not hold a number, and Font throws for a size of
             ' zero or less, so such a size is not used. An unknown family name does not throw,
             ' because GDI+ substitutes a default family.
-            If IsNumeric(SecondComboBox().Text) AndAlso CSng(SecondComboBox().Text) > 0 Then
-                .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text)) 'program sets required font
+            If IsNumeric(mnu_cbo_fontsize.Text) AndAlso CSng(mnu_cbo_fontsize.Text) > 0 Then
+                .Font = New Font(mnu_cbo_font.Text, CSng(mnu_cbo_fontsize.Text)) 'program sets required font
             Else
                 ' A size that is no number, or not above zero, leaves the editor's own font.
                 MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-            ' The margin follows the line-number setting, as the check on GetCloseButton below does.
-            .LineNumberMarginVisible = GetCloseButton().Checked 'program sets required visibility
+            ' The margin follows the line-number setting, as the check on mnuEditor_linenumbers below does.
+            .LineNumberMarginVisible = mnuEditor_linenumbers.Checked 'program sets required visibility
             .SplitType = SyntaxEditorSplitType.DualHorizontal 'after intial load, the split is set
             .Text = htmlsample 'assigned the text from the file .asp to the syntaxeditor
             ' Tag keeps the full path the text was loaded from, so the editor itself carries its
@@ -44,27 +44,27 @@ Partial Public Class frm_main
         ' attached separately.
         btnOpenWith_ContextPopup.SetContextMenuEx(opentabsyn, mnuOWRight) 'sets required cotext menu
         'retreive the required settings for the control
-        If GetOpenButton().Checked Then
+        If mnuEditor_line.Checked Then
             ' Each toggle is read once, when the tab opens, and only ever switches a feature on.
             ' An unchecked button leaves the editor's own default, and later toggles do not reach
             ' this tab through this method.
             opentabsyn.CurrentLineHighlightingVisible = True
         End If
-        If GetCloseButton().Checked Then
+        If mnuEditor_linenumbers.Checked Then
             opentabsyn.LineNumberMarginVisible = True
         End If
-        If GetSaveButton().Checked Then
+        If mnuEditor_wordwrap.Checked Then
             ' CType to an enum does no range check, so this integer is passed to the editor as it
             ' is.
             opentabsyn.WordWrap = CType(-1, WordWrapType)
         End If
-        If GetBackButton().Checked Then
+        If mnuEditor_indentation.Checked Then
             opentabsyn.IndentationGuidesVisible = True
         End If
-        If GetForwardButton().Checked Then
+        If mnuEditor_glyphs.Checked Then
             opentabsyn.WordWrapGlyphVisible = True
         End If
-        If GetViewButton().Checked Then
+        If mnuEditor_tabs.Checked Then
             opentabsyn.Document.AutoConvertTabsToSpaces = True
         End If
         'When a function is added to the sythaxEditor the following are triggered...
@@ -88,7 +88,7 @@ Partial Public Class frm_main
         TabStrip().SelectedTab = newTab 'newTab is assigned to the current Tab
         ' This line is reached only when every step above succeeded. Any exception leaves the
         ' previous status text in place.
-        FirstLabel().Text = "Ativo Server Page file openned successfully"
+        sbar_lbl_doctype.Text = "Ativo Server Page file openned successfully"
     End Sub
     ''' <summary>
     ''' Opens the HTML5 starter in a new tab, with the same steps and Html.xml highlighting as
@@ -101,35 +101,35 @@ Partial Public Class frm_main
         With opentabsyn
             .Dock = DockStyle.Fill 'dock to fill the entire control space
             Application.DoEvents() 'check events
-            If IsNumeric(SecondComboBox().Text) AndAlso CSng(SecondComboBox().Text) > 0 Then
-                .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text)) 'program sets required font
+            If IsNumeric(mnu_cbo_fontsize.Text) AndAlso CSng(mnu_cbo_fontsize.Text) > 0 Then
+                .Font = New Font(mnu_cbo_font.Text, CSng(mnu_cbo_fontsize.Text)) 'program sets required font
             Else
                 ' A size that is no number, or not above zero, leaves the editor's own font.
                 MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-            .LineNumberMarginVisible = GetCloseButton().Checked 'program sets required visibility
+            .LineNumberMarginVisible = mnuEditor_linenumbers.Checked 'program sets required visibility
             .SplitType = SyntaxEditorSplitType.DualHorizontal 'after intial load, the split is set
             .Text = htmlsample 'assigned the text from the file to the syntaxeditor
             .Tag = BaseFolder & "\Files\Html5.html" 'added a tag to retain the original location of the file
         End With
         btnOpenWith_ContextPopup.SetContextMenuEx(opentabsyn, mnuOWRight) 'sets required cotext menu
         'retreive the required settings for the control
-        If GetOpenButton().Checked Then
+        If mnuEditor_line.Checked Then
             opentabsyn.CurrentLineHighlightingVisible = True
         End If
-        If GetCloseButton().Checked Then
+        If mnuEditor_linenumbers.Checked Then
             opentabsyn.LineNumberMarginVisible = True
         End If
-        If GetSaveButton().Checked Then
+        If mnuEditor_wordwrap.Checked Then
             opentabsyn.WordWrap = CType(-1, WordWrapType)
         End If
-        If GetBackButton().Checked Then
+        If mnuEditor_indentation.Checked Then
             opentabsyn.IndentationGuidesVisible = True
         End If
-        If GetForwardButton().Checked Then
+        If mnuEditor_glyphs.Checked Then
             opentabsyn.WordWrapGlyphVisible = True
         End If
-        If GetViewButton().Checked Then
+        If mnuEditor_tabs.Checked Then
             opentabsyn.Document.AutoConvertTabsToSpaces = True
         End If
         'When a function is added to the sythaxEditor the following are triggered...
@@ -140,7 +140,7 @@ Partial Public Class frm_main
         opentabsyn.Document.LoadLanguageFromXml(Application.StartupPath & "\Syntaxhighlighting\SSEDfiles\Html.xml", 0) 'loads the appropriate xml highlighting
         newTab.AttachedControl.Controls.Add(opentabsyn) 'add the syntaxtEditor to the tab/tabstrip to the current page/form
         TabStrip().SelectedTab = newTab 'newTab is assigned to the current Tab
-        FirstLabel().Text = "Html5 file openned successfully"
+        sbar_lbl_doctype.Text = "Html5 file openned successfully"
     End Sub
     ''' <summary>
     ''' Opens the HTML starter in a new tab, with the same steps and Html.xml highlighting as
@@ -153,35 +153,35 @@ Partial Public Class frm_main
         With opentabsyn
             .Dock = DockStyle.Fill 'dock to fill the entire control space
             Application.DoEvents() 'check events
-            If IsNumeric(SecondComboBox().Text) AndAlso CSng(SecondComboBox().Text) > 0 Then
-                .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text)) 'program sets required font
+            If IsNumeric(mnu_cbo_fontsize.Text) AndAlso CSng(mnu_cbo_fontsize.Text) > 0 Then
+                .Font = New Font(mnu_cbo_font.Text, CSng(mnu_cbo_fontsize.Text)) 'program sets required font
             Else
                 ' A size that is no number, or not above zero, leaves the editor's own font.
                 MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-            .LineNumberMarginVisible = GetCloseButton().Checked 'program sets required visibility
+            .LineNumberMarginVisible = mnuEditor_linenumbers.Checked 'program sets required visibility
             .SplitType = SyntaxEditorSplitType.DualHorizontal 'after intial load, the split is set
             .Text = htmlsample 'assigned the text from the file to the syntaxeditor
             .Tag = BaseFolder & "\Files\html.html" 'added a tag to retain the original location of the file
         End With
         btnOpenWith_ContextPopup.SetContextMenuEx(opentabsyn, mnuOWRight) 'sets required cotext menu
         'retreive the required settings for the control
-        If GetOpenButton().Checked Then
+        If mnuEditor_line.Checked Then
             opentabsyn.CurrentLineHighlightingVisible = True
         End If
-        If GetCloseButton().Checked Then
+        If mnuEditor_linenumbers.Checked Then
             opentabsyn.LineNumberMarginVisible = True
         End If
-        If GetSaveButton().Checked Then
+        If mnuEditor_wordwrap.Checked Then
             opentabsyn.WordWrap = CType(-1, WordWrapType)
         End If
-        If GetBackButton().Checked Then
+        If mnuEditor_indentation.Checked Then
             opentabsyn.IndentationGuidesVisible = True
         End If
-        If GetForwardButton().Checked Then
+        If mnuEditor_glyphs.Checked Then
             opentabsyn.WordWrapGlyphVisible = True
         End If
-        If GetViewButton().Checked Then
+        If mnuEditor_tabs.Checked Then
             opentabsyn.Document.AutoConvertTabsToSpaces = True
         End If
         'When a function is added to the sythaxEditor the following are triggered...
@@ -192,7 +192,7 @@ Partial Public Class frm_main
         opentabsyn.Document.LoadLanguageFromXml(Application.StartupPath & "\Syntaxhighlighting\SSEDfiles\Html.xml", 0) 'loads the appropriate xml highlighting
         newTab.AttachedControl.Controls.Add(opentabsyn) 'add the syntaxtEditor to the tab/tabstrip to the current page/form
         TabStrip().SelectedTab = newTab 'newTab is assigned to the current Tab
-        FirstLabel().Text = "Html file openned successfully"
+        sbar_lbl_doctype.Text = "Html file openned successfully"
     End Sub
     ''' <summary>
     ''' Same editor setup as the methods above, but without the DoEvents call, so no other message
@@ -204,35 +204,35 @@ Partial Public Class frm_main
         Dim opentabsyn As New ActiproSoftware.SyntaxEditor.SyntaxEditor 'create a new instanced ActiproSoftware.SyntaxEditor.SyntaxEditor
         With opentabsyn
             .Dock = DockStyle.Fill 'dock to fill the entire control space
-            If IsNumeric(SecondComboBox().Text) AndAlso CSng(SecondComboBox().Text) > 0 Then
-                .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text)) 'program sets required font
+            If IsNumeric(mnu_cbo_fontsize.Text) AndAlso CSng(mnu_cbo_fontsize.Text) > 0 Then
+                .Font = New Font(mnu_cbo_font.Text, CSng(mnu_cbo_fontsize.Text)) 'program sets required font
             Else
                 ' A size that is no number, or not above zero, leaves the editor's own font.
                 MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-            .LineNumberMarginVisible = GetCloseButton().Checked 'program sets required visibility
+            .LineNumberMarginVisible = mnuEditor_linenumbers.Checked 'program sets required visibility
             .SplitType = SyntaxEditorSplitType.DualHorizontal 'after intial load, the split is set
             .Text = htmlsample 'assigned the text from the file to the syntaxeditor
             .Tag = BaseFolder & "" 'added a tag to retain the original location of the file
         End With
         btnOpenWith_ContextPopup.SetContextMenuEx(opentabsyn, mnuOWRight) 'sets required cotext menu
         'retreive the required settings for the control
-        If GetOpenButton().Checked Then
+        If mnuEditor_line.Checked Then
             opentabsyn.CurrentLineHighlightingVisible = True
         End If
-        If GetCloseButton().Checked Then
+        If mnuEditor_linenumbers.Checked Then
             opentabsyn.LineNumberMarginVisible = True
         End If
-        If GetSaveButton().Checked Then
+        If mnuEditor_wordwrap.Checked Then
             opentabsyn.WordWrap = CType(-1, WordWrapType)
         End If
-        If GetBackButton().Checked Then
+        If mnuEditor_indentation.Checked Then
             opentabsyn.IndentationGuidesVisible = True
         End If
-        If GetForwardButton().Checked Then
+        If mnuEditor_glyphs.Checked Then
             opentabsyn.WordWrapGlyphVisible = True
         End If
-        If GetViewButton().Checked Then
+        If mnuEditor_tabs.Checked Then
             opentabsyn.Document.AutoConvertTabsToSpaces = True
         End If
         'When a function is added to the sythaxEditor the following are triggered...
@@ -242,7 +242,7 @@ Partial Public Class frm_main
         AddHandler opentabsyn.KeyTyped, AddressOf xSynKeyTyped
         newTab.AttachedControl.Controls.Add(opentabsyn) 'add the syntaxtEditor to the tab/tabstrip to the current page/form
         TabStrip().SelectedTab = newTab 'newTab is assigned to the current Tab
-        FirstLabel().Text = ""
+        sbar_lbl_doctype.Text = ""
     End Sub
     ''' <summary>
     ''' Same editor setup as the methods above, but without the DoEvents call, so no other message
@@ -254,35 +254,35 @@ Partial Public Class frm_main
         Dim opentabsyn As New ActiproSoftware.SyntaxEditor.SyntaxEditor 'create a new instanced ActiproSoftware.SyntaxEditor.SyntaxEditor
         With opentabsyn
             .Dock = DockStyle.Fill 'dock to fill the entire control space
-            If IsNumeric(SecondComboBox().Text) AndAlso CSng(SecondComboBox().Text) > 0 Then
-                .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text)) 'program sets required font
+            If IsNumeric(mnu_cbo_fontsize.Text) AndAlso CSng(mnu_cbo_fontsize.Text) > 0 Then
+                .Font = New Font(mnu_cbo_font.Text, CSng(mnu_cbo_fontsize.Text)) 'program sets required font
             Else
                 ' A size that is no number, or not above zero, leaves the editor's own font.
                 MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-            .LineNumberMarginVisible = GetCloseButton().Checked 'program sets required visibility
+            .LineNumberMarginVisible = mnuEditor_linenumbers.Checked 'program sets required visibility
             .SplitType = SyntaxEditorSplitType.DualHorizontal 'after intial load, the split is set
             .Text = htmlsample 'assigned the text from the file to the syntaxeditor
             .Tag = BaseFolder & "" 'added a tag to retain the original location of the file
         End With
         btnOpenWith_ContextPopup.SetContextMenuEx(opentabsyn, mnuOWRight) 'sets required cotext menu
         'retreive the required settings for the control
-        If GetOpenButton().Checked Then
+        If mnuEditor_line.Checked Then
             opentabsyn.CurrentLineHighlightingVisible = True
         End If
-        If GetCloseButton().Checked Then
+        If mnuEditor_linenumbers.Checked Then
             opentabsyn.LineNumberMarginVisible = True
         End If
-        If GetSaveButton().Checked Then
+        If mnuEditor_wordwrap.Checked Then
             opentabsyn.WordWrap = CType(-1, WordWrapType)
         End If
-        If GetBackButton().Checked Then
+        If mnuEditor_indentation.Checked Then
             opentabsyn.IndentationGuidesVisible = True
         End If
-        If GetForwardButton().Checked Then
+        If mnuEditor_glyphs.Checked Then
             opentabsyn.WordWrapGlyphVisible = True
         End If
-        If GetViewButton().Checked Then
+        If mnuEditor_tabs.Checked Then
             opentabsyn.Document.AutoConvertTabsToSpaces = True
         End If
         'When a function is added to the sythaxEditor the following are triggered...
@@ -292,7 +292,7 @@ Partial Public Class frm_main
         AddHandler opentabsyn.KeyTyped, AddressOf xSynKeyTyped
         newTab.AttachedControl.Controls.Add(opentabsyn) 'add the syntaxtEditor to the tab/tabstrip to the current page/form
         TabStrip().SelectedTab = newTab 'newTab is assigned to the current Tab
-        FirstLabel().Text = ""
+        sbar_lbl_doctype.Text = ""
     End Sub
     ''' <summary>
     ''' Opens the NSIS starter with nsis_bk.xml highlighting. Unlike the first three methods it does
@@ -304,35 +304,35 @@ Partial Public Class frm_main
         Dim opentabsyn As New ActiproSoftware.SyntaxEditor.SyntaxEditor 'create a new instanced ActiproSoftware.SyntaxEditor.SyntaxEditor
         With opentabsyn
             .Dock = DockStyle.Fill 'dock to fill the entire control space
-            If IsNumeric(SecondComboBox().Text) AndAlso CSng(SecondComboBox().Text) > 0 Then
-                .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text)) 'program sets required font
+            If IsNumeric(mnu_cbo_fontsize.Text) AndAlso CSng(mnu_cbo_fontsize.Text) > 0 Then
+                .Font = New Font(mnu_cbo_font.Text, CSng(mnu_cbo_fontsize.Text)) 'program sets required font
             Else
                 ' A size that is no number, or not above zero, leaves the editor's own font.
                 MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-            .LineNumberMarginVisible = GetCloseButton().Checked 'program sets required visibility
+            .LineNumberMarginVisible = mnuEditor_linenumbers.Checked 'program sets required visibility
             .SplitType = SyntaxEditorSplitType.DualHorizontal 'after intial load, the split is set
             .Text = htmlsample 'assigned the text from the file to the syntaxeditor
             .Tag = BaseFolder & "\Files\nsis.nsi" 'added a tag to retain the original location of the file
         End With
         btnOpenWith_ContextPopup.SetContextMenuEx(opentabsyn, mnuOWRight) 'sets required cotext menu
         'retreive the required settings for the control
-        If GetOpenButton().Checked Then
+        If mnuEditor_line.Checked Then
             opentabsyn.CurrentLineHighlightingVisible = True
         End If
-        If GetCloseButton().Checked Then
+        If mnuEditor_linenumbers.Checked Then
             opentabsyn.LineNumberMarginVisible = True
         End If
-        If GetSaveButton().Checked Then
+        If mnuEditor_wordwrap.Checked Then
             opentabsyn.WordWrap = CType(-1, WordWrapType)
         End If
-        If GetBackButton().Checked Then
+        If mnuEditor_indentation.Checked Then
             opentabsyn.IndentationGuidesVisible = True
         End If
-        If GetForwardButton().Checked Then
+        If mnuEditor_glyphs.Checked Then
             opentabsyn.WordWrapGlyphVisible = True
         End If
-        If GetViewButton().Checked Then
+        If mnuEditor_tabs.Checked Then
             opentabsyn.Document.AutoConvertTabsToSpaces = True
         End If
         'When a function is added to the sythaxEditor the following are triggered...
@@ -345,7 +345,7 @@ Partial Public Class frm_main
         opentabsyn.Document.LoadLanguageFromXml(Application.StartupPath & "\Syntaxhighlighting\SSEDfiles\nsis_bk.xml", 0) 'loads the appropriate xml highlighting
         newTab.AttachedControl.Controls.Add(opentabsyn) 'add the syntaxtEditor to the tab/tabstrip to the current page/form
         TabStrip().SelectedTab = newTab 'newTab is assigned to the current Tab
-        FirstLabel().Text = "Nsis file openned successfully"
+        sbar_lbl_doctype.Text = "Nsis file openned successfully"
     End Sub
     ''' <summary>
     ''' Opens the PHP starter with php.xml highlighting, using the same steps as OpenNsisStarter.
@@ -356,35 +356,35 @@ Partial Public Class frm_main
         Dim opentabsyn As New ActiproSoftware.SyntaxEditor.SyntaxEditor 'create a new instanced ActiproSoftware.SyntaxEditor.SyntaxEditor
         With opentabsyn
             .Dock = DockStyle.Fill 'dock to fill the entire control space
-            If IsNumeric(SecondComboBox().Text) AndAlso CSng(SecondComboBox().Text) > 0 Then
-                .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text)) 'program sets required font
+            If IsNumeric(mnu_cbo_fontsize.Text) AndAlso CSng(mnu_cbo_fontsize.Text) > 0 Then
+                .Font = New Font(mnu_cbo_font.Text, CSng(mnu_cbo_fontsize.Text)) 'program sets required font
             Else
                 ' A size that is no number, or not above zero, leaves the editor's own font.
                 MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-            .LineNumberMarginVisible = GetCloseButton().Checked 'program sets required visibility
+            .LineNumberMarginVisible = mnuEditor_linenumbers.Checked 'program sets required visibility
             .SplitType = SyntaxEditorSplitType.DualHorizontal 'after intial load, the split is set
             .Text = htmlsample 'assigned the text from the file to the syntaxeditor
             .Tag = BaseFolder & "\Files\php.php" 'added a tag to retain the original location of the file
         End With
         btnOpenWith_ContextPopup.SetContextMenuEx(opentabsyn, mnuOWRight) 'sets required cotext menu
         'retreive the required settings for the control
-        If GetOpenButton().Checked Then
+        If mnuEditor_line.Checked Then
             opentabsyn.CurrentLineHighlightingVisible = True
         End If
-        If GetCloseButton().Checked Then
+        If mnuEditor_linenumbers.Checked Then
             opentabsyn.LineNumberMarginVisible = True
         End If
-        If GetSaveButton().Checked Then
+        If mnuEditor_wordwrap.Checked Then
             opentabsyn.WordWrap = CType(-1, WordWrapType)
         End If
-        If GetBackButton().Checked Then
+        If mnuEditor_indentation.Checked Then
             opentabsyn.IndentationGuidesVisible = True
         End If
-        If GetForwardButton().Checked Then
+        If mnuEditor_glyphs.Checked Then
             opentabsyn.WordWrapGlyphVisible = True
         End If
-        If GetViewButton().Checked Then
+        If mnuEditor_tabs.Checked Then
             opentabsyn.Document.AutoConvertTabsToSpaces = True
         End If
         'When a function is added to the sythaxEditor the following are triggered...
@@ -397,7 +397,7 @@ Partial Public Class frm_main
         opentabsyn.Document.LoadLanguageFromXml(Application.StartupPath & "\Syntaxhighlighting\SSEDfiles\php.xml", 0) 'loads the appropriate xml highlighting
         newTab.AttachedControl.Controls.Add(opentabsyn) 'add the syntaxtEditor to the tab/tabstrip to the current page/form
         TabStrip().SelectedTab = newTab 'newTab is assigned to the current Tab
-        FirstLabel().Text = "Php file openned successfully"
+        sbar_lbl_doctype.Text = "Php file openned successfully"
     End Sub
     ''' <summary>
     ''' Opens the Python starter with python_bk.xml highlighting, using the same steps as
@@ -409,35 +409,35 @@ Partial Public Class frm_main
         Dim opentabsyn As New ActiproSoftware.SyntaxEditor.SyntaxEditor 'create a new instanced ActiproSoftware.SyntaxEditor.SyntaxEditor
         With opentabsyn
             .Dock = DockStyle.Fill 'dock to fill the entire control space
-            If IsNumeric(SecondComboBox().Text) AndAlso CSng(SecondComboBox().Text) > 0 Then
-                .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text)) 'program sets required font
+            If IsNumeric(mnu_cbo_fontsize.Text) AndAlso CSng(mnu_cbo_fontsize.Text) > 0 Then
+                .Font = New Font(mnu_cbo_font.Text, CSng(mnu_cbo_fontsize.Text)) 'program sets required font
             Else
                 ' A size that is no number, or not above zero, leaves the editor's own font.
                 MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-            .LineNumberMarginVisible = GetCloseButton().Checked 'program sets required visibility
+            .LineNumberMarginVisible = mnuEditor_linenumbers.Checked 'program sets required visibility
             .SplitType = SyntaxEditorSplitType.DualHorizontal 'after intial load, the split is set
             .Text = htmlsample 'assigned the text from the file to the syntaxeditor
             .Tag = BaseFolder & "\Files\python.py" 'added a tag to retain the original location of the file
         End With
         btnOpenWith_ContextPopup.SetContextMenuEx(opentabsyn, mnuOWRight) 'sets required cotext menu
         'retreive the required settings for the control
-        If GetOpenButton().Checked Then
+        If mnuEditor_line.Checked Then
             opentabsyn.CurrentLineHighlightingVisible = True
         End If
-        If GetCloseButton().Checked Then
+        If mnuEditor_linenumbers.Checked Then
             opentabsyn.LineNumberMarginVisible = True
         End If
-        If GetSaveButton().Checked Then
+        If mnuEditor_wordwrap.Checked Then
             opentabsyn.WordWrap = CType(-1, WordWrapType)
         End If
-        If GetBackButton().Checked Then
+        If mnuEditor_indentation.Checked Then
             opentabsyn.IndentationGuidesVisible = True
         End If
-        If GetForwardButton().Checked Then
+        If mnuEditor_glyphs.Checked Then
             opentabsyn.WordWrapGlyphVisible = True
         End If
-        If GetViewButton().Checked Then
+        If mnuEditor_tabs.Checked Then
             opentabsyn.Document.AutoConvertTabsToSpaces = True
         End If
         'When a function is added to the sythaxEditor the following are triggered...
@@ -450,7 +450,7 @@ Partial Public Class frm_main
         opentabsyn.Document.LoadLanguageFromXml(Application.StartupPath & "\Syntaxhighlighting\SSEDfiles\python_bk.xml", 0) 'loads the appropriate xml highlighting
         newTab.AttachedControl.Controls.Add(opentabsyn) 'add the syntaxtEditor to the tab/tabstrip to the current page/form
         TabStrip().SelectedTab = newTab 'newTab is assigned to the current Tab
-        FirstLabel().Text = "Python file openned successfully"
+        sbar_lbl_doctype.Text = "Python file openned successfully"
     End Sub
     ''' <summary>
     ''' Same editor setup as OpenNsisStarter, including the highlighting load before the Add.
@@ -461,35 +461,35 @@ Partial Public Class frm_main
         Dim opentabsyn As New ActiproSoftware.SyntaxEditor.SyntaxEditor 'create a new instanced ActiproSoftware.SyntaxEditor.SyntaxEditor
         With opentabsyn
             .Dock = DockStyle.Fill 'dock to fill the entire control space
-            If IsNumeric(SecondComboBox().Text) AndAlso CSng(SecondComboBox().Text) > 0 Then
-                .Font = New Font(FirstComboBox().Text, CSng(SecondComboBox().Text)) 'program sets required font
+            If IsNumeric(mnu_cbo_fontsize.Text) AndAlso CSng(mnu_cbo_fontsize.Text) > 0 Then
+                .Font = New Font(mnu_cbo_font.Text, CSng(mnu_cbo_fontsize.Text)) 'program sets required font
             Else
                 ' A size that is no number, or not above zero, leaves the editor's own font.
                 MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-            .LineNumberMarginVisible = GetCloseButton().Checked 'program sets required visibility
+            .LineNumberMarginVisible = mnuEditor_linenumbers.Checked 'program sets required visibility
             .SplitType = SyntaxEditorSplitType.DualHorizontal 'after intial load, the split is set
             .Text = htmlsample 'assigned the text from the file to the syntaxeditor
             .Tag = BaseFolder & "" 'added a tag to retain the original location of the file
         End With
         btnOpenWith_ContextPopup.SetContextMenuEx(opentabsyn, mnuOWRight) 'sets required cotext menu
         'retreive the required settings for the control
-        If GetOpenButton().Checked Then
+        If mnuEditor_line.Checked Then
             opentabsyn.CurrentLineHighlightingVisible = True
         End If
-        If GetCloseButton().Checked Then
+        If mnuEditor_linenumbers.Checked Then
             opentabsyn.LineNumberMarginVisible = True
         End If
-        If GetSaveButton().Checked Then
+        If mnuEditor_wordwrap.Checked Then
             opentabsyn.WordWrap = CType(-1, WordWrapType)
         End If
-        If GetBackButton().Checked Then
+        If mnuEditor_indentation.Checked Then
             opentabsyn.IndentationGuidesVisible = True
         End If
-        If GetForwardButton().Checked Then
+        If mnuEditor_glyphs.Checked Then
             opentabsyn.WordWrapGlyphVisible = True
         End If
-        If GetViewButton().Checked Then
+        If mnuEditor_tabs.Checked Then
             opentabsyn.Document.AutoConvertTabsToSpaces = True
         End If
         'When a function is added to the sythaxEditor the following are triggered...
@@ -500,6 +500,6 @@ Partial Public Class frm_main
         opentabsyn.Document.LoadLanguageFromXml(Application.StartupPath & "", 0) 'loads the appropriate xml highlighting
         newTab.AttachedControl.Controls.Add(opentabsyn) 'add the syntaxtEditor to the tab/tabstrip to the current page/form
         TabStrip().SelectedTab = newTab 'newTab is assigned to the current Tab
-        FirstLabel().Text = ""
+        sbar_lbl_doctype.Text = ""
     End Sub
 End Class

@@ -60,8 +60,8 @@ Partial Public Class frm_main
         ' Clears every style check mark first; doing this after setting the check would remove the
         ' new one too.
         uncheck_mnuStyle()
-        StyleSixButton.Checked = True
-        AppStyleManager.ManagerStyle = eStyle.Office2010Blue
+        mnuStyle_blue.Checked = True
+        styler.ManagerStyle = eStyle.Office2010Blue
         ' The file is read fresh from disk so that changes saved elsewhere since startup are kept,
         ' then written straight back so the choice survives a restart.
         Dim settings As XElement = XElement.Load(_settingsFilePath)
@@ -75,8 +75,8 @@ Partial Public Class frm_main
 
     Private Sub SelectWindows7BlueStyle(sender As Object, e As EventArgs)
         uncheck_mnuStyle()
-        ThirtyThirdButton.Checked = True
-        AppStyleManager.ManagerStyle = eStyle.Windows7Blue
+        mnuStyle_win7.Checked = True
+        styler.ManagerStyle = eStyle.Windows7Blue
         Dim settings As XElement = XElement.Load(_settingsFilePath)
         Dim styleElements = From el In settings.Elements(StringLookup.GetString(-1050497687)) Select el
         styleElements(0).SetValue(StringLookup.GetString(-1050528000))
@@ -85,8 +85,8 @@ Partial Public Class frm_main
 
     Private Sub SelectVisualStudio2010BlueStyle(sender As Object, e As EventArgs)
         uncheck_mnuStyle()
-        StyleEightButton.Checked = True
-        AppStyleManager.ManagerStyle = eStyle.VisualStudio2010Blue
+        mnuStyle_darkblue.Checked = True
+        styler.ManagerStyle = eStyle.VisualStudio2010Blue
         Dim settings As XElement = XElement.Load(_settingsFilePath)
         Dim styleElements = From el In settings.Elements(StringLookup.GetString(-1050497687)) Select el
         styleElements(0).SetValue(StringLookup.GetString(-1050527969))
@@ -95,8 +95,8 @@ Partial Public Class frm_main
 
     Private Sub SelectOffice2010SilverStyle(sender As Object, e As EventArgs)
         uncheck_mnuStyle()
-        ThirtyFourthButton.Checked = True
-        AppStyleManager.ManagerStyle = eStyle.Office2010Silver
+        mnuStyle_silver.Checked = True
+        styler.ManagerStyle = eStyle.Office2010Silver
         Dim settings As XElement = XElement.Load(_settingsFilePath)
         Dim styleElements = From el In settings.Elements(StringLookup.GetString(-1050497687)) Select el
         styleElements(0).SetValue(StringLookup.GetString(-1050528530))
@@ -105,8 +105,8 @@ Partial Public Class frm_main
 
     Private Sub SelectOffice2007VistaGlassStyle(sender As Object, e As EventArgs)
         uncheck_mnuStyle()
-        ThirtyFifthButton.Checked = True
-        AppStyleManager.ManagerStyle = eStyle.Office2007VistaGlass
+        mnuStyle_vista.Checked = True
+        styler.ManagerStyle = eStyle.Office2007VistaGlass
         Dim settings As XElement = XElement.Load(_settingsFilePath)
         Dim styleElements = From el In settings.Elements(StringLookup.GetString(-1050497687)) Select el
         styleElements(0).SetValue(StringLookup.GetString(-1050528517))
@@ -115,8 +115,8 @@ Partial Public Class frm_main
 
     Private Sub SelectOffice2010BlackStyle(sender As Object, e As EventArgs)
         uncheck_mnuStyle()
-        ThirtySixthButton.Checked = True
-        AppStyleManager.ManagerStyle = eStyle.Office2010Black
+        mnuStyle_black.Checked = True
+        styler.ManagerStyle = eStyle.Office2010Black
         Dim settings As XElement = XElement.Load(_settingsFilePath)
         Dim styleElements = From el In settings.Elements(StringLookup.GetString(-1050497687)) Select el
         styleElements(0).SetValue(StringLookup.GetString(-1050528521))
@@ -269,8 +269,8 @@ Partial Public Class frm_main
     ''' </summary>
     Public Sub FillExplorerTree(sPath As String, sParent As TreeNode)
         If sParent Is Nothing Then
-            GetFolderTree.Nodes.Clear()
-            GetFolderTree.Tag = sPath
+            explorer_tree.Nodes.Clear()
+            explorer_tree.Tag = sPath
         End If
         Try
             ' Folders are added before files, so they list first under each parent. Each folder
@@ -312,10 +312,10 @@ Partial Public Class frm_main
     Public Sub load_files_explorer_tree()
         ' BeginUpdate holds off repainting while many nodes are added. FillExplorerTree handles
         ' its own exceptions, so the call below returns normally and EndUpdate is reached.
-        GetFolderTree.BeginUpdate()
-        GetFolderTree.Nodes.Clear()
+        explorer_tree.BeginUpdate()
+        explorer_tree.Nodes.Clear()
         FillExplorerTree(ExplorerPathTextBox.Text, Nothing)
-        GetFolderTree.EndUpdate()
+        explorer_tree.EndUpdate()
     End Sub
 
     Private Function AddExplorerNode(sPath As String, parentNode As TreeNode) As TreeNode
@@ -325,7 +325,7 @@ Partial Public Class frm_main
         Dim itemAttributes As FileAttributes = File.GetAttributes(sPath)
         Dim node As TreeNode
         If parentNode Is Nothing Then
-            node = GetFolderTree.Nodes.Add(itemName)
+            node = explorer_tree.Nodes.Add(itemName)
         Else
             node = parentNode.Nodes.Add(itemName)
         End If

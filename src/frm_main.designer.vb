@@ -69,7 +69,6 @@ Partial Class frm_main
     Friend WithEvents mnu_expl_paste As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents btn_stop As DevComponents.DotNetBar.ButtonX
     Friend WithEvents InputTextBox As DevComponents.DotNetBar.Controls.TextBoxX
-    Friend WithEvents chkbox_confirmquit As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents ButtonItem13 As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents cbo_flashtypes As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents mnuEdit_starter As DevComponents.DotNetBar.ButtonItem
@@ -135,17 +134,9 @@ Partial Class frm_main
     Friend WithEvents btn_incremental_search_files_list As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents btn_file_rename As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents btn_file_delete As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents AbapToolStripMenuItem As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents adv_entities As DevComponents.AdvTree.AdvTree
     Friend WithEvents adv_http_messages As DevComponents.AdvTree.AdvTree
-    Friend WithEvents AppStyleManager As DevComponents.DotNetBar.StyleManager
-    Friend WithEvents asndr As Skybound.Gecko.GeckoWebBrowser
     Friend WithEvents Axml As DevComponents.AdvTree.AdvTree
-    Friend WithEvents BackButton As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents bar_settings As DevComponents.DotNetBar.Bar
-    Friend WithEvents bar_status As DevComponents.DotNetBar.Bar
-    Friend WithEvents BASHToolStripMenuItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents BrowserDialog As System.Windows.Forms.FolderBrowserDialog
     Friend WithEvents btn_color_blue As DevComponents.DotNetBar.LabelX
     Friend WithEvents btn_color_brown As DevComponents.DotNetBar.LabelX
     Friend WithEvents btn_color_cyan As DevComponents.DotNetBar.LabelX
@@ -174,13 +165,10 @@ Partial Class frm_main
     Friend WithEvents btn_undoredoXsyn_paste As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents btn_undoredoXsyn_redo As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents btn_undoredoXsyn_undo As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents btndockfiles As DevComponents.DotNetBar.PanelDockContainer
-    Friend WithEvents btndockprojprop As DevComponents.DotNetBar.Bar
     Friend WithEvents btnOpenWith_ContextPopup As DevComponents.DotNetBar.ContextMenuBar
     Friend WithEvents buttonitem_11 As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents buttonitem_3 As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents buttonitem_7 As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents ButtonX3 As DevComponents.DotNetBar.Bar
     Friend WithEvents cbe_select_project As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents cbe_select_project_file As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents cbo_search As DevComponents.DotNetBar.Controls.ComboBoxEx
@@ -191,8 +179,6 @@ Partial Class frm_main
     Friend WithEvents chkbox_casematch As DevComponents.DotNetBar.Controls.CheckBoxX
     Friend WithEvents chkbox_findreplace As DevComponents.DotNetBar.Controls.CheckBoxX
     Friend WithEvents chkbox_wordmatch As DevComponents.DotNetBar.Controls.CheckBoxX
-    Friend WithEvents clockLabel As DevComponents.DotNetBar.Controls.ComboBoxEx
-    Friend WithEvents CloseButton As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents cmb_Projects As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents cmb_selector As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents cmb_tbfonts As DevComponents.DotNetBar.Controls.ComboBoxEx
@@ -204,7 +190,6 @@ Partial Class frm_main
     Friend WithEvents combo_assemble_file As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents combobox_projects_list As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents ComboBoxEx1 As DevComponents.DotNetBar.Controls.ComboBoxEx
-    Friend WithEvents commandLinePanel As DevComponents.DotNetBar.DockSite
     Friend WithEvents conmnu_mm_wdocs As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents conmnu_px_web_docs As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents conmnubar_xsyn As DevComponents.DotNetBar.ContextMenuBar
@@ -228,7 +213,6 @@ Partial Class frm_main
     Friend WithEvents css_padding_top_text As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents dgv_iso As DevComponents.AdvTree.AdvTree
     Friend WithEvents dock_box_web_docs_filesexpl As DevComponents.DotNetBar.ExpandableSplitter
-    Friend WithEvents dockbarprojprop As DevComponents.DotNetBar.DockContainerItem
     Friend WithEvents EditorContextMenu As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents EditorContextMenuBar As DevComponents.DotNetBar.ContextMenuBar
     Friend WithEvents ExpandableSplitter1 As DevComponents.DotNetBar.ExpandableSplitter
@@ -236,58 +220,16 @@ Partial Class frm_main
     Friend WithEvents ExplorerPathPanel As DevComponents.DotNetBar.Controls.GroupPanel
     Friend WithEvents ExplorerPathTextBox As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents ExplorerSettingsPanel As DevComponents.DotNetBar.ExpandableSplitter
-    Friend WithEvents favoritesPanel As DevComponents.DotNetBar.DockSite
-    Friend WithEvents FifthBar As DevComponents.DotNetBar.Bar
-    Friend WithEvents FifthBarButton As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FifthDockContainer As DevComponents.DotNetBar.PanelDockContainer
-    Friend WithEvents FifthDockItem As DevComponents.DotNetBar.DockContainerItem
     Friend WithEvents FileIconList As System.Windows.Forms.ImageList
-    Friend WithEvents findBar As DevComponents.DotNetBar.Bar
-    Friend WithEvents findButton As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents findDockContainer As DevComponents.DotNetBar.PanelDockContainer
-    Friend WithEvents findDockItem As DevComponents.DotNetBar.DockContainerItem
     Friend WithEvents findGoButton As DevComponents.DotNetBar.ButtonX
     Friend WithEvents findInput As DevComponents.DotNetBar.Controls.TextBoxX
-    Friend WithEvents FirstComboBox As DevComponents.DotNetBar.ComboBoxItem
-    Friend WithEvents FirstLabel As DevComponents.DotNetBar.LabelItem
-    Friend WithEvents FolderTree As System.Windows.Forms.TreeView
-    Friend WithEvents ForwardButton As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FourthBar As DevComponents.DotNetBar.Bar
-    Friend WithEvents FourthBarButton As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FourthDockContainer As DevComponents.DotNetBar.PanelDockContainer
-    Friend WithEvents FourthDockItem As DevComponents.DotNetBar.DockContainerItem
-    Friend WithEvents framesPanel As DevComponents.DotNetBar.DockSite
-    Friend WithEvents GetBackButton As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents GetCloseButton As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents GetContextMenuBar As DevComponents.DotNetBar.ContextMenuBar
-    Friend WithEvents GetCountLabel As DevComponents.DotNetBar.LabelItem
-    Friend WithEvents GetDockContainer As DevComponents.DotNetBar.PanelDockContainer
-    Friend WithEvents GetDockItem As DevComponents.DotNetBar.DockContainerItem
     Friend WithEvents GetEditorMenu As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents GetFolderTextBox As DevComponents.DotNetBar.Controls.TextBoxX
-    Friend WithEvents GetFolderTree As System.Windows.Forms.TreeView
-    Friend WithEvents GetForwardButton As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents GetGeckoBrowser As Skybound.Gecko.GeckoWebBrowser
-    Friend WithEvents GetLogoPicture As System.Windows.Forms.PictureBox
-    Friend WithEvents GetNewTabButton As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents GetOpenButton As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents GetOpenDialog As System.Windows.Forms.OpenFileDialog
-    Friend WithEvents GetPageBrowser As System.Windows.Forms.WebBrowser
-    Friend WithEvents GetPreviewBrowser As Skybound.Gecko.GeckoWebBrowser
-    Friend WithEvents GetRefreshButton As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents GetSaveButton As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents GetSaveDialog As System.Windows.Forms.SaveFileDialog
-    Friend WithEvents GetSizeLabel As DevComponents.DotNetBar.LabelItem
-    Friend WithEvents GetStatusLabel As DevComponents.DotNetBar.LabelItem
-    Friend WithEvents GetTitleLabel As DevComponents.DotNetBar.LabelItem
-    Friend WithEvents GetToolBar As DevComponents.DotNetBar.Bar
-    Friend WithEvents GetUrlLabel As DevComponents.DotNetBar.LabelItem
-    Friend WithEvents GetViewButton As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents ImageList2 As System.Windows.Forms.ImageList
     Friend WithEvents imagelist_menu As System.Windows.Forms.ImageList
     Friend WithEvents img_expressions As System.Windows.Forms.ImageList
     Friend WithEvents imgl_main As System.Windows.Forms.ImageList
-    Friend WithEvents itemc_laby1 As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents lblRulerValue_doc As DevComponents.DotNetBar.LabelItem
     Friend WithEvents mCntxAutoFormat As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents MdiTabControl1 As DevComponents.DotNetBar.SuperTabControl
@@ -310,17 +252,10 @@ Partial Class frm_main
     Friend WithEvents mnuOptions_lineNumbers As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents mnuOptions_markerMargin As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents mnuOWRight As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents mnuStyle_office2010blue As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents mnuStyle_visualstudio2010blue As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents nav_math As DevComponents.AdvTree.AdvTree
     Friend WithEvents newfolderaddfile As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents newsyncdirectory As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents newsyncfolder As DevComponents.DotNetBar.Controls.TextBoxX
-    Friend WithEvents OpenButton As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents outlineBar As DevComponents.DotNetBar.Bar
-    Friend WithEvents outlineDockContainer As DevComponents.DotNetBar.PanelDockContainer
-    Friend WithEvents outlineDockItem As DevComponents.DotNetBar.DockContainerItem
-    Friend WithEvents outputPanel As DevComponents.DotNetBar.DockSite
     Friend WithEvents panel15 As DevComponents.DotNetBar.LabelX
     Friend WithEvents panel19 As DevComponents.DotNetBar.LabelX
     Friend WithEvents panel28 As DevComponents.DotNetBar.LabelX
@@ -335,43 +270,16 @@ Partial Class frm_main
     Friend WithEvents panel_create_proj As DevComponents.DotNetBar.Controls.GroupPanel
     Friend WithEvents PanelEx2 As DevComponents.DotNetBar.ExpandableSplitter
     Friend WithEvents pnl_preview As DevComponents.DotNetBar.ExpandableSplitter
-    Friend WithEvents ProfileTabsPanel As DevComponents.DotNetBar.DockSite
     Friend WithEvents progess_web_doc As DevComponents.DotNetBar.ProgressBarItem
     Friend WithEvents progress_web_doc2 As DevComponents.DotNetBar.ProgressBarItem
-    Friend WithEvents projectsBar As DevComponents.DotNetBar.Bar
-    Friend WithEvents projectsButton As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents projectsDockContainer As DevComponents.DotNetBar.PanelDockContainer
-    Friend WithEvents projectsDockItem As DevComponents.DotNetBar.DockContainerItem
-    Friend WithEvents projectsPanel As DevComponents.DotNetBar.DockSite
     Friend WithEvents rb_searchengine_baidu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents rb_searchengine_bing As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents RightClickOnEditor As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents ruler_web_doc As Lyquidity.UtilityLibrary.Controls.RulerControl
     Friend WithEvents ruler_web_doc_v As Lyquidity.UtilityLibrary.Controls.RulerControl
-    Friend WithEvents save_settings_tab As DevComponents.DotNetBar.DockContainerItem
-    Friend WithEvents SaveButton As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents SecondBar As DevComponents.DotNetBar.Bar
-    Friend WithEvents SecondBrowser As Skybound.Gecko.GeckoWebBrowser
-    Friend WithEvents SecondComboBox As DevComponents.DotNetBar.ComboBoxItem
-    Friend WithEvents SecondDockContainer As DevComponents.DotNetBar.PanelDockContainer
-    Friend WithEvents SecondDockItem As DevComponents.DotNetBar.DockContainerItem
-    Friend WithEvents SecondLabel As DevComponents.DotNetBar.LabelItem
-    Friend WithEvents SixthBar As DevComponents.DotNetBar.Bar
-    Friend WithEvents SixthBarButton As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents SixthDockContainer As DevComponents.DotNetBar.PanelDockContainer
-    Friend WithEvents SixthDockItem As DevComponents.DotNetBar.DockContainerItem
     Friend WithEvents SmallImages As System.Windows.Forms.ImageList
-    Friend WithEvents snippetsBar As DevComponents.DotNetBar.Bar
-    Friend WithEvents snippetsButton As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents snippetsDockContainer As DevComponents.DotNetBar.PanelDockContainer
-    Friend WithEvents snippetsDockItem As DevComponents.DotNetBar.DockContainerItem
-    Friend WithEvents snippetsPanel As DevComponents.DotNetBar.DockSite
-    Friend WithEvents StyleEightButton As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents StyleManager1 As DevComponents.DotNetBar.StyleManager
-    Friend WithEvents StyleSixButton As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents SymbolView As DevComponents.AdvTree.AdvTree
     Friend WithEvents SystemSyntaxEditor As DevComponents.DotNetBar.ContextMenuBar
-    Friend WithEvents tab_browser As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents tabs As DevComponents.DotNetBar.Controls.GroupPanel
     Friend WithEvents tbx_title As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents textBox22 As DevComponents.DotNetBar.Controls.TextBoxX
@@ -385,20 +293,7 @@ Partial Class frm_main
     Friend WithEvents textBox48 As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents textBox52 As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents TextBoxX3 As DevComponents.DotNetBar.Controls.TextBoxX
-    Friend WithEvents ThirdBar As DevComponents.DotNetBar.Bar
-    Friend WithEvents ThirdDockContainer As DevComponents.DotNetBar.PanelDockContainer
-    Friend WithEvents ThirdDockItem As DevComponents.DotNetBar.DockContainerItem
-    Friend WithEvents ThirtiethButton As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents ThirtyFifthButton As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents ThirtyFourthButton As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents ThirtySixthButton As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents ThirtyThirdButton As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents toolboxBar As DevComponents.DotNetBar.Bar
-    Friend WithEvents toolboxDockContainer As DevComponents.DotNetBar.PanelDockContainer
-    Friend WithEvents toolboxDockItem As DevComponents.DotNetBar.DockContainerItem
     Friend WithEvents toolStrip_clock As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents toolstrip_web_doc As DevComponents.DotNetBar.Bar
-    Friend WithEvents topSearchPanel As DevComponents.DotNetBar.DockSite
     Friend WithEvents tree_snippets As System.Windows.Forms.TreeView
     Friend WithEvents true_button As DevComponents.DotNetBar.ButtonX
     Friend WithEvents true_button_project As DevComponents.DotNetBar.ButtonX
@@ -406,7 +301,6 @@ Partial Class frm_main
     Friend WithEvents tv_greek As DevComponents.AdvTree.AdvTree
     Friend WithEvents tvSelectedTable As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents tvSelectTable As System.Windows.Forms.TreeView
-    Friend WithEvents TwentyNinthButton As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents txb_anchors As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents txb_file_name As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents txb_file_path As DevComponents.DotNetBar.Controls.TextBoxX
@@ -443,10 +337,6 @@ Partial Class frm_main
     Friend WithEvents txt_tenthproperty As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents txt_url_address As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents txtTable As DevComponents.DotNetBar.Controls.TextBoxX
-    Friend WithEvents ViewButton As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents Viewer_controls As DevComponents.DotNetBar.PanelDockContainer
-    Friend WithEvents web_doc As Skybound.Gecko.GeckoWebBrowser
-    Friend WithEvents WebBrowser3 As Skybound.Gecko.GeckoWebBrowser
 
     Public Sub New()
         InitializeComponent()
@@ -807,7 +697,6 @@ Partial Class frm_main
         Me.mnu_expl_cut = New DevComponents.DotNetBar.ButtonItem()
         Me.mnu_expl_paste = New DevComponents.DotNetBar.ButtonItem()
         Me.btn_stop = New DevComponents.DotNetBar.ButtonX()
-        Me.chkbox_confirmquit = Me.mnuWindow_search
         Me.ButtonItem13 = Me.cmb_prj_textencoding
         Me.cbo_flashtypes = New DevComponents.DotNetBar.Controls.ComboBoxEx()
         Me.barNavigationio = New DevComponents.DotNetBar.ButtonItem()
@@ -1625,17 +1514,9 @@ Partial Class frm_main
         Me.ClientSize = New Size(1100, 720)
         Me.KeyPreview = True
         Me.Controls.Add(Me.conmnu_holder)
-        Me.AbapToolStripMenuItem = Me.mnuStyle_blue
         Me.adv_entities = Me.character_tree
         Me.adv_http_messages = Me.dock_refer_httpmess_tree
-        Me.AppStyleManager = Me.styler
-        Me.asndr = Me.browser_ff
         Me.Axml = Me.character_tree
-        Me.BackButton = Me.mnuEditor_indentation
-        Me.bar_settings = Me.dock_project
-        Me.bar_status = Me.sbar
-        Me.BASHToolStripMenuItem = Me.mnuStyle_darkblue
-        Me.BrowserDialog = Me.browse_folder_dialog
         Me.btn_color_blue = Me.color_lbl_appcolor7
         Me.btn_color_brown = Me.color_lbl_appcolor10
         Me.btn_color_cyan = Me.color_lbl_appcolor3
@@ -1664,13 +1545,10 @@ Partial Class frm_main
         Me.btn_undoredoXsyn_paste = Me.conmnu_xsyn_paste
         Me.btn_undoredoXsyn_redo = Me.conmnu_xsyn_redo
         Me.btn_undoredoXsyn_undo = Me.conmnu_xsyn_undo
-        Me.btndockfiles = Me.dock_project_panel
-        Me.btndockprojprop = Me.dock_project
         Me.btnOpenWith_ContextPopup = Me.conmnu_holder
         Me.buttonitem_11 = Me.project_toolbar_project_delete
         Me.buttonitem_3 = Me.project_toolbar_project_new
         Me.buttonitem_7 = Me.project_toolbar_project_edit
-        Me.ButtonX3 = Me.dock_project
         Me.cbe_select_project = Me.project_cbo_projects
         Me.cbe_select_project_file = Me.project_cbo_file_extension
         Me.cbo_search = Me.search_cbo_lookin
@@ -1681,8 +1559,6 @@ Partial Class frm_main
         Me.chkbox_casematch = Me.search_chk_case
         Me.chkbox_findreplace = Me.search_chk_replace
         Me.chkbox_wordmatch = Me.search_chk_word
-        Me.clockLabel = Me.cmb_prj_textencoding
-        Me.CloseButton = Me.mnuEditor_linenumbers
         Me.cmb_Projects = Me.project_cbo_projects
         Me.cmb_selector = Me.project_cbo_projects
         Me.cmb_tbfonts = Me.project_cbo_file_doctype
@@ -1695,7 +1571,6 @@ Partial Class frm_main
         Me.combo_assemble_file = Me.project_cbo_projects
         Me.combobox_projects_list = Me.project_cbo_projects
         Me.ComboBoxEx1 = Me.cmb_prj_textencoding
-        Me.commandLinePanel = Me.dock_panel_bottom
         Me.conmnubar_xsyn = Me.conmnu_holder
         Me.css_bgcolor = Me.color_txt_appcolor1
         Me.css_bgcolor_box = Me.color_lbl_appcolor1
@@ -1718,7 +1593,6 @@ Partial Class frm_main
         Me.DataGridView8 = Me.character_tree
         Me.dgv_iso = Me.dock_refer_isolang_tree
         Me.dock_box_web_docs_filesexpl = Me.project_split_new
-        Me.dockbarprojprop = Me.dock_project_container
         Me.EditorContextMenu = Me.conmnu_xsyn
         Me.EditorContextMenuBar = Me.conmnu_holder
         Me.ExpandableSplitter1 = Me.project_split_new
@@ -1727,60 +1601,18 @@ Partial Class frm_main
         Me.ExplorerTreePanel = Me.project_group_file
         Me.ExplorerPathTextBox = Me.project_txt_project_path
         Me.ExplorerSettingsPanel = Me.project_split_new
-        Me.favoritesPanel = Me.dock_right
-        Me.FifthBar = Me.dock_snippit
-        Me.FifthBarButton = Me.mnuWindow_snippitmanager
-        Me.FifthDockContainer = Me.dock_snippit_panel
-        Me.FifthDockItem = Me.dock_snippit_container
         Me.FileIconList = Me.tree_icons
-        Me.findBar = Me.dock_search
-        Me.findButton = Me.mnuWindow_search
-        Me.findDockContainer = Me.dock_search_panel
-        Me.findDockItem = Me.dock_search_container
         Me.findGoButton = Me.search_btn_findnext
         Me.findInput = Me.search_txt_search
-        Me.FirstComboBox = Me.mnu_cbo_font
-        Me.FirstLabel = Me.sbar_lbl_doctype
-        Me.FolderTree = Me.explorer_tree
-        Me.ForwardButton = Me.mnuEditor_glyphs
-        Me.FourthBar = Me.dock_references
-        Me.FourthBarButton = Me.mnuWindow_referencelist
-        Me.FourthDockContainer = Me.dock_refer_panel
-        Me.FourthDockItem = Me.dock_refer_container
-        Me.framesPanel = Me.dock_panel_top
-        Me.GetBackButton = Me.mnuEditor_indentation
-        Me.GetCloseButton = Me.mnuEditor_linenumbers
         Me.GetContextMenuBar = Me.conmnu_holder
-        Me.GetCountLabel = Me.sbar_lbl_num
-        Me.GetDockContainer = Me.dock_browser_panel
-        Me.GetDockItem = Me.dock_browser_container
         Me.GetEditorMenu = Me.conmnu_xsyn
         Me.GetFolderTextBox = Me.project_txt_project_path
-        Me.GetFolderTree = Me.explorer_tree
-        Me.GetForwardButton = Me.mnuEditor_glyphs
-        Me.GetGeckoBrowser = Me.explorer_browser_preview
-        Me.GetLogoPicture = Me.explorer_image_preview
-        Me.GetNewTabButton = Me.mnuWindow_browsermanager
-        Me.GetOpenButton = Me.mnuEditor_line
-        Me.GetOpenDialog = Me.open_file_dialog
-        Me.GetPageBrowser = Me.browser_ie
-        Me.GetPreviewBrowser = Me.browser_ff
-        Me.GetRefreshButton = Me.mnuFile_save
-        Me.GetSaveButton = Me.mnuEditor_wordwrap
-        Me.GetSaveDialog = Me.save_file_dialog
-        Me.GetSizeLabel = Me.sbar_lbl_sel
-        Me.GetStatusLabel = Me.sbar_lbl_char_lines_count
-        Me.GetTitleLabel = Me.sbar_lbl_caps
-        Me.GetToolBar = Me.dock_browser
-        Me.GetUrlLabel = Me.sbar_lbl_ins
-        Me.GetViewButton = Me.mnuEditor_tabs
         Me.ImageList2 = Me.nodes_icons
         Me.ImageList5 = Me.nodes_icons
         Me.imagelist_menu = Me.nodes_icons
         Me.img_expressions = Me.nodes_icons
         Me.imgl_main = Me.nodes_icons
         Me.InputTextBox = Me.project_txt_project_path
-        Me.itemc_laby1 = Me.mnuWindow_referencelist
         Me.lblRulerValue_doc = Me.web_lbl_point
         Me.mCntxAutoFormat = Me.conmnu_xsyn
         Me.MdiTabControl1 = Me.document_tab
@@ -1803,17 +1635,10 @@ Partial Class frm_main
         Me.mnuOptions_lineNumbers = Me.mnuOptions_expl_rowselect
         Me.mnuOptions_markerMargin = Me.mnuOptions_expl_lines
         Me.mnuOWRight = Me.conmnu_xsyn
-        Me.mnuStyle_office2010blue = Me.mnuStyle_blue
-        Me.mnuStyle_visualstudio2010blue = Me.mnuStyle_darkblue
         Me.nav_math = Me.character_tree
         Me.newfolderaddfile = Me.project_txt_file_name
         Me.newsyncdirectory = Me.project_txt_project_path
         Me.newsyncfolder = Me.project_txt_project_name
-        Me.OpenButton = Me.mnuEditor_line
-        Me.outlineBar = Me.dock_color
-        Me.outlineDockContainer = Me.dock_color_panel
-        Me.outlineDockItem = Me.dock_color_container
-        Me.outputPanel = Me.dock_bottom
         Me.panel15 = Me.color_lbl_appcolor10
         Me.panel19 = Me.color_lbl_appcolor1
         Me.panel28 = Me.color_lbl_appcolor3
@@ -1828,43 +1653,16 @@ Partial Class frm_main
         Me.panel_create_proj = Me.project_group_project
         Me.PanelEx2 = Me.project_split_new
         Me.pnl_preview = Me.explorer_split_image
-        Me.ProfileTabsPanel = Me.dock_panel_right
         Me.progess_web_doc = Me.progress_ff
         Me.progress_web_doc2 = Me.progress_ie
-        Me.projectsBar = Me.dock_references
-        Me.projectsButton = Me.mnuWindow_referencelist
-        Me.projectsDockContainer = Me.dock_refer_panel
-        Me.projectsDockItem = Me.dock_refer_container
-        Me.projectsPanel = Me.dock_left
         Me.rb_searchengine_baidu = Me.RulerCMToolStripMenuItem
         Me.rb_searchengine_bing = Me.RulerInchesToolStripMenuItem
         Me.RightClickOnEditor = Me.conmnu_xsyn
         Me.ruler_web_doc = Me.Ruler1
         Me.ruler_web_doc_v = Me.VRuler1
-        Me.save_settings_tab = Me.dock_project_container
-        Me.SaveButton = Me.mnuEditor_wordwrap
-        Me.SecondBar = Me.dock_color
-        Me.SecondBrowser = Me.browser_ff
-        Me.SecondComboBox = Me.mnu_cbo_fontsize
-        Me.SecondDockContainer = Me.dock_color_panel
-        Me.SecondDockItem = Me.dock_color_container
-        Me.SecondLabel = Me.sbar_lbl_editor_line
-        Me.SixthBar = Me.dock_search
-        Me.SixthBarButton = Me.mnuWindow_search
-        Me.SixthDockContainer = Me.dock_search_panel
-        Me.SixthDockItem = Me.dock_search_container
         Me.SmallImages = Me.nodes_icons
-        Me.snippetsBar = Me.dock_snippit
-        Me.snippetsButton = Me.mnuWindow_snippitmanager
-        Me.snippetsDockContainer = Me.dock_snippit_panel
-        Me.snippetsDockItem = Me.dock_snippit_container
-        Me.snippetsPanel = Me.dock_panel_left
-        Me.StyleEightButton = Me.mnuStyle_darkblue
-        Me.StyleManager1 = Me.styler
-        Me.StyleSixButton = Me.mnuStyle_blue
         Me.SymbolView = Me.character_tree
         Me.SystemSyntaxEditor = Me.conmnu_holder
-        Me.tab_browser = Me.mnuWindow_snippitmanager
         Me.tabs = Me.project_group_project
         Me.TabStrip = Me.document_tab
         Me.tbx_title = Me.project_txt_file_name
@@ -1879,20 +1677,7 @@ Partial Class frm_main
         Me.textBox48 = Me.color_txt_appcolor8
         Me.textBox52 = Me.color_txt_appcolor9
         Me.TextBoxX3 = Me.project_txt_project_path
-        Me.ThirdBar = Me.dock_project
-        Me.ThirdDockContainer = Me.dock_project_panel
-        Me.ThirdDockItem = Me.dock_project_container
-        Me.ThirtiethButton = Me.mnuWindow_projectmanager
-        Me.ThirtyFifthButton = Me.mnuStyle_vista
-        Me.ThirtyFourthButton = Me.mnuStyle_silver
-        Me.ThirtySixthButton = Me.mnuStyle_black
-        Me.ThirtyThirdButton = Me.mnuStyle_win7
-        Me.toolboxBar = Me.dock_project
-        Me.toolboxDockContainer = Me.dock_project_panel
-        Me.toolboxDockItem = Me.dock_project_container
         Me.toolStrip_clock = Me.mnuOptions_clock
-        Me.toolstrip_web_doc = Me.dock_browser
-        Me.topSearchPanel = Me.dock_top
         Me.tree_snippets = Me.snippit_tree
         Me.true_button = Me.project_btn_file_ok
         Me.true_button_project = Me.project_btn_project_oksave
@@ -1900,7 +1685,6 @@ Partial Class frm_main
         Me.tv_greek = Me.character_tree
         Me.tvSelectedTable = Me.snippit_txt_example
         Me.tvSelectTable = Me.snippit_tree
-        Me.TwentyNinthButton = Me.mnuWindow_colormanager
         Me.txb_anchors = Me.color_txt_appcolor5
         Me.txb_file_name = Me.project_txt_project_name
         Me.txb_file_path = Me.project_txt_project_path
@@ -1937,10 +1721,6 @@ Partial Class frm_main
         Me.txt_tenthproperty = Me.color_txt_appcolor10
         Me.txt_url_address = Me.nav_bar_txt_ie
         Me.txtTable = Me.snippit_txt_example
-        Me.ViewButton = Me.mnuEditor_tabs
-        Me.Viewer_controls = Me.dock_project_panel
-        Me.web_doc = Me.browser_ff
-        Me.WebBrowser3 = Me.browser_ff
         Me._browseFolderDialog = Me.browse_folder_dialog
         Me._openFileDialog = Me.open_file_dialog
         Me._charLinesCountStatusLabel = Me.sbar_lbl_char_lines_count
