@@ -91,7 +91,7 @@ Partial Public Class frm_main
         ' when it is not saved.
         txt_highlightbackgroundproperty.Text = txt_hex.Text
         ' With no selector chosen there is no row to target, so nothing is written.
-        If cmb_selector.Text = String.Empty Then
+        If project_cbo_projects.Text = String.Empty Then
             Return
         Else
             Dim xmlfile As XElement = XElement.Load(_settingsFilePath)
@@ -109,7 +109,7 @@ Partial Public Class frm_main
                 ' The hex string and the selector text go in as parameters, so quotes in either
                 ' cannot alter the SQL.
                 command.Parameters.AddWithValue("@value", txt_highlightbackgroundproperty.Text)
-                command.Parameters.AddWithValue("@compound", cmb_selector.Text)
+                command.Parameters.AddWithValue("@compound", project_cbo_projects.Text)
                 command.ExecuteNonQuery()
                 path.Close()
             Catch ex As Exception
@@ -127,7 +127,7 @@ Partial Public Class frm_main
     ''' </summary>
     Private Sub SaveAppColor2(ByVal sender As Object, ByVal e As EventArgs)
         txt_highlightproperty.Text = txt_hex.Text
-        If cmb_selector.Text = String.Empty Then
+        If project_cbo_projects.Text = String.Empty Then
             Return
         Else
             Dim xmlfile As XElement = XElement.Load(_settingsFilePath)
@@ -137,7 +137,7 @@ Partial Public Class frm_main
                 path.Open()
                 Dim command As New SqlCeCommand(request, path)
                 command.Parameters.AddWithValue("@value", txt_highlightproperty.Text)
-                command.Parameters.AddWithValue("@compound", cmb_selector.Text)
+                command.Parameters.AddWithValue("@compound", project_cbo_projects.Text)
                 command.ExecuteNonQuery()
                 path.Close()
             Catch ex As Exception
@@ -152,7 +152,7 @@ Partial Public Class frm_main
     ''' </summary>
     Private Sub SaveAppColor3(ByVal sender As Object, ByVal e As EventArgs)
         txt_selectedproperty.Text = txt_hex.Text
-        If cmb_selector.Text = String.Empty Then
+        If project_cbo_projects.Text = String.Empty Then
             Return
         Else
             Dim xmlfile As XElement = XElement.Load(_settingsFilePath)
@@ -162,7 +162,7 @@ Partial Public Class frm_main
                 path.Open()
                 Dim command As New SqlCeCommand(request, path)
                 command.Parameters.AddWithValue("@value", txt_selectedproperty.Text)
-                command.Parameters.AddWithValue("@compound", cmb_selector.Text)
+                command.Parameters.AddWithValue("@compound", project_cbo_projects.Text)
                 command.ExecuteNonQuery()
                 path.Close()
             Catch ex As Exception
@@ -177,7 +177,7 @@ Partial Public Class frm_main
     ''' </summary>
     Private Sub SaveAppColor4(ByVal sender As Object, ByVal e As EventArgs)
         txt_selectedbackgroundproperty.Text = txt_hex.Text
-        If cmb_selector.Text = String.Empty Then
+        If project_cbo_projects.Text = String.Empty Then
             Return
         Else
             Dim xmlfile As XElement = XElement.Load(_settingsFilePath)
@@ -187,7 +187,7 @@ Partial Public Class frm_main
                 path.Open()
                 Dim command As New SqlCeCommand(request, path)
                 command.Parameters.AddWithValue("@value", txt_selectedbackgroundproperty.Text)
-                command.Parameters.AddWithValue("@compound", cmb_selector.Text)
+                command.Parameters.AddWithValue("@compound", project_cbo_projects.Text)
                 command.ExecuteNonQuery()
                 path.Close()
             Catch ex As Exception
@@ -202,7 +202,7 @@ Partial Public Class frm_main
     ''' </summary>
     Private Sub SaveAppColor5(ByVal sender As Object, ByVal e As EventArgs)
         txt_inactiveselectedproperty.Text = txt_hex.Text
-        If cmb_selector.Text = String.Empty Then
+        If project_cbo_projects.Text = String.Empty Then
             Return
         Else
             Dim xmlfile As XElement = XElement.Load(_settingsFilePath)
@@ -212,7 +212,7 @@ Partial Public Class frm_main
                 path.Open()
                 Dim command As New SqlCeCommand(request, path)
                 command.Parameters.AddWithValue("@value", txt_inactiveselectedproperty.Text)
-                command.Parameters.AddWithValue("@compound", cmb_selector.Text)
+                command.Parameters.AddWithValue("@compound", project_cbo_projects.Text)
                 command.ExecuteNonQuery()
                 path.Close()
             Catch ex As Exception
@@ -227,7 +227,7 @@ Partial Public Class frm_main
     ''' </summary>
     Private Sub SaveAppColor6(ByVal sender As Object, ByVal e As EventArgs)
         txt_inactiveselectedbackgroundproperty.Text = txt_hex.Text
-        If cmb_selector.Text = String.Empty Then
+        If project_cbo_projects.Text = String.Empty Then
             Return
         Else
             Dim xmlfile As XElement = XElement.Load(_settingsFilePath)
@@ -237,7 +237,7 @@ Partial Public Class frm_main
                 path.Open()
                 Dim command As New SqlCeCommand(request, path)
                 command.Parameters.AddWithValue("@value", txt_inactiveselectedbackgroundproperty.Text)
-                command.Parameters.AddWithValue("@compound", cmb_selector.Text)
+                command.Parameters.AddWithValue("@compound", project_cbo_projects.Text)
                 command.ExecuteNonQuery()
                 path.Close()
             Catch ex As Exception
@@ -252,7 +252,7 @@ Partial Public Class frm_main
     ''' </summary>
     Private Sub SaveAppColor7(ByVal sender As Object, ByVal e As EventArgs)
         txt_disabledtextproperty.Text = txt_hex.Text
-        If cmb_selector.Text = String.Empty Then
+        If project_cbo_projects.Text = String.Empty Then
             Return
         Else
             Dim xmlfile As XElement = XElement.Load(_settingsFilePath)
@@ -262,7 +262,7 @@ Partial Public Class frm_main
                 path.Open()
                 Dim command As New SqlCeCommand(request, path)
                 command.Parameters.AddWithValue("@value", txt_disabledtextproperty.Text)
-                command.Parameters.AddWithValue("@compound", cmb_selector.Text)
+                command.Parameters.AddWithValue("@compound", project_cbo_projects.Text)
                 command.ExecuteNonQuery()
                 path.Close()
             Catch ex As Exception
@@ -277,7 +277,7 @@ Partial Public Class frm_main
     ''' </summary>
     Private Sub SaveAppColor8(ByVal sender As Object, ByVal e As EventArgs)
         txt_disabledtextbackgroundproperty.Text = txt_hex.Text
-        If cmb_selector.Text = String.Empty Then
+        If project_cbo_projects.Text = String.Empty Then
             Return
         Else
             Dim xmlfile As XElement = XElement.Load(_settingsFilePath)
@@ -287,7 +287,7 @@ Partial Public Class frm_main
                 path.Open()
                 Dim command As New SqlCeCommand(request, path)
                 command.Parameters.AddWithValue("@value", txt_disabledtextbackgroundproperty.Text)
-                command.Parameters.AddWithValue("@compound", cmb_selector.Text)
+                command.Parameters.AddWithValue("@compound", project_cbo_projects.Text)
                 command.ExecuteNonQuery()
                 path.Close()
             Catch ex As Exception
@@ -302,7 +302,7 @@ Partial Public Class frm_main
     ''' </summary>
     Private Sub SaveAppColor9(ByVal sender As Object, ByVal e As EventArgs)
         txt_caretproperty.Text = txt_hex.Text
-        If cmb_selector.Text = String.Empty Then
+        If project_cbo_projects.Text = String.Empty Then
             Return
         Else
             Dim xmlfile As XElement = XElement.Load(_settingsFilePath)
@@ -312,7 +312,7 @@ Partial Public Class frm_main
                 path.Open()
                 Dim command As New SqlCeCommand(request, path)
                 command.Parameters.AddWithValue("@value", txt_caretproperty.Text)
-                command.Parameters.AddWithValue("@compound", cmb_selector.Text)
+                command.Parameters.AddWithValue("@compound", project_cbo_projects.Text)
                 command.ExecuteNonQuery()
                 path.Close()
             Catch ex As Exception
@@ -327,7 +327,7 @@ Partial Public Class frm_main
     ''' </summary>
     Private Sub SaveAppColor10(ByVal sender As Object, ByVal e As EventArgs)
         txt_tenthproperty.Text = txt_hex.Text
-        If cmb_selector.Text = String.Empty Then
+        If project_cbo_projects.Text = String.Empty Then
             Return
         Else
             Dim xmlfile As XElement = XElement.Load(_settingsFilePath)
@@ -337,7 +337,7 @@ Partial Public Class frm_main
                 path.Open()
                 Dim command As New SqlCeCommand(request, path)
                 command.Parameters.AddWithValue("@value", txt_tenthproperty.Text)
-                command.Parameters.AddWithValue("@compound", cmb_selector.Text)
+                command.Parameters.AddWithValue("@compound", project_cbo_projects.Text)
                 command.ExecuteNonQuery()
                 path.Close()
             Catch ex As Exception
@@ -353,7 +353,7 @@ Partial Public Class frm_main
     ''' </summary>
     Private Sub ClearAppColor1(ByVal sender As Object, ByVal e As EventArgs)
         txt_highlightbackgroundproperty.Text = ""
-        If cmb_selector.Text = String.Empty Then
+        If project_cbo_projects.Text = String.Empty Then
             Return
         Else
             Dim xmlfile As XElement = XElement.Load(_settingsFilePath)
@@ -363,7 +363,7 @@ Partial Public Class frm_main
                 path.Open()
                 Dim command As New SqlCeCommand(request, path)
                 command.Parameters.AddWithValue("@value", txt_highlightbackgroundproperty.Text)
-                command.Parameters.AddWithValue("@compound", cmb_selector.Text)
+                command.Parameters.AddWithValue("@compound", project_cbo_projects.Text)
                 command.ExecuteNonQuery()
                 path.Close()
             Catch ex As Exception

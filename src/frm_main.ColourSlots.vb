@@ -11,7 +11,7 @@ Partial Public Class frm_main
 
 
     ''' <summary>
-    ''' Saves css_padding_left_text for the file chosen in combo_assemble_file. The other eight save
+    ''' Saves css_padding_left_text for the file chosen in project_cbo_projects. The other eight save
     ''' handlers follow the same steps and differ only in the field and the query prefix.
     ''' </summary>
     Private Sub ClearAppColor2(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -21,7 +21,7 @@ Partial Public Class frm_main
         css_padding_left_text.Text = StringLookup.ln(-1050479742)
         ' Returning here skips the settings load and the query, so the database is never touched
         ' without a chosen file.
-        If combo_assemble_file.Text = String.Empty Then
+        If project_cbo_projects.Text = String.Empty Then
             Exit Sub
         End If
         ' The settings file is read again on every save, so a changed database path takes effect
@@ -35,7 +35,7 @@ Partial Public Class frm_main
         ' Doubling single quotes keeps both values inside their SQL string literals; a file named
         ' a'b.html is sent as a''b.html. The lookup pieces around them supply the surrounding
         ' quotes and must stay in step with this.
-        Dim q As String = StringLookup.ln(-1050512847) & css_padding_left_text.Text.Replace("'", "''") & StringLookup.ln(-1050533229) & combo_assemble_file.Text.Replace("'", "''") & StringLookup.ln(-1050528857)
+        Dim q As String = StringLookup.ln(-1050512847) & css_padding_left_text.Text.Replace("'", "''") & StringLookup.ln(-1050533229) & project_cbo_projects.Text.Replace("'", "''") & StringLookup.ln(-1050528857)
         Try
             conn.Open()
             Dim cmd As New SqlCeCommand(q, conn)
@@ -54,12 +54,12 @@ Partial Public Class frm_main
     ''' </summary>
     Private Sub ClearAppColor3(ByVal sender As Object, ByVal e As System.EventArgs)
         css_padding_right_text.Text = StringLookup.ln(-1050479742)
-        If combo_assemble_file.Text = String.Empty Then
+        If project_cbo_projects.Text = String.Empty Then
             Exit Sub
         End If
         Dim doc As XElement = XElement.Load(_settingsFilePath)
         Dim conn As New SqlCeConnection(StringLookup.ln(-1050529161) & doc.Descendants(StringLookup.ln(-1050491157)).Nodes.ElementAtOrDefault(0).ToString)
-        Dim q As String = StringLookup.ln(-1050512406) & css_padding_right_text.Text.Replace("'", "''") & StringLookup.ln(-1050533229) & combo_assemble_file.Text.Replace("'", "''") & StringLookup.ln(-1050528857)
+        Dim q As String = StringLookup.ln(-1050512406) & css_padding_right_text.Text.Replace("'", "''") & StringLookup.ln(-1050533229) & project_cbo_projects.Text.Replace("'", "''") & StringLookup.ln(-1050528857)
         Try
             conn.Open()
             Dim cmd As New SqlCeCommand(q, conn)
@@ -76,12 +76,12 @@ Partial Public Class frm_main
     ''' </summary>
     Private Sub ClearAppColor4(ByVal sender As Object, ByVal e As System.EventArgs)
         css_padding_bottom_text.Text = StringLookup.ln(-1050479742)
-        If combo_assemble_file.Text = String.Empty Then
+        If project_cbo_projects.Text = String.Empty Then
             Exit Sub
         End If
         Dim doc As XElement = XElement.Load(_settingsFilePath)
         Dim conn As New SqlCeConnection(StringLookup.ln(-1050529161) & doc.Descendants(StringLookup.ln(-1050491157)).Nodes.ElementAtOrDefault(0).ToString)
-        Dim q As String = StringLookup.ln(-1050512433) & css_padding_bottom_text.Text.Replace("'", "''") & StringLookup.ln(-1050533229) & combo_assemble_file.Text.Replace("'", "''") & StringLookup.ln(-1050528857)
+        Dim q As String = StringLookup.ln(-1050512433) & css_padding_bottom_text.Text.Replace("'", "''") & StringLookup.ln(-1050533229) & project_cbo_projects.Text.Replace("'", "''") & StringLookup.ln(-1050528857)
         Try
             conn.Open()
             Dim cmd As New SqlCeCommand(q, conn)
@@ -98,12 +98,12 @@ Partial Public Class frm_main
     ''' </summary>
     Private Sub ClearAppColor5(ByVal sender As Object, ByVal e As System.EventArgs)
         css_padding_top_text.Text = StringLookup.ln(-1050479742)
-        If combo_assemble_file.Text = String.Empty Then
+        If project_cbo_projects.Text = String.Empty Then
             Exit Sub
         End If
         Dim doc As XElement = XElement.Load(_settingsFilePath)
         Dim conn As New SqlCeConnection(StringLookup.ln(-1050529161) & doc.Descendants(StringLookup.ln(-1050491157)).Nodes.ElementAtOrDefault(0).ToString)
-        Dim q As String = StringLookup.ln(-1050512480) & css_padding_top_text.Text.Replace("'", "''") & StringLookup.ln(-1050533229) & combo_assemble_file.Text.Replace("'", "''") & StringLookup.ln(-1050528857)
+        Dim q As String = StringLookup.ln(-1050512480) & css_padding_top_text.Text.Replace("'", "''") & StringLookup.ln(-1050533229) & project_cbo_projects.Text.Replace("'", "''") & StringLookup.ln(-1050528857)
         Try
             conn.Open()
             Dim cmd As New SqlCeCommand(q, conn)
@@ -120,12 +120,12 @@ Partial Public Class frm_main
     ''' </summary>
     Private Sub ClearAppColor6(ByVal sender As Object, ByVal e As System.EventArgs)
         css_margin_left_text.Text = StringLookup.ln(-1050479742)
-        If combo_assemble_file.Text = String.Empty Then
+        If project_cbo_projects.Text = String.Empty Then
             Exit Sub
         End If
         Dim doc As XElement = XElement.Load(_settingsFilePath)
         Dim conn As New SqlCeConnection(StringLookup.ln(-1050529161) & doc.Descendants(StringLookup.ln(-1050491157)).Nodes.ElementAtOrDefault(0).ToString)
-        Dim q As String = StringLookup.ln(-1050512507) & css_margin_left_text.Text.Replace("'", "''") & StringLookup.ln(-1050533229) & combo_assemble_file.Text.Replace("'", "''") & StringLookup.ln(-1050528857)
+        Dim q As String = StringLookup.ln(-1050512507) & css_margin_left_text.Text.Replace("'", "''") & StringLookup.ln(-1050533229) & project_cbo_projects.Text.Replace("'", "''") & StringLookup.ln(-1050528857)
         Try
             conn.Open()
             Dim cmd As New SqlCeCommand(q, conn)
@@ -142,12 +142,12 @@ Partial Public Class frm_main
     ''' </summary>
     Private Sub ClearAppColor7(ByVal sender As Object, ByVal e As System.EventArgs)
         css_margin_right_text.Text = StringLookup.ln(-1050479742)
-        If combo_assemble_file.Text = String.Empty Then
+        If project_cbo_projects.Text = String.Empty Then
             Exit Sub
         End If
         Dim doc As XElement = XElement.Load(_settingsFilePath)
         Dim conn As New SqlCeConnection(StringLookup.ln(-1050529161) & doc.Descendants(StringLookup.ln(-1050491157)).Nodes.ElementAtOrDefault(0).ToString)
-        Dim q As String = StringLookup.ln(-1050512514) & css_margin_right_text.Text.Replace("'", "''") & StringLookup.ln(-1050533229) & combo_assemble_file.Text.Replace("'", "''") & StringLookup.ln(-1050528857)
+        Dim q As String = StringLookup.ln(-1050512514) & css_margin_right_text.Text.Replace("'", "''") & StringLookup.ln(-1050533229) & project_cbo_projects.Text.Replace("'", "''") & StringLookup.ln(-1050528857)
         Try
             conn.Open()
             Dim cmd As New SqlCeCommand(q, conn)
@@ -164,12 +164,12 @@ Partial Public Class frm_main
     ''' </summary>
     Private Sub ClearAppColor8(ByVal sender As Object, ByVal e As System.EventArgs)
         css_margin_bottom_text.Text = StringLookup.ln(-1050479742)
-        If combo_assemble_file.Text = String.Empty Then
+        If project_cbo_projects.Text = String.Empty Then
             Exit Sub
         End If
         Dim doc As XElement = XElement.Load(_settingsFilePath)
         Dim conn As New SqlCeConnection(StringLookup.ln(-1050529161) & doc.Descendants(StringLookup.ln(-1050491157)).Nodes.ElementAtOrDefault(0).ToString)
-        Dim q As String = StringLookup.ln(-1050512557) & css_margin_bottom_text.Text.Replace("'", "''") & StringLookup.ln(-1050533229) & combo_assemble_file.Text.Replace("'", "''") & StringLookup.ln(-1050528857)
+        Dim q As String = StringLookup.ln(-1050512557) & css_margin_bottom_text.Text.Replace("'", "''") & StringLookup.ln(-1050533229) & project_cbo_projects.Text.Replace("'", "''") & StringLookup.ln(-1050528857)
         Try
             conn.Open()
             Dim cmd As New SqlCeCommand(q, conn)
@@ -186,12 +186,12 @@ Partial Public Class frm_main
     ''' </summary>
     Private Sub ClearAppColor9(ByVal sender As Object, ByVal e As System.EventArgs)
         css_margin_top_text.Text = StringLookup.ln(-1050479742)
-        If combo_assemble_file.Text = String.Empty Then
+        If project_cbo_projects.Text = String.Empty Then
             Exit Sub
         End If
         Dim doc As XElement = XElement.Load(_settingsFilePath)
         Dim conn As New SqlCeConnection(StringLookup.ln(-1050529161) & doc.Descendants(StringLookup.ln(-1050491157)).Nodes.ElementAtOrDefault(0).ToString)
-        Dim q As String = StringLookup.ln(-1050512588) & css_margin_top_text.Text.Replace("'", "''") & StringLookup.ln(-1050533229) & combo_assemble_file.Text.Replace("'", "''") & StringLookup.ln(-1050528857)
+        Dim q As String = StringLookup.ln(-1050512588) & css_margin_top_text.Text.Replace("'", "''") & StringLookup.ln(-1050533229) & project_cbo_projects.Text.Replace("'", "''") & StringLookup.ln(-1050528857)
         Try
             conn.Open()
             Dim cmd As New SqlCeCommand(q, conn)
@@ -209,12 +209,12 @@ Partial Public Class frm_main
     ''' </summary>
     Private Sub ClearAppColor10(ByVal sender As Object, ByVal e As System.EventArgs)
         True_margin_text.Text = StringLookup.ln(-1050479742)
-        If combo_assemble_file.Text = String.Empty Then
+        If project_cbo_projects.Text = String.Empty Then
             Exit Sub
         End If
         Dim doc As XElement = XElement.Load(_settingsFilePath)
         Dim conn As New SqlCeConnection(StringLookup.ln(-1050529161) & doc.Descendants(StringLookup.ln(-1050491157)).Nodes.ElementAtOrDefault(0).ToString)
-        Dim q As String = StringLookup.ln(-1050513175) & True_margin_text.Text.Replace("'", "''") & StringLookup.ln(-1050533229) & combo_assemble_file.Text.Replace("'", "''") & StringLookup.ln(-1050528857)
+        Dim q As String = StringLookup.ln(-1050513175) & True_margin_text.Text.Replace("'", "''") & StringLookup.ln(-1050533229) & project_cbo_projects.Text.Replace("'", "''") & StringLookup.ln(-1050528857)
         Try
             conn.Open()
             Dim cmd As New SqlCeCommand(q, conn)

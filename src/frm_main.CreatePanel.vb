@@ -190,7 +190,7 @@ Partial Public Class frm_main
                         .Document.Modified = False
                     End With
 
-                    mm_context.SetContextMenuEx(xSyn, mCntxAutoFormat)
+                    conmnu_holder.SetContextMenuEx(xSyn, conmnu_xsyn)
 
 
                     ' Both browser previews navigate only while the toolbar is visible and the
@@ -264,7 +264,7 @@ Partial Public Class frm_main
         mnuDrpXMLToJson.Enabled = False
         mnuCnvrtWebUp.Enabled = False
 
-        newsyncfolder.Text = String.Empty
+        project_txt_project_name.Text = String.Empty
         newsyncdirectory.Text = String.Empty
         Btn_sync_newsync.Enabled = False
         Btn_sync_newlinked.Enabled = False
@@ -273,8 +273,8 @@ Partial Public Class frm_main
         panel_create.Visible = False
         panel_create_proj.Visible = True
         PanelEx2.Expanded = True
-        newsyncfolder.Enabled = True
-        newsyncfolder.Focus()
+        project_txt_project_name.Enabled = True
+        project_txt_project_name.Focus()
 
     End Sub
 
@@ -283,7 +283,7 @@ Partial Public Class frm_main
         mnuDrpXMLToJson.Enabled = False
         mnuCnvrtWebUp.Enabled = False
 
-        tabs.Text = "Manage Projects Save"
+        project_group_project.Text = "Manage Projects Save"
         Btn_sync_newsync.Enabled = False
         Btn_sync_newwebstract.Enabled = False
         Btn_sync_newlinked.Enabled = False
@@ -293,14 +293,14 @@ Partial Public Class frm_main
         panel_create_proj.Visible = True
         PanelEx2.Expanded = True
         ' When saving, the folder name is locked and only the directory is editable.
-        newsyncfolder.Enabled = False
+        project_txt_project_name.Enabled = False
         newsyncdirectory.Focus()
 
     End Sub
 
     Public Sub settings_cancel_project()
 
-        tabs.Text = "Manage Projects"
+        project_group_project.Text = "Manage Projects"
         PanelEx2.Expanded = False
         mnuDrpXMLToJson.Enabled = True
         mnuCnvrtWebUp.Enabled = True
@@ -328,7 +328,7 @@ Partial Public Class frm_main
     'CLICK ADD FILE FOLDER
     Public Sub settings_create_file()
 
-        newfolderaddfile.Text = String.Empty
+        project_txt_file_name.Text = String.Empty
         PanelEx2.Expanded = True
 
         mnuDrpXMLToJson.Enabled = False
@@ -340,14 +340,14 @@ Partial Public Class frm_main
         panel_create.Visible = True
 
         panel_create_proj.Visible = False
-        newfolderaddfile.Focus()
+        project_txt_file_name.Focus()
 
     End Sub
 
     'CANCEL ADD FILE FOLDER
     Public Sub settings_cancel_file()
 
-        newfolderaddfile.Text = String.Empty
+        project_txt_file_name.Text = String.Empty
         PanelEx2.Expanded = False
 
         mnuDrpXMLToJson.Enabled = True

@@ -85,7 +85,7 @@ Partial Public Class frm_main
                 conn.Open()
                 adpt.Fill(ds, "projects_list")
 
-                With combobox_projects_list
+                With project_cbo_projects
                     .DataSource = ds.Tables("projects_list")
                     .DisplayMember = "project"
                 End With
@@ -95,7 +95,7 @@ Partial Public Class frm_main
             End Try
             conn.Close()
             ' Cleared after binding so no project name shows as chosen.
-            combobox_projects_list.Text = String.Empty
+            project_cbo_projects.Text = String.Empty
         Catch ex As Exception
             MessageBoxEx.Show(Err.Number & ": " & ex.Message.ToString, application_name, MessageBoxButtons.OK, MessageBoxIcon.Error)
             conn.Close()

@@ -208,7 +208,7 @@ Partial Public Class frm_main
             ' Tag holds the path the text was read from. It must be built from the same key as the
             ' LoadDecrypted call above, or the two will disagree.
             .Tag = BaseFolder & StringLookup.GetString(-1050526100)
-            EditorContextMenuBar.SetContextMenuEx(ta1, EditorContextMenu)
+            conmnu_holder.SetContextMenuEx(ta1, conmnu_xsyn)
             If mnuEditor_line.Checked = True Then .CurrentLineHighlightingVisible = True
             If mnuEditor_linenumbers.Checked = True Then .LineNumberMarginVisible = True
             If mnuEditor_wordwrap.Checked = True Then .WordWrap = CType(-1, ActiproSoftware.SyntaxEditor.WordWrapType)
@@ -244,7 +244,7 @@ Partial Public Class frm_main
             .SplitType = CType(1, ActiproSoftware.SyntaxEditor.SyntaxEditorSplitType)
             .Text = content
             .Tag = BaseFolder & StringLookup.GetString(-1050526163)
-            EditorContextMenuBar.SetContextMenuEx(ta1, EditorContextMenu)
+            conmnu_holder.SetContextMenuEx(ta1, conmnu_xsyn)
             If mnuEditor_line.Checked = True Then .CurrentLineHighlightingVisible = True
             If mnuEditor_linenumbers.Checked = True Then .LineNumberMarginVisible = True
             If mnuEditor_wordwrap.Checked = True Then .WordWrap = CType(-1, ActiproSoftware.SyntaxEditor.WordWrapType)
@@ -278,7 +278,7 @@ Partial Public Class frm_main
             .SplitType = CType(1, ActiproSoftware.SyntaxEditor.SyntaxEditorSplitType)
             .Text = content
             .Tag = BaseFolder & StringLookup.GetString(-1050525752)
-            EditorContextMenuBar.SetContextMenuEx(ta1, EditorContextMenu)
+            conmnu_holder.SetContextMenuEx(ta1, conmnu_xsyn)
             If mnuEditor_line.Checked = True Then .CurrentLineHighlightingVisible = True
             If mnuEditor_linenumbers.Checked = True Then .LineNumberMarginVisible = True
             If mnuEditor_wordwrap.Checked = True Then .WordWrap = CType(-1, ActiproSoftware.SyntaxEditor.WordWrapType)
@@ -313,7 +313,7 @@ Partial Public Class frm_main
             .SplitType = CType(1, ActiproSoftware.SyntaxEditor.SyntaxEditorSplitType)
             .Text = content
             .Tag = BaseFolder & StringLookup.GetString(-1050525801)
-            EditorContextMenuBar.SetContextMenuEx(ta1, EditorContextMenu)
+            conmnu_holder.SetContextMenuEx(ta1, conmnu_xsyn)
             If mnuEditor_line.Checked = True Then .CurrentLineHighlightingVisible = True
             If mnuEditor_linenumbers.Checked = True Then .LineNumberMarginVisible = True
             If mnuEditor_wordwrap.Checked = True Then .WordWrap = CType(-1, ActiproSoftware.SyntaxEditor.WordWrapType)
@@ -348,7 +348,7 @@ Partial Public Class frm_main
             .SplitType = CType(1, ActiproSoftware.SyntaxEditor.SyntaxEditorSplitType)
             .Text = content
             .Tag = BaseFolder & StringLookup.GetString(-1050525898)
-            EditorContextMenuBar.SetContextMenuEx(ta1, EditorContextMenu)
+            conmnu_holder.SetContextMenuEx(ta1, conmnu_xsyn)
             If mnuEditor_line.Checked = True Then .CurrentLineHighlightingVisible = True
             If mnuEditor_linenumbers.Checked = True Then .LineNumberMarginVisible = True
             If mnuEditor_wordwrap.Checked = True Then .WordWrap = CType(-1, ActiproSoftware.SyntaxEditor.WordWrapType)

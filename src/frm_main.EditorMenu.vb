@@ -13,7 +13,7 @@ Partial Public Class frm_main
     ''' </summary>
     Private Sub DeleteSelectedProject(ByVal sender As Object, ByVal e As EventArgs)
 
-        If cmb_Projects.Text <> String.Empty Then
+        If project_cbo_projects.Text <> String.Empty Then
             Dim xmlDoc = XElement.Load(_settingsFilePath)
 
             ' This runs outside the Try blocks, so a missing settings file or connection element
@@ -35,7 +35,7 @@ Partial Public Class frm_main
                     Try
                         ' The path is the folder of the listed project record whose name the
                         ' combo shows; a name that is not listed throws into the Catch below.
-                        Dim dir = CType(cmb_Projects.Items(cmb_Projects.FindStringExact(cmb_Projects.Text)), DataRowView)("Desc").ToString
+                        Dim dir = CType(project_cbo_projects.Items(project_cbo_projects.FindStringExact(project_cbo_projects.Text)), DataRowView)("Desc").ToString
 
                         ' The folder is removed before the database row. If this delete throws,
                         ' the Catch below runs and the project stays in the database. True removes
@@ -44,7 +44,7 @@ Partial Public Class frm_main
 
                         ' Doubling single quotes keeps the name inside the SQL string literal, so
                         ' O'Brien is sent as O''Brien.
-                        Dim Delete As String = StringLookup.ln(-1050528783) + cmb_Projects.Text.Replace("'", "''") + StringLookup.ln(-1050528857)
+                        Dim Delete As String = StringLookup.ln(-1050528783) + project_cbo_projects.Text.Replace("'", "''") + StringLookup.ln(-1050528857)
 
                         conn.Open()
 
@@ -66,7 +66,7 @@ Partial Public Class frm_main
                         ' when binding.
                         dadProjects.Fill(dstCustomers, StringLookup.ln(-1050528872))
 
-                        With cmb_Projects
+                        With project_cbo_projects
 
                             .DataSource = dstCustomers.Tables(StringLookup.ln(-1050528872))
 
@@ -80,7 +80,7 @@ Partial Public Class frm_main
 
                         ' This is cleared after rebinding, so the combo shows no project once the
                         ' list is refilled.
-                        cmb_Projects.Text = String.Empty
+                        project_cbo_projects.Text = String.Empty
 
                         MessageBoxEx.Show(StringLookup.ln(-1050528898), StringLookup.ln(-1050528989), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
 
@@ -100,7 +100,7 @@ Partial Public Class frm_main
                     Try
 
 
-                        Dim Delete As String = StringLookup.ln(-1050528783) + cmb_Projects.Text.Replace("'", "''") + StringLookup.ln(-1050528857)
+                        Dim Delete As String = StringLookup.ln(-1050528783) + project_cbo_projects.Text.Replace("'", "''") + StringLookup.ln(-1050528857)
 
                         conn.Open()
 
@@ -118,15 +118,15 @@ Partial Public Class frm_main
 
                         dadProjects.Fill(dstCustomers, StringLookup.ln(-1050528872))
 
-                        cmb_Projects.DataSource = dstCustomers.Tables(StringLookup.ln(-1050528872))
+                        project_cbo_projects.DataSource = dstCustomers.Tables(StringLookup.ln(-1050528872))
 
-                        cmb_Projects.DisplayMember = StringLookup.ln(-1050528917)
+                        project_cbo_projects.DisplayMember = StringLookup.ln(-1050528917)
 
                         conn.Close()
 
                         explorer_tree.Nodes.Clear()
 
-                        cmb_Projects.Text = String.Empty
+                        project_cbo_projects.Text = String.Empty
 
                         MessageBoxEx.Show(StringLookup.ln(-1050528971), StringLookup.ln(-1050529565), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
 

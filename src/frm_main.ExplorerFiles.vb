@@ -92,7 +92,7 @@ Partial Public Class frm_main
             ' TabStrip.SelectedTab.Text, which is this node's name only once the new tab is
             ' selected.
             TabStrip.SelectedTab = create_new_tab
-            SystemSyntaxEditor.SetContextMenuEx(txtEditor, Me.RightClickOnEditor)
+            conmnu_holder.SetContextMenuEx(txtEditor, Me.conmnu_xsyn)
 
             ' These are separate Ifs, not ElseIf. When a name matches more than one suffix, the
             ' last matching block decides the label and the language.
@@ -301,7 +301,7 @@ Partial Public Class frm_main
                 create_new_tab.AttachedControl.Controls.Add(txtEditor)
                 TabStrip.SelectedTab = create_new_tab
 
-                SystemSyntaxEditor.SetContextMenuEx(txtEditor, Me.RightClickOnEditor)
+                conmnu_holder.SetContextMenuEx(txtEditor, Me.conmnu_xsyn)
 
                 If TabStrip.SelectedTab.Text.ToLower.EndsWith(StringLookup.ln(-1050492742)) Then
                     sbar_lbl_doctype.Text = StringLookup.ln(-1050492710)
@@ -454,7 +454,7 @@ Partial Public Class frm_main
         If explorer_tree.SelectedNode Is Nothing Then
         Else
             ' delete the file-folder confirmation here.
-            Dim Subpath As FileAttributes = DirectCast(explorer_tree.SelectedNode.Tag, NodeData).attb
+            Dim Subpath As FileAttributes = DirectCast(explorer_tree.SelectedNode.Tag, NodeData).Attributes
 
             Try
 
@@ -548,7 +548,7 @@ Partial Public Class frm_main
                 Me.explorer_tree.SelectedNode = Nothing
             Else
                 ' The node's Tag must be a NodeData, or DirectCast throws.
-                Attribs = DirectCast(Node.Tag, NodeData).attb
+                Attribs = DirectCast(Node.Tag, NodeData).Attributes
 
                 e.Effect = DragDropEffects.Move
                 ' The drop target travels through SelectedNode. HandleNodeDrop reads it back

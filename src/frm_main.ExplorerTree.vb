@@ -15,13 +15,13 @@ Partial Public Class frm_main
         Else
             targetDir = BuildFullPath(target)
         End If
-        If Not File.Exists(Path.Combine(targetDir, data.al)) Then
+        If Not File.Exists(Path.Combine(targetDir, data.ItemName)) Then
             Try
                 ' The FileAttributes stored in am decide between a directory move and a file move.
-                If data.am.HasFlag(FileAttributes.Directory) Then
-                    Directory.Move(sourcePath, Path.Combine(targetDir, data.al))
+                If data.Attributes.HasFlag(FileAttributes.Directory) Then
+                    Directory.Move(sourcePath, Path.Combine(targetDir, data.ItemName))
                 Else
-                    File.Move(sourcePath, Path.Combine(targetDir, data.al))
+                    File.Move(sourcePath, Path.Combine(targetDir, data.ItemName))
                 End If
             Catch ex As Exception
                 ' A move that fails on disk is said, and the tree is left as the disk is.
@@ -43,7 +43,7 @@ Partial Public Class frm_main
                 explorer_tree.SelectedNode = node
             ElseIf HasDummyChild(target) Then
                 target.Expand()
-                explorer_tree.SelectedNode = FindChildByItemName(target, data.al)
+                explorer_tree.SelectedNode = FindChildByItemName(target, data.ItemName)
             Else
                 If Not target.IsExpanded Then target.Expand()
                 target.Nodes.Add(node)
@@ -68,7 +68,7 @@ Partial Public Class frm_main
     Private Function FindChildByItemName(parent As TreeNode, itemName As String) As TreeNode
         For Each child As TreeNode In parent.Nodes
             Dim data As NodeData = CType(child.Tag, NodeData)
-            If data.al = itemName Then Return child
+            If data.ItemName = itemName Then Return child
         Next
         Return Nothing
     End Function
@@ -299,7 +299,7 @@ Partial Public Class frm_main
                 ' The dot is allowed, so a name keeps its extension.
                 Dim _notallow_Chars() As Char = {"~", "#", "%", "&", "*", "{", "}", "\", ":", "<", ">", "?", "/", "+", "|"}
                 If e.Label.IndexOfAny(_notallow_Chars) = -1 Then
-                    Dim attr_folder As FileAttributes = DirectCast(explorer_tree.SelectedNode.Tag, NodeData).am
+                    Dim attr_folder As FileAttributes = DirectCast(explorer_tree.SelectedNode.Tag, NodeData).Attributes
                     If (attr_folder And FileAttributes.Directory) = FileAttributes.Directory Then
                         ' RenameDirectory and RenameFile take only the new name, not a full path.
                         My.Computer.FileSystem.RenameDirectory(BuildFullPath(e.Node), e.Label) 'Old Directory Name, New Directory Name
@@ -320,7 +320,7 @@ Partial Public Class frm_main
                                         Dim _dirname As String = BuildFullPath(e.Node)
                                         Dim _elabel As String = e.Label
                                         Dim _combine As String = System.IO.Path.Combine(System.IO.Path.GetDirectoryName(_dirname), _elabel)
-                                        e.Node.Tag = New NodeData(_elabel, DirectCast(e.Node.Tag, NodeData).attb)
+                                        e.Node.Tag = New NodeData(_elabel, DirectCast(e.Node.Tag, NodeData).Attributes)
                                         _code_edit.Tag = BuildFullPath(e.Node)
                                     End If
                                 Next

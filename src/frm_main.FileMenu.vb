@@ -108,7 +108,7 @@ Partial Public Class frm_main
                 tab.AttachedControl.Controls.Add(xSynEdit)
                 TabStrip().SelectedTab = tab
 
-                GetContextMenuBar().SetContextMenuEx(xSynEdit, GetEditorMenu())
+                conmnu_holder.SetContextMenuEx(xSynEdit, conmnu_xsyn)
 
                 ' The language is chosen from the tab text, which is the file name. This only
                 ' works because the new tab was selected above, so SelectedTab is this tab.
@@ -444,7 +444,7 @@ end_func:
 
     Private Sub ShowPrintOptions(ByVal sender As Object, ByVal e As System.EventArgs)
         If TabStrip().Tabs.Count > 0 Then
-            Printing_Options.ShowDialog()
+            My.Forms.frm_options.ShowDialog()
         Else
             MessageBoxEx.Show(StringLookup.ln(-1050527107), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If

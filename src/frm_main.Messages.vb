@@ -1,6 +1,5 @@
 ''' <summary>
-''' Texts of the project panel's messages and the values it compares against, and the print
-''' options dialog under the name the print menu uses.
+''' Texts of the project panel's messages and the values it compares against.
 ''' </summary>
 Partial Public Class frm_main
     Private Const application_name As String = "Webstract"
@@ -24,10 +23,4 @@ Partial Public Class frm_main
     Private Const fileload As String = "The project database is loaded."
     Private Const html1 As String = ".html"
     Private Const php1 As String = ".php"
-
-    Private ReadOnly Property Printing_Options As frm_options
-        Get
-            Return My.Forms.frm_options
-        End Get
-    End Property
 End Class

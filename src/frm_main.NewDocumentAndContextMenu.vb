@@ -9,7 +9,7 @@ Partial Public Class frm_main
     Public Sub add_new_document()
         ' The tab title is the base name plus the chosen extension. Every extension test below
         ' depends on this text.
-        Dim new_title As String = Me.tbx_title.Text & Me.cbo_urltype.Text
+        Dim new_title As String = Me.project_txt_file_name.Text & Me.project_cbo_file_extension.Text
         Dim newxsyn As SyntaxEditor
         Dim newtab As DevComponents.DotNetBar.SuperTabItem = Me.TabStrip.CreateTab(new_title)
         newxsyn = New SyntaxEditor()
@@ -23,7 +23,7 @@ Partial Public Class frm_main
                 ' A size that is no number, or not above zero, leaves the editor's own font.
                 MessageBoxEx.Show(StringLookup.ln(-1050529768), StringLookup.ln(-1050504047), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-            Me.conmnubar_xsyn.SetContextMenuEx(newxsyn, Me.conmnu_xsyn)
+            Me.conmnu_holder.SetContextMenuEx(newxsyn, Me.conmnu_xsyn)
             If Me.mnuEditor_line.Checked Then
                 .CurrentLineHighlightingVisible = True
             End If

@@ -37,7 +37,7 @@ Partial Public Class frm_main
         ' Uses the first child node of the first database element found at any depth. An empty
         ' database element makes this index throw.
         If File.Exists(xmlDoc.Descendants("database").Nodes()(0).ToString) Then
-            cbe_select_project.Enabled = False
+            project_cbo_projects.Enabled = False
             settings_create_project()
         Else
             If MessageBoxEx.Show(nof1, titf1, MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = DialogResult.OK Then
@@ -65,7 +65,7 @@ Partial Public Class frm_main
     End Sub
 
     Private Sub EditSelectedProject(sender As Object, e As EventArgs)
-        With cbe_select_project
+        With project_cbo_projects
             If .Text = String.Empty Then
                 MessageBoxEx.Show(missname, prof1, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             ElseIf .Items.Count = 0 Then
@@ -85,13 +85,13 @@ Partial Public Class frm_main
                 Try
                     sqlconn.Open()
                     Dim sqlcomm As New SqlCeCommand("SELECT Name, Desc FROM Project WHERE Name=@Name", sqlconn)
-                    sqlcomm.Parameters.AddWithValue("@Name", cbe_select_project.Text)
+                    sqlcomm.Parameters.AddWithValue("@Name", project_cbo_projects.Text)
                     _dataReader = sqlcomm.ExecuteReader
                     ' If several rows share the name, the last one read wins. With no match,
                     ' both text boxes keep their previous text.
                     While _dataReader.Read
                         txb_file_path.Text = _dataReader("Desc").ToString
-                        txb_file_name.Text = _dataReader("Name").ToString
+                        project_txt_project_name.Text = _dataReader("Name").ToString
                     End While
                     sqlconn.Close()
                 Catch ex As Exception
@@ -108,8 +108,8 @@ Partial Public Class frm_main
         Try
             ' Needs the combo to be bound to rows with all the columns read below. With
             ' nothing selected, drv is Nothing, and the first read throws into the Catch.
-            Dim drv As DataRowView = cbe_select_project.SelectedItem
-            With cbe_select_project
+            Dim drv As DataRowView = project_cbo_projects.SelectedItem
+            With project_cbo_projects
                 txb_ftpacc.Text = drv("Face").ToString
                 txb_thecac.Text = drv("Tool").ToString
                 txb_notifs.Text = drv("Cyan").ToString
@@ -121,12 +121,12 @@ Partial Public Class frm_main
                 txb_functions.Text = drv("Turquois").ToString
                 txb_snippets.Text = drv("Brown").ToString
                 txb_file_path.Text = drv("Desc").ToString
-                txb_file_name.Text = drv("Name").ToString
+                project_txt_project_name.Text = drv("Name").ToString
 
             End With
 
             ' Cleared only after every field has been copied out of drv.
-            cbe_select_project.Text = String.Empty
+            project_cbo_projects.Text = String.Empty
             load_files_explorer_tree()
 
             ' Each stored value is prefixed with hashs and parsed by ColorTranslator.FromHtml.
@@ -160,13 +160,13 @@ Partial Public Class frm_main
 
     Private Sub SaveProject(sender As Object, e As EventArgs)
         ' And evaluates both sides; both are plain text checks, so nothing runs twice.
-        If (txb_file_name.Text <> String.Empty) And (txb_file_path.Text <> String.Empty) Then
+        If (project_txt_project_name.Text <> String.Empty) And (txb_file_path.Text <> String.Empty) Then
             Dim xmlDoc As XElement
             xmlDoc = XElement.Load(_settingsFilePath)
             Dim ssqlconn = New SqlCeConnection("Data Source = " + xmlDoc.Descendants("database").Nodes()(0).ToString)
             ' Only pr1 (insert) and pr2 (update) do anything; any other mode text leaves the
             ' record unsaved.
-            Select Case colb_select_file_mode.Text
+            Select Case project_group_project.Text
                 Case pr1 'NEW FILE
                     Try
                         color_lbl_labels_white()
@@ -174,7 +174,7 @@ Partial Public Class frm_main
                         Try
                             ssqlconn.Open()
                             Dim save_cmd As New SqlCeCommand(sqlsave, ssqlconn)
-                            save_cmd.Parameters.AddWithValue("@Name", txb_file_name.Text)
+                            save_cmd.Parameters.AddWithValue("@Name", project_txt_project_name.Text)
                             save_cmd.Parameters.AddWithValue("@Path", txb_file_path.Text)
                             ' From here on, a failure still shows the error box, although the
                             ' row is already inserted.
@@ -185,14 +185,14 @@ Partial Public Class frm_main
                             Dim xmlDoc2 As XElement
                             xmlDoc2 = XElement.Load(_settingsFilePath)
                             Dim valueCollection = From data In xmlDoc2.Elements("settings") Select data
-                            valueCollection(0).SetValue(txb_file_name.Text)
+                            valueCollection(0).SetValue(project_txt_project_name.Text)
                             xmlDoc2.Save(_settingsFilePath)
 
                             settings_cancel_project()
                             load_projects()
                             ' Reads back the name just written to "settings", from the same
                             ' in-memory document.
-                            cbe_select_project.Text = xmlDoc2.Descendants("settings").Nodes()(0).ToString
+                            project_cbo_projects.Text = xmlDoc2.Descendants("settings").Nodes()(0).ToString
                             load_files_explorer_tree()
 
 
@@ -216,7 +216,7 @@ Partial Public Class frm_main
                         sqlcomm.Parameters.AddWithValue("@Path", txb_file_path.Text)
                         ' The update finds the row by the project's name, which stays locked while
                         ' it is edited.
-                        sqlcomm.Parameters.AddWithValue("@Name", txb_file_name.Text)
+                        sqlcomm.Parameters.AddWithValue("@Name", project_txt_project_name.Text)
                         sqlcomm.ExecuteNonQuery()
                         ssqlconn.Close()
 
@@ -234,8 +234,8 @@ Partial Public Class frm_main
 
         Else
             MessageBoxEx.Show(missdetails, prof1, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            If txb_file_name.Text = String.Empty Then
-                txb_file_name.Focus()
+            If project_txt_project_name.Text = String.Empty Then
+                project_txt_project_name.Focus()
             Else
                 txb_file_path.Focus()
             End If
@@ -256,28 +256,28 @@ Partial Public Class frm_main
 
     Private Sub ToggleEnabledForSelection(sender As Object, e As EventArgs)
         ' Only the html1 and php1 entries enable the button; every other choice disables it.
-        If (cbe_select_project_file.Text = html1) Or (cbe_select_project_file.Text = php1) Then
-            btn_new_web_doc_nbrowser.Enabled = True
+        If (project_cbo_file_extension.Text = html1) Or (project_cbo_file_extension.Text = php1) Then
+            project_cbo_file_doctype.Enabled = True
         Else
-            btn_new_web_doc_nbrowser.Enabled = False
+            project_cbo_file_doctype.Enabled = False
         End If
     End Sub
 
     Private Sub CreateDocumentEntry(sender As Object, e As EventArgs)
-        If txb_new_doc_name.Text <> String.Empty Then
-            cbe_select_project.Enabled = False
+        If project_txt_file_name.Text <> String.Empty Then
+            project_cbo_projects.Enabled = False
             add_new_document()
             Dim xmlDoc As XElement = XElement.Load(_settingsFilePath)
             Dim valueCollection = From data In xmlDoc.Elements("docname") Select data
             ' The document name stored is the button's text, and the type is the combo's text.
             ' Both are written after add_new_document has run.
-            valueCollection(0).SetValue(btn_new_web_doc_nbrowser.Text)
+            valueCollection(0).SetValue(project_cbo_file_doctype.Text)
             Dim valueCollection1 = From data In xmlDoc.Elements("doctype") Select data
-            valueCollection1(0).SetValue(cbe_select_project_file.Text)
+            valueCollection1(0).SetValue(project_cbo_file_extension.Text)
             xmlDoc.Save(_settingsFilePath)
         Else
             MessageBoxEx.Show("Please enter a name for the document.", prof1, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            txb_new_doc_name.Focus()
+            project_txt_file_name.Focus()
         End If
     End Sub
 

@@ -172,14 +172,14 @@ Partial Public Class frm_main
         End If
 
         If xmlDoc.Descendants(StringLookup.ln(-1050527077)).Nodes.ElementAtOrDefault(0).ToString = StringLookup.ln(-1050492643) Then
-            My.Forms.frmOptions.mnuToolbarPositionsFollowCursor.Checked = True
+            My.Forms.frm_options.chk_print_linenumbers.Checked = True
         End If
 
         If xmlDoc.Descendants(StringLookup.ln(-1050527122)).Nodes.ElementAtOrDefault(0).ToString = StringLookup.ln(-1050492643) Then
-            My.Forms.frmOptions.mnuToolbarPositionsFollowLineSelection.Checked = True
+            My.Forms.frm_options.chk_print_pagecount.Checked = True
         End If
 
-        My.Forms.frmOptions.txt_tbfontsize.Text = xmlDoc.Descendants(StringLookup.ln(-1050527044)).Nodes.ElementAtOrDefault(0).ToString
+        My.Forms.frm_options.txt_print_title.Text = xmlDoc.Descendants(StringLookup.ln(-1050527044)).Nodes.ElementAtOrDefault(0).ToString
 
         Select Case xmlDoc.Descendants(StringLookup.ln(-1050532974)).Nodes.ElementAtOrDefault(0).ToString
 
@@ -197,26 +197,26 @@ Partial Public Class frm_main
 
         End Select
 
-        cmb_tbfonts.Items.Clear()
-        cmb_tbfonts.Items.Add(StringLookup.ln(-1050501104))
-        cmb_tbfonts.Items.Add(StringLookup.ln(-1050486090))
-        cmb_tbfonts.Items.Add(StringLookup.ln(-1050486229))
-        cmb_tbfonts.Items.Add(StringLookup.ln(-1050485816))
-        cmb_tbfonts.Items.Add(StringLookup.ln(-1050485913))
-        cmb_tbfonts.Items.Add(StringLookup.ln(-1050484823))
-        cmb_tbfonts.Items.Add(StringLookup.ln(-1050486610))
-        cmb_tbfonts.Items.Add(StringLookup.ln(-1050486707))
-        cmb_tbfonts.Items.Add(StringLookup.ln(-1050625128))
+        project_cbo_file_doctype.Items.Clear()
+        project_cbo_file_doctype.Items.Add(StringLookup.ln(-1050501104))
+        project_cbo_file_doctype.Items.Add(StringLookup.ln(-1050486090))
+        project_cbo_file_doctype.Items.Add(StringLookup.ln(-1050486229))
+        project_cbo_file_doctype.Items.Add(StringLookup.ln(-1050485816))
+        project_cbo_file_doctype.Items.Add(StringLookup.ln(-1050485913))
+        project_cbo_file_doctype.Items.Add(StringLookup.ln(-1050484823))
+        project_cbo_file_doctype.Items.Add(StringLookup.ln(-1050486610))
+        project_cbo_file_doctype.Items.Add(StringLookup.ln(-1050486707))
+        project_cbo_file_doctype.Items.Add(StringLookup.ln(-1050625128))
 
-        cmb_tbsize.Items.Clear()
-        cmb_tbsize.Items.Add(StringLookup.ln(-1050492148))
-        cmb_tbsize.Items.Add(StringLookup.ln(-1050492742))
-        cmb_tbsize.Items.Add(StringLookup.ln(-1050492721))
-        cmb_tbsize.Items.Add(StringLookup.ln(-1050492746))
-        cmb_tbsize.Items.Add(StringLookup.ln(-1050492771))
-        cmb_tbsize.Items.Add(StringLookup.ln(-1050492421))
-        cmb_tbsize.Items.Add(StringLookup.ln(-1050492870))
-        cmb_tbsize.Items.Add(StringLookup.ln(-1050492850))
+        project_cbo_file_extension.Items.Clear()
+        project_cbo_file_extension.Items.Add(StringLookup.ln(-1050492148))
+        project_cbo_file_extension.Items.Add(StringLookup.ln(-1050492742))
+        project_cbo_file_extension.Items.Add(StringLookup.ln(-1050492721))
+        project_cbo_file_extension.Items.Add(StringLookup.ln(-1050492746))
+        project_cbo_file_extension.Items.Add(StringLookup.ln(-1050492771))
+        project_cbo_file_extension.Items.Add(StringLookup.ln(-1050492421))
+        project_cbo_file_extension.Items.Add(StringLookup.ln(-1050492870))
+        project_cbo_file_extension.Items.Add(StringLookup.ln(-1050492850))
 
         mnu_cbo_fontsize.ComboBoxEx.Items.Add(StringLookup.ln(-1050625129))
         mnu_cbo_fontsize.ComboBoxEx.Items.Add(StringLookup.ln(-1050625169))
@@ -228,8 +228,8 @@ Partial Public Class frm_main
 
         mnu_cbo_font.ComboBoxEx.LoadFonts()
 
-        cmb_tbfonts.Text = xmlDoc.Descendants(StringLookup.ln(-1050533362)).Nodes.ElementAtOrDefault(0).ToString
-        cmb_tbsize.Text = xmlDoc.Descendants(StringLookup.ln(-1050533348)).Nodes.ElementAtOrDefault(0).ToString
+        project_cbo_file_doctype.Text = xmlDoc.Descendants(StringLookup.ln(-1050533362)).Nodes.ElementAtOrDefault(0).ToString
+        project_cbo_file_extension.Text = xmlDoc.Descendants(StringLookup.ln(-1050533348)).Nodes.ElementAtOrDefault(0).ToString
         mnu_cbo_font.Text = xmlDoc.Descendants(StringLookup.ln(-1050529294)).Nodes.ElementAtOrDefault(0).ToString
         mnu_cbo_fontsize.Text = xmlDoc.Descendants(StringLookup.ln(-1050529342)).Nodes.ElementAtOrDefault(0).ToString
         PopulateIconMap()

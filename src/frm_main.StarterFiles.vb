@@ -40,9 +40,9 @@ Partial Public Class frm_main
             ' source location.
             .Tag = BaseFolder & "\Files\asp.asp" 'added a tag to retain the original location of the file
         End With
-        ' mnuOWRight becomes the right-click menu of this editor. Every tab's editor gets it
+        ' conmnu_xsyn becomes the right-click menu of this editor. Every tab's editor gets it
         ' attached separately.
-        btnOpenWith_ContextPopup.SetContextMenuEx(opentabsyn, mnuOWRight) 'sets required cotext menu
+        conmnu_holder.SetContextMenuEx(opentabsyn, conmnu_xsyn) 'sets required cotext menu
         'retreive the required settings for the control
         If mnuEditor_line.Checked Then
             ' Each toggle is read once, when the tab opens, and only ever switches a feature on.
@@ -112,7 +112,7 @@ Partial Public Class frm_main
             .Text = htmlsample 'assigned the text from the file to the syntaxeditor
             .Tag = BaseFolder & "\Files\Html5.html" 'added a tag to retain the original location of the file
         End With
-        btnOpenWith_ContextPopup.SetContextMenuEx(opentabsyn, mnuOWRight) 'sets required cotext menu
+        conmnu_holder.SetContextMenuEx(opentabsyn, conmnu_xsyn) 'sets required cotext menu
         'retreive the required settings for the control
         If mnuEditor_line.Checked Then
             opentabsyn.CurrentLineHighlightingVisible = True
@@ -164,7 +164,7 @@ Partial Public Class frm_main
             .Text = htmlsample 'assigned the text from the file to the syntaxeditor
             .Tag = BaseFolder & "\Files\html.html" 'added a tag to retain the original location of the file
         End With
-        btnOpenWith_ContextPopup.SetContextMenuEx(opentabsyn, mnuOWRight) 'sets required cotext menu
+        conmnu_holder.SetContextMenuEx(opentabsyn, conmnu_xsyn) 'sets required cotext menu
         'retreive the required settings for the control
         If mnuEditor_line.Checked Then
             opentabsyn.CurrentLineHighlightingVisible = True
@@ -215,7 +215,7 @@ Partial Public Class frm_main
             .Text = htmlsample 'assigned the text from the file to the syntaxeditor
             .Tag = BaseFolder & "" 'added a tag to retain the original location of the file
         End With
-        btnOpenWith_ContextPopup.SetContextMenuEx(opentabsyn, mnuOWRight) 'sets required cotext menu
+        conmnu_holder.SetContextMenuEx(opentabsyn, conmnu_xsyn) 'sets required cotext menu
         'retreive the required settings for the control
         If mnuEditor_line.Checked Then
             opentabsyn.CurrentLineHighlightingVisible = True
@@ -265,7 +265,7 @@ Partial Public Class frm_main
             .Text = htmlsample 'assigned the text from the file to the syntaxeditor
             .Tag = BaseFolder & "" 'added a tag to retain the original location of the file
         End With
-        btnOpenWith_ContextPopup.SetContextMenuEx(opentabsyn, mnuOWRight) 'sets required cotext menu
+        conmnu_holder.SetContextMenuEx(opentabsyn, conmnu_xsyn) 'sets required cotext menu
         'retreive the required settings for the control
         If mnuEditor_line.Checked Then
             opentabsyn.CurrentLineHighlightingVisible = True
@@ -315,7 +315,7 @@ Partial Public Class frm_main
             .Text = htmlsample 'assigned the text from the file to the syntaxeditor
             .Tag = BaseFolder & "\Files\nsis.nsi" 'added a tag to retain the original location of the file
         End With
-        btnOpenWith_ContextPopup.SetContextMenuEx(opentabsyn, mnuOWRight) 'sets required cotext menu
+        conmnu_holder.SetContextMenuEx(opentabsyn, conmnu_xsyn) 'sets required cotext menu
         'retreive the required settings for the control
         If mnuEditor_line.Checked Then
             opentabsyn.CurrentLineHighlightingVisible = True
@@ -367,7 +367,7 @@ Partial Public Class frm_main
             .Text = htmlsample 'assigned the text from the file to the syntaxeditor
             .Tag = BaseFolder & "\Files\php.php" 'added a tag to retain the original location of the file
         End With
-        btnOpenWith_ContextPopup.SetContextMenuEx(opentabsyn, mnuOWRight) 'sets required cotext menu
+        conmnu_holder.SetContextMenuEx(opentabsyn, conmnu_xsyn) 'sets required cotext menu
         'retreive the required settings for the control
         If mnuEditor_line.Checked Then
             opentabsyn.CurrentLineHighlightingVisible = True
@@ -420,7 +420,7 @@ Partial Public Class frm_main
             .Text = htmlsample 'assigned the text from the file to the syntaxeditor
             .Tag = BaseFolder & "\Files\python.py" 'added a tag to retain the original location of the file
         End With
-        btnOpenWith_ContextPopup.SetContextMenuEx(opentabsyn, mnuOWRight) 'sets required cotext menu
+        conmnu_holder.SetContextMenuEx(opentabsyn, conmnu_xsyn) 'sets required cotext menu
         'retreive the required settings for the control
         If mnuEditor_line.Checked Then
             opentabsyn.CurrentLineHighlightingVisible = True
@@ -472,7 +472,7 @@ Partial Public Class frm_main
             .Text = htmlsample 'assigned the text from the file to the syntaxeditor
             .Tag = BaseFolder & "" 'added a tag to retain the original location of the file
         End With
-        btnOpenWith_ContextPopup.SetContextMenuEx(opentabsyn, mnuOWRight) 'sets required cotext menu
+        conmnu_holder.SetContextMenuEx(opentabsyn, conmnu_xsyn) 'sets required cotext menu
         'retreive the required settings for the control
         If mnuEditor_line.Checked Then
             opentabsyn.CurrentLineHighlightingVisible = True

@@ -150,7 +150,6 @@ Partial Class frm_main
     Friend WithEvents btn_find_and_replace As DevComponents.DotNetBar.ButtonX
     Friend WithEvents btn_formatSyntaxEditor_deleteblanklines As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents btn_formatSyntaxEditor_deleteline As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents btn_new_web_doc_nbrowser As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents btn_new_web_doc_OK As DevComponents.DotNetBar.ButtonX
     Friend WithEvents btn_project_go As DevComponents.DotNetBar.ButtonX
     Friend WithEvents btn_replace As DevComponents.DotNetBar.ButtonX
@@ -165,34 +164,22 @@ Partial Class frm_main
     Friend WithEvents btn_undoredoXsyn_paste As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents btn_undoredoXsyn_redo As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents btn_undoredoXsyn_undo As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents btnOpenWith_ContextPopup As DevComponents.DotNetBar.ContextMenuBar
     Friend WithEvents buttonitem_11 As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents buttonitem_3 As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents buttonitem_7 As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents cbe_select_project As DevComponents.DotNetBar.Controls.ComboBoxEx
-    Friend WithEvents cbe_select_project_file As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents cbo_search As DevComponents.DotNetBar.Controls.ComboBoxEx
-    Friend WithEvents cbo_urltype As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents char_ast As System.Windows.Forms.ImageList
     Friend WithEvents chk_matchcase As DevComponents.DotNetBar.Controls.CheckBoxX
     Friend WithEvents chk_wholeword As DevComponents.DotNetBar.Controls.CheckBoxX
     Friend WithEvents chkbox_casematch As DevComponents.DotNetBar.Controls.CheckBoxX
     Friend WithEvents chkbox_findreplace As DevComponents.DotNetBar.Controls.CheckBoxX
     Friend WithEvents chkbox_wordmatch As DevComponents.DotNetBar.Controls.CheckBoxX
-    Friend WithEvents cmb_Projects As DevComponents.DotNetBar.Controls.ComboBoxEx
-    Friend WithEvents cmb_selector As DevComponents.DotNetBar.Controls.ComboBoxEx
-    Friend WithEvents cmb_tbfonts As DevComponents.DotNetBar.Controls.ComboBoxEx
-    Friend WithEvents cmb_tbsize As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents cmb_type As DevComponents.DotNetBar.Controls.ComboBoxEx
-    Friend WithEvents colb_select_file_mode As DevComponents.DotNetBar.Controls.GroupPanel
     Friend WithEvents Colors1 As Colors.EyeDropper
     Friend WithEvents comb_direction As DevComponents.DotNetBar.Controls.ComboBoxEx
-    Friend WithEvents combo_assemble_file As DevComponents.DotNetBar.Controls.ComboBoxEx
-    Friend WithEvents combobox_projects_list As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents ComboBoxEx1 As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents conmnu_mm_wdocs As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents conmnu_px_web_docs As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents conmnubar_xsyn As DevComponents.DotNetBar.ContextMenuBar
     Friend WithEvents css_bgcolor As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents css_bgcolor_box As DevComponents.DotNetBar.LabelX
     Friend WithEvents css_margin_bottom_box As DevComponents.DotNetBar.LabelX
@@ -213,8 +200,6 @@ Partial Class frm_main
     Friend WithEvents css_padding_top_text As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents dgv_iso As DevComponents.AdvTree.AdvTree
     Friend WithEvents dock_box_web_docs_filesexpl As DevComponents.DotNetBar.ExpandableSplitter
-    Friend WithEvents EditorContextMenu As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents EditorContextMenuBar As DevComponents.DotNetBar.ContextMenuBar
     Friend WithEvents ExpandableSplitter1 As DevComponents.DotNetBar.ExpandableSplitter
     Friend WithEvents ExplorerApplyButton As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents ExplorerPathPanel As DevComponents.DotNetBar.Controls.GroupPanel
@@ -223,17 +208,13 @@ Partial Class frm_main
     Friend WithEvents FileIconList As System.Windows.Forms.ImageList
     Friend WithEvents findGoButton As DevComponents.DotNetBar.ButtonX
     Friend WithEvents findInput As DevComponents.DotNetBar.Controls.TextBoxX
-    Friend WithEvents GetContextMenuBar As DevComponents.DotNetBar.ContextMenuBar
-    Friend WithEvents GetEditorMenu As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents GetFolderTextBox As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents ImageList2 As System.Windows.Forms.ImageList
     Friend WithEvents imagelist_menu As System.Windows.Forms.ImageList
     Friend WithEvents img_expressions As System.Windows.Forms.ImageList
     Friend WithEvents imgl_main As System.Windows.Forms.ImageList
     Friend WithEvents lblRulerValue_doc As DevComponents.DotNetBar.LabelItem
-    Friend WithEvents mCntxAutoFormat As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents MdiTabControl1 As DevComponents.DotNetBar.SuperTabControl
-    Friend WithEvents mm_context As DevComponents.DotNetBar.ContextMenuBar
     Friend WithEvents mnu_expl_delete As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents mnu_expl_new_file As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents mnu_expl_new_folder As DevComponents.DotNetBar.ButtonItem
@@ -251,11 +232,8 @@ Partial Class frm_main
     Friend WithEvents mnuEncodingOption As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents mnuOptions_lineNumbers As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents mnuOptions_markerMargin As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents mnuOWRight As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents nav_math As DevComponents.AdvTree.AdvTree
-    Friend WithEvents newfolderaddfile As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents newsyncdirectory As DevComponents.DotNetBar.Controls.TextBoxX
-    Friend WithEvents newsyncfolder As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents panel15 As DevComponents.DotNetBar.LabelX
     Friend WithEvents panel19 As DevComponents.DotNetBar.LabelX
     Friend WithEvents panel28 As DevComponents.DotNetBar.LabelX
@@ -274,14 +252,10 @@ Partial Class frm_main
     Friend WithEvents progress_web_doc2 As DevComponents.DotNetBar.ProgressBarItem
     Friend WithEvents rb_searchengine_baidu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents rb_searchengine_bing As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents RightClickOnEditor As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents ruler_web_doc As Lyquidity.UtilityLibrary.Controls.RulerControl
     Friend WithEvents ruler_web_doc_v As Lyquidity.UtilityLibrary.Controls.RulerControl
     Friend WithEvents SmallImages As System.Windows.Forms.ImageList
     Friend WithEvents SymbolView As DevComponents.AdvTree.AdvTree
-    Friend WithEvents SystemSyntaxEditor As DevComponents.DotNetBar.ContextMenuBar
-    Friend WithEvents tabs As DevComponents.DotNetBar.Controls.GroupPanel
-    Friend WithEvents tbx_title As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents textBox22 As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents textBox28 As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents textBox29 As DevComponents.DotNetBar.Controls.TextBoxX
@@ -302,13 +276,11 @@ Partial Class frm_main
     Friend WithEvents tvSelectedTable As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents tvSelectTable As System.Windows.Forms.TreeView
     Friend WithEvents txb_anchors As DevComponents.DotNetBar.Controls.TextBoxX
-    Friend WithEvents txb_file_name As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents txb_file_path As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents txb_ftpacc As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents txb_functions As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents txb_lineh As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents txb_links As DevComponents.DotNetBar.Controls.TextBoxX
-    Friend WithEvents txb_new_doc_name As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents txb_notifs As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents txb_snippets As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents txb_texts As DevComponents.DotNetBar.Controls.TextBoxX
@@ -1530,7 +1502,6 @@ Partial Class frm_main
         Me.btn_find_and_replace = Me.search_btn_findnext
         Me.btn_formatSyntaxEditor_deleteblanklines = Me.conmnu_xsyn_del_empline
         Me.btn_formatSyntaxEditor_deleteline = Me.conmnu_xsyn_del_curline
-        Me.btn_new_web_doc_nbrowser = Me.project_cbo_file_doctype
         Me.btn_new_web_doc_OK = Me.nav_bar_btn_ff
         Me.btn_project_go = Me.nav_bar_btn_ie
         Me.btn_replace = Me.search_btn_replace
@@ -1545,33 +1516,21 @@ Partial Class frm_main
         Me.btn_undoredoXsyn_paste = Me.conmnu_xsyn_paste
         Me.btn_undoredoXsyn_redo = Me.conmnu_xsyn_redo
         Me.btn_undoredoXsyn_undo = Me.conmnu_xsyn_undo
-        Me.btnOpenWith_ContextPopup = Me.conmnu_holder
         Me.buttonitem_11 = Me.project_toolbar_project_delete
         Me.buttonitem_3 = Me.project_toolbar_project_new
         Me.buttonitem_7 = Me.project_toolbar_project_edit
-        Me.cbe_select_project = Me.project_cbo_projects
-        Me.cbe_select_project_file = Me.project_cbo_file_extension
         Me.cbo_search = Me.search_cbo_lookin
-        Me.cbo_urltype = Me.project_cbo_file_extension
         Me.char_ast = Me.nodes_icons
         Me.chk_matchcase = Me.search_chk_case
         Me.chk_wholeword = Me.search_chk_word
         Me.chkbox_casematch = Me.search_chk_case
         Me.chkbox_findreplace = Me.search_chk_replace
         Me.chkbox_wordmatch = Me.search_chk_word
-        Me.cmb_Projects = Me.project_cbo_projects
-        Me.cmb_selector = Me.project_cbo_projects
-        Me.cmb_tbfonts = Me.project_cbo_file_doctype
-        Me.cmb_tbsize = Me.project_cbo_file_extension
         Me.cmb_type = Me.snippet_cbo_type
         Me.cbo_snippets = Me.snippet_cbo_type
-        Me.colb_select_file_mode = Me.project_group_project
         Me.Colors1 = Me.color_pick
         Me.comb_direction = Me.search_cbo_lookin
-        Me.combo_assemble_file = Me.project_cbo_projects
-        Me.combobox_projects_list = Me.project_cbo_projects
         Me.ComboBoxEx1 = Me.cmb_prj_textencoding
-        Me.conmnubar_xsyn = Me.conmnu_holder
         Me.css_bgcolor = Me.color_txt_appcolor1
         Me.css_bgcolor_box = Me.color_lbl_appcolor1
         Me.css_margin_bottom_box = Me.color_lbl_appcolor8
@@ -1593,8 +1552,6 @@ Partial Class frm_main
         Me.DataGridView8 = Me.character_tree
         Me.dgv_iso = Me.dock_refer_isolang_tree
         Me.dock_box_web_docs_filesexpl = Me.project_split_new
-        Me.EditorContextMenu = Me.conmnu_xsyn
-        Me.EditorContextMenuBar = Me.conmnu_holder
         Me.ExpandableSplitter1 = Me.project_split_new
         Me.ExplorerApplyButton = Me.project_txt_project_name
         Me.ExplorerPathPanel = Me.project_group_project
@@ -1604,8 +1561,6 @@ Partial Class frm_main
         Me.FileIconList = Me.tree_icons
         Me.findGoButton = Me.search_btn_findnext
         Me.findInput = Me.search_txt_search
-        Me.GetContextMenuBar = Me.conmnu_holder
-        Me.GetEditorMenu = Me.conmnu_xsyn
         Me.GetFolderTextBox = Me.project_txt_project_path
         Me.ImageList2 = Me.nodes_icons
         Me.ImageList5 = Me.nodes_icons
@@ -1614,9 +1569,7 @@ Partial Class frm_main
         Me.imgl_main = Me.nodes_icons
         Me.InputTextBox = Me.project_txt_project_path
         Me.lblRulerValue_doc = Me.web_lbl_point
-        Me.mCntxAutoFormat = Me.conmnu_xsyn
         Me.MdiTabControl1 = Me.document_tab
-        Me.mm_context = Me.conmnu_holder
         Me.mnu_expl_delete = Me.conmnu_expl_delete
         Me.mnu_expl_new_file = Me.conmnu_expl_file
         Me.mnu_expl_new_folder = Me.conmnu_expl_folder
@@ -1634,11 +1587,8 @@ Partial Class frm_main
         Me.mnuEncodingOption = Me.mnuOptions_clock
         Me.mnuOptions_lineNumbers = Me.mnuOptions_expl_rowselect
         Me.mnuOptions_markerMargin = Me.mnuOptions_expl_lines
-        Me.mnuOWRight = Me.conmnu_xsyn
         Me.nav_math = Me.character_tree
-        Me.newfolderaddfile = Me.project_txt_file_name
         Me.newsyncdirectory = Me.project_txt_project_path
-        Me.newsyncfolder = Me.project_txt_project_name
         Me.panel15 = Me.color_lbl_appcolor10
         Me.panel19 = Me.color_lbl_appcolor1
         Me.panel28 = Me.color_lbl_appcolor3
@@ -1657,15 +1607,11 @@ Partial Class frm_main
         Me.progress_web_doc2 = Me.progress_ie
         Me.rb_searchengine_baidu = Me.RulerCMToolStripMenuItem
         Me.rb_searchengine_bing = Me.RulerInchesToolStripMenuItem
-        Me.RightClickOnEditor = Me.conmnu_xsyn
         Me.ruler_web_doc = Me.Ruler1
         Me.ruler_web_doc_v = Me.VRuler1
         Me.SmallImages = Me.nodes_icons
         Me.SymbolView = Me.character_tree
-        Me.SystemSyntaxEditor = Me.conmnu_holder
-        Me.tabs = Me.project_group_project
         Me.TabStrip = Me.document_tab
-        Me.tbx_title = Me.project_txt_file_name
         Me.textBox22 = Me.color_txt_appcolor10
         Me.textBox28 = Me.color_txt_appcolor1
         Me.textBox29 = Me.color_txt_appcolor2
@@ -1686,13 +1632,11 @@ Partial Class frm_main
         Me.tvSelectedTable = Me.snippit_txt_example
         Me.tvSelectTable = Me.snippit_tree
         Me.txb_anchors = Me.color_txt_appcolor5
-        Me.txb_file_name = Me.project_txt_project_name
         Me.txb_file_path = Me.project_txt_project_path
         Me.txb_ftpacc = Me.color_txt_appcolor1
         Me.txb_functions = Me.color_txt_appcolor9
         Me.txb_lineh = Me.color_txt_appcolor4
         Me.txb_links = Me.color_txt_appcolor6
-        Me.txb_new_doc_name = Me.project_txt_file_name
         Me.txb_notifs = Me.color_txt_appcolor3
         Me.txb_snippets = Me.color_txt_appcolor10
         Me.txb_texts = Me.color_txt_appcolor7

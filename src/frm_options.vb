@@ -5,9 +5,9 @@
 Public Class frm_options
     Inherits DevComponents.DotNetBar.Office2007Form
 
-    Friend WithEvents txt_tbfontsize As New TextBox With {.Location = New Point(110, 12), .Width = 200}
-    Friend WithEvents mnuToolbarPositionsFollowCursor As New CheckBox With {.Location = New Point(12, 40), .Width = 300, .Text = "Print line numbers"}
-    Friend WithEvents mnuToolbarPositionsFollowLineSelection As New CheckBox With {.Location = New Point(12, 64), .Width = 300, .Text = "Count the pages before printing"}
+    Friend WithEvents txt_print_title As New TextBox With {.Location = New Point(110, 12), .Width = 200}
+    Friend WithEvents chk_print_linenumbers As New CheckBox With {.Location = New Point(12, 40), .Width = 300, .Text = "Print line numbers"}
+    Friend WithEvents chk_print_pagecount As New CheckBox With {.Location = New Point(12, 64), .Width = 300, .Text = "Count the pages before printing"}
     Friend WithEvents chk_codecompletion As New CheckBox With {.Location = New Point(12, 100), .Width = 300, .Text = "Code completion in HTML documents"}
     Friend WithEvents cbo_codecompletion_topic As New ComboBox With {.Location = New Point(110, 126), .Width = 200, .DropDownStyle = ComboBoxStyle.DropDownList}
     Friend WithEvents btn_ok As New Button With {.Location = New Point(154, 164), .Text = "OK", .DialogResult = DialogResult.OK}
@@ -21,8 +21,8 @@ Public Class frm_options
         ClientSize = New Size(324, 200)
         FormBorderStyle = FormBorderStyle.FixedDialog
         StartPosition = FormStartPosition.CenterParent
-        Controls.AddRange(New Control() {New Label With {.Location = New Point(12, 15), .Width = 96, .Text = "Print title"}, txt_tbfontsize,
-                                         mnuToolbarPositionsFollowCursor, mnuToolbarPositionsFollowLineSelection, chk_codecompletion,
+        Controls.AddRange(New Control() {New Label With {.Location = New Point(12, 15), .Width = 96, .Text = "Print title"}, txt_print_title,
+                                         chk_print_linenumbers, chk_print_pagecount, chk_codecompletion,
                                          New Label With {.Location = New Point(12, 129), .Width = 96, .Text = "Topic"}, cbo_codecompletion_topic, btn_ok, btn_cancel})
         cbo_codecompletion_topic.Items.AddRange(New Object() {"What is HTML?", "Common Elements"})
         cbo_codecompletion_topic.SelectedIndex = 0
@@ -54,9 +54,9 @@ Public Class frm_options
     Protected Overrides Sub OnLoad(e As EventArgs)
         Dim settings As XElement = XElement.Load(settingsFilePath)
         Dim title As String = settings.Element(StringLookup.ln(-1050527044)).Value
-        txt_tbfontsize.Text = If(title = StringLookup.ln(-1050527102), "", title)
-        mnuToolbarPositionsFollowCursor.Checked = settings.Element(StringLookup.ln(-1050527077)).Value = StringLookup.ln(-1050492643)
-        mnuToolbarPositionsFollowLineSelection.Checked = settings.Element(StringLookup.ln(-1050527122)).Value = StringLookup.ln(-1050492643)
+        txt_print_title.Text = If(title = StringLookup.ln(-1050527102), "", title)
+        chk_print_linenumbers.Checked = settings.Element(StringLookup.ln(-1050527077)).Value = StringLookup.ln(-1050492643)
+        chk_print_pagecount.Checked = settings.Element(StringLookup.ln(-1050527122)).Value = StringLookup.ln(-1050492643)
         _codeCompletionOnLoad = chk_codecompletion.Checked
         _topicOnLoad = cbo_codecompletion_topic.SelectedIndex
         MyBase.OnLoad(e)
@@ -80,9 +80,9 @@ Public Class frm_options
     Private Sub SavePrintOptions(sender As Object, e As EventArgs) Handles btn_ok.Click
         Dim settings As XElement = XElement.Load(settingsFilePath)
         ' No title is stored as the off value, which the print commands read as no title.
-        settings.Element(StringLookup.ln(-1050527044)).SetValue(If(txt_tbfontsize.Text = "", StringLookup.ln(-1050527102), txt_tbfontsize.Text))
-        settings.Element(StringLookup.ln(-1050527077)).SetValue(StringLookup.ln(If(mnuToolbarPositionsFollowCursor.Checked, -1050492643, -1050527102)))
-        settings.Element(StringLookup.ln(-1050527122)).SetValue(StringLookup.ln(If(mnuToolbarPositionsFollowLineSelection.Checked, -1050492643, -1050527102)))
+        settings.Element(StringLookup.ln(-1050527044)).SetValue(If(txt_print_title.Text = "", StringLookup.ln(-1050527102), txt_print_title.Text))
+        settings.Element(StringLookup.ln(-1050527077)).SetValue(StringLookup.ln(If(chk_print_linenumbers.Checked, -1050492643, -1050527102)))
+        settings.Element(StringLookup.ln(-1050527122)).SetValue(StringLookup.ln(If(chk_print_pagecount.Checked, -1050492643, -1050527102)))
         settings.Save(settingsFilePath)
     End Sub
 End Class

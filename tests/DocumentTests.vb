@@ -242,8 +242,8 @@ Public Class DocumentTests
             page.SelectedView.SelectedText = "<p>print me</p>"
             Dim options = NewOptionsDialog()
             AddHandler options.Shown, Sub()
-                                          options.txt_tbfontsize.Text = "Report"
-                                          options.mnuToolbarPositionsFollowCursor.Checked = True
+                                          options.txt_print_title.Text = "Report"
+                                          options.chk_print_linenumbers.Checked = True
                                           options.btn_ok.PerformClick()
                                       End Sub
             Running.Click(form.mnuFile_printsettings)
@@ -279,8 +279,8 @@ Public Class DocumentTests
             Dim options = NewOptionsDialog()
             Dim shown As String = Nothing
             AddHandler options.Shown, Sub()
-                                          shown = options.txt_tbfontsize.Text & " " & options.mnuToolbarPositionsFollowCursor.Checked
-                                          options.txt_tbfontsize.Text = ""
+                                          shown = options.txt_print_title.Text & " " & options.chk_print_linenumbers.Checked
+                                          options.txt_print_title.Text = ""
                                           options.btn_ok.PerformClick()
                                       End Sub
             Running.Click(form.mnuFile_printsettings)

@@ -17,18 +17,12 @@ Namespace My
 
     Partial Friend Module MyProject
         ''' <summary>
-        ''' frmAbout and frmOptions are the default instances of frm_about and frm_options.
+        ''' frmAbout is the default instance of frm_about.
         ''' </summary>
         Partial Friend Class MyForms
             Public ReadOnly Property frmAbout As frm_about
                 Get
                     Return frm_about
-                End Get
-            End Property
-
-            Public ReadOnly Property frmOptions As frm_options
-                Get
-                    Return frm_options
                 End Get
             End Property
         End Class
