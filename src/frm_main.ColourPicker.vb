@@ -36,7 +36,7 @@ Partial Public Class frm_main
             txt_hex.Text = ""
             MessageBoxEx.Show("пробую", "Message", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
-            Dim var_eyedropper As Colors.EyeDropper = Colors1
+            Dim var_eyedropper As Colors.EyeDropper = color_pick
             ' The eyedropper's own background becomes the picked colour, so it acts as a preview
             ' swatch.
             var_eyedropper.BackColor = var_eyedropper.SelectedColor
@@ -56,7 +56,7 @@ Partial Public Class frm_main
                         green.ToString("X").PadLeft(2, "0"c),
                         blue.ToString("X").PadLeft(2, "0"c))
             txt_hex.Text = strresult
-            ' This clears only the local reference. Colors1 and its selected colour are unchanged.
+            ' This clears only the local reference. color_pick and its selected colour are unchanged.
             var_eyedropper = Nothing
         End If
     End Sub
@@ -66,7 +66,7 @@ Partial Public Class frm_main
     ''' active.
     ''' </summary>
     Private Sub PickColorToFields(ByVal sender As Object, ByVal e As Color)
-        Dim var_eyedropper As Colors.EyeDropper = Colors1
+        Dim var_eyedropper As Colors.EyeDropper = color_pick
         var_eyedropper.BackColor = var_eyedropper.SelectedColor
         txt_red.Text = var_eyedropper.SelectedColor.R
         txt_green.Text = var_eyedropper.SelectedColor.G

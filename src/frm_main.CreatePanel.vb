@@ -261,8 +261,8 @@ Partial Public Class frm_main
     ''' </summary>
     Public Sub settings_create_project()
 
-        mnuDrpXMLToJson.Enabled = False
-        mnuCnvrtWebUp.Enabled = False
+        mnuFile_new.Enabled = False
+        mnuFile_project.Enabled = False
 
         project_txt_project_name.Text = String.Empty
         newsyncdirectory.Text = String.Empty
@@ -280,8 +280,8 @@ Partial Public Class frm_main
 
     Public Sub settings_save_project()
 
-        mnuDrpXMLToJson.Enabled = False
-        mnuCnvrtWebUp.Enabled = False
+        mnuFile_new.Enabled = False
+        mnuFile_project.Enabled = False
 
         project_group_project.Text = "Manage Projects Save"
         Btn_sync_newsync.Enabled = False
@@ -302,8 +302,8 @@ Partial Public Class frm_main
 
         project_group_project.Text = "Manage Projects"
         PanelEx2.Expanded = False
-        mnuDrpXMLToJson.Enabled = True
-        mnuCnvrtWebUp.Enabled = True
+        mnuFile_new.Enabled = True
+        mnuFile_project.Enabled = True
 
         ' The sync buttons stay disabled while the start page is showing.
         If TabStrip.Text = "Start Page" Then
@@ -331,8 +331,8 @@ Partial Public Class frm_main
         project_txt_file_name.Text = String.Empty
         PanelEx2.Expanded = True
 
-        mnuDrpXMLToJson.Enabled = False
-        mnuCnvrtWebUp.Enabled = False
+        mnuFile_new.Enabled = False
+        mnuFile_project.Enabled = False
         Btn_sync_newsync.Enabled = False
         Btn_sync_newlinked.Enabled = False
         Btn_sync_newwebstract.Enabled = False
@@ -350,8 +350,8 @@ Partial Public Class frm_main
         project_txt_file_name.Text = String.Empty
         PanelEx2.Expanded = False
 
-        mnuDrpXMLToJson.Enabled = True
-        mnuCnvrtWebUp.Enabled = True
+        mnuFile_new.Enabled = True
+        mnuFile_project.Enabled = True
 
         ' Unlike the project cancel, the refresh button's state decides whether the sync buttons
         ' come back.

@@ -169,8 +169,8 @@ Partial Public Class frm_main
 
 
             ' A blank combo falls back to its first item.
-            If (Trim(ButtonItem13.Text) = String.Empty) Then
-                ButtonItem13.SelectedIndex = 0
+            If (Trim(cmb_prj_textencoding.Text) = String.Empty) Then
+                cmb_prj_textencoding.SelectedIndex = 0
             End If
 
             ' This is cleared last, so the freshly opened file starts unmodified whatever the

@@ -36,7 +36,7 @@ Partial Public Class frm_main
         'clear existing ctrl+[shortcut keys]
         clear_shortcuts_conmnuxsyn()
         'fill modify userline syntax editor, encoding combobox
-        Dim cmb_encoding_conxsyn As DevComponents.DotNetBar.Controls.ComboBoxEx = ComboBoxEx1
+        Dim cmb_encoding_conxsyn As DevComponents.DotNetBar.Controls.ComboBoxEx = cmb_prj_textencoding
         cmb_encoding_conxsyn.Items.Add("ANSI") 'ADD ANSI
         cmb_encoding_conxsyn.Items.Add("UTF-8") 'ADD UTF-8
         ' The text is set after both items are added, so the default matches a list entry.

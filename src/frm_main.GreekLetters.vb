@@ -4,7 +4,7 @@ Partial Public Class frm_main
     Inherits DevComponents.DotNetBar.Office2007Form
 
     ''' <summary>
-    ''' Builds the whole reference tree in one pass: one root added to tv_greek, then 52 rows
+    ''' Builds the whole reference tree in one pass: one root added to character_tree, then 52 rows
     ''' (nLevel2 to nLevel53) under that root, each with two captioned cells. Nothing is cleared
     ''' first, so every call appends another root with its own full set of 52 rows.
     ''' </summary>
@@ -40,9 +40,9 @@ Partial Public Class frm_main
         ' it.
         Dim nLevel1 As Node = New Node(StringLookup.ln(-1050538228))
         nLevel1.Image = imgl_main.Images(0)
-        ' Only the root is added to tv_greek itself. Every row below is added to nLevel1.Nodes, so
+        ' Only the root is added to character_tree itself. Every row below is added to nLevel1.Nodes, so
         ' the tree has exactly one top-level entry per call.
-        tv_greek.Nodes.Add(nLevel1)
+        character_tree.Nodes.Add(nLevel1)
 
         ' Each row block follows the same pattern: create the node with its caption, give it image
         ' 3, add it under nLevel1, then build and add its two cells. The rows appear in the order

@@ -3,7 +3,7 @@ Partial Public Class frm_main
 
 #Region "Character Stuff"
     ''' <summary>
-    ''' This builds one root group in Axml and appends 62 character rows under it. Each row has the
+    ''' This builds one root group in character_tree and appends 62 character rows under it. Each row has the
     ''' node's own text plus a name cell and an entity cell, which is 3 lookups per row. With the
     ''' root's label that makes 62 × 3 + 1 = 187 lookups per call. Nothing is cleared first, so
     ''' calling this twice leaves two identical root groups side by side. char_ast.Images must
@@ -24,10 +24,10 @@ Partial Public Class frm_main
         ' Image index 0 is used only by this root. Every character row below uses index 3, so the
         ' group can be told apart from its entries.
         char_parent.Image = char_ast.Images(0)
-        ' The root is attached to Axml before any children exist. Every later row goes into
-        ' char_parent.Nodes, never into Axml.Nodes, so all 62 rows sit under this single group
+        ' The root is attached to character_tree before any children exist. Every later row goes into
+        ' char_parent.Nodes, never into character_tree.Nodes, so all 62 rows sit under this single group
         ' rather than at the top level.
-        Axml.Nodes.Add(char_parent)
+        character_tree.Nodes.Add(char_parent)
 
         ' Each row repeats the same twelve-line pattern: create the node, set its image, attach it
         ' to char_parent, then build and add the name cell and the entity cell. A new row needs

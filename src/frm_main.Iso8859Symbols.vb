@@ -9,7 +9,7 @@ Partial Public Class frm_main
 #Region "ISO-8859-1 Symbols"
 
     ''' <summary>
-    ''' Builds one top-level category in SymbolView and fills it with one child entry per symbol.
+    ''' Builds one top-level category in character_tree and fills it with one child entry per symbol.
     ''' Nothing checks for an existing category, so each call appends another full copy to the
     ''' panel. img_expressions must hold at least four images (indices 0 to 3). Otherwise the first
     ''' out-of-range index throws, and anything already added stays in the panel.
@@ -22,10 +22,10 @@ Partial Public Class frm_main
         ' code cells. Every block below relies on the same four indices, so reordering the image
         ' list changes the look of every row at once.
         iso_cat.Image = img_expressions.Images(0)
-        ' The category is attached to SymbolView before any children exist. Each later Nodes.Add
+        ' The category is attached to character_tree before any children exist. Each later Nodes.Add
         ' therefore lands in a tree that is already attached, and a failure part way through
         ' leaves a partly filled category behind.
-        SymbolView.Nodes.Add(iso_cat)
+        character_tree.Nodes.Add(iso_cat)
 
         ' Every entry follows the same shape. A node's own text is the label, the node is added
         ' under iso_cat, and then two cells are appended to it. Entries appear in the panel in the

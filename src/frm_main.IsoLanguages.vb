@@ -11,12 +11,12 @@ Partial Public Class frm_main
     Inherits DevComponents.DotNetBar.Office2007Form
 
     ''' <summary>
-    ''' Nothing in this method clears dgv_iso before filling it. A second call appends another two
+    ''' Nothing in this method clears dock_refer_isolang_tree before filling it. A second call appends another two
     ''' columns and another 140 rows after the first set, so run it once per tree or empty the
     ''' Columns and Nodes collections first.
     ''' </summary>
     Public Sub add_iso_language()
-        Dim tree As DevComponents.AdvTree.AdvTree = Me.dgv_iso
+        Dim tree As DevComponents.AdvTree.AdvTree = Me.dock_refer_isolang_tree
 
         ' The header captions, like every row's code and name below, come from fixed keys passed
         ' to StringLookup.ln. Changing what a column or row shows means changing which key is

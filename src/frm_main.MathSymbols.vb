@@ -17,8 +17,8 @@ Partial Public Class frm_main
 
 
   ''' <summary>
-  ''' Builds one root group under nav_math with 37 category nodes beneath it. Every category carries
-  ''' two extra cells, so one call adds 1 + 37 nodes and 74 cells. Nothing here clears nav_math
+  ''' Builds one root group under character_tree with 37 category nodes beneath it. Every category carries
+  ''' two extra cells, so one call adds 1 + 37 nodes and 74 cells. Nothing here clears character_tree
   ''' first, so calling this again adds a second, duplicate root group.
   ''' </summary>
   Public Sub add_math_symbols()
@@ -33,9 +33,9 @@ Partial Public Class frm_main
     ' for the super cell and 3 for every category. The list must hold at least four images, or the
     ' indexer throws ArgumentOutOfRangeException at the first missing index.
     boog.Image = Me.imagelist_menu.Images.Item(0)
-    ' The root goes into nav_math before any children exist. Every later node hangs under boog, so
-    ' nav_math itself gets exactly one new top-level entry per call.
-    Me.nav_math.Nodes.Add(boog)
+    ' The root goes into character_tree before any children exist. Every later node hangs under boog, so
+    ' character_tree itself gets exactly one new top-level entry per call.
+    Me.character_tree.Nodes.Add(boog)
 
     Dim functree As Node = Nothing 'Boomstructuur
 

@@ -62,20 +62,16 @@ Partial Public Class frm_main
         Dim doc As XElement = XElement.Load(_settingsFilePath)
         Dim xXMLdata = From data As XElement In doc.Elements(StringLookup.ln(-1050529777))
                        Select data
-        Dim objMenuItem = mnuOptions_clock
+        Dim objMenuItem = mnuEncodingOption
         Dim objAdded As Boolean = objMenuItem.Checked
         If objAdded = True Then
             objMenuItem.Checked = False
-            ' The menu item and the toolbar button are kept in step. Both are set from the
-            ' menu item's previous state.
-            toolStrip_clock.Checked = False
             ' The first value is written on the branch that turns the option off. Every toggle
             ' handler uses the same pair.
             xXMLdata(0).SetValue(StringLookup.ln(-1050527102))
             cmb_prj_textencoding.Enabled = False
         Else
             objMenuItem.Checked = True
-            toolStrip_clock.Checked = True
             xXMLdata(0).SetValue(StringLookup.ln(-1050492643))
             cmb_prj_textencoding.Enabled = True
         End If
@@ -338,7 +334,7 @@ Partial Public Class frm_main
             From data As XElement In doc.Elements(StringLookup.ln(-1050529412))
             Select data
 
-        Dim objMenuItem = mnuOptions_lineNumbers
+        Dim objMenuItem = mnuOptions_expl_rowselect
         Dim objAdded As Boolean = objMenuItem.Checked
         If objAdded = True Then
             objMenuItem.Checked = False
@@ -363,7 +359,7 @@ Partial Public Class frm_main
             From data As XElement In doc.Elements(StringLookup.ln(-1050529468))
             Select data
 
-        Dim objMenuItem = mnuOptions_markerMargin
+        Dim objMenuItem = mnuOptions_expl_lines
         Dim objAdded As Boolean = objMenuItem.Checked
         If objAdded = True Then
             objMenuItem.Checked = False

@@ -4,10 +4,10 @@ Imports DevComponents.DotNetBar
 Partial Public Class frm_main
     Inherits DevComponents.DotNetBar.Office2007Form
     ''' <summary>
-    ''' Builds one group of the entity tree: a root node under adv_entities and one child per entry.
+    ''' Builds one group of the entity tree: a root node under character_tree and one child per entry.
     ''' Each child shows its name as node text, then a cell tagged with image 1 and a cell tagged
     ''' with image 2. ImageList2 must hold at least four images, because indices 0 to 3 are read.
-    ''' Nothing here clears adv_entities, so each call adds another root with the same children.
+    ''' Nothing here clears character_tree, so each call adds another root with the same children.
     ''' </summary>
     Sub add_other_entities()
 
@@ -18,7 +18,7 @@ Partial Public Class frm_main
         __root1.Image = Me.ImageList2.Images.Item(0)
         ' The root is in the tree from here on. A failure in any later step leaves the group
         ' partly filled, with only the entries added before it.
-        Me.adv_entities.Nodes.Add(__root1)
+        Me.character_tree.Nodes.Add(__root1)
 
 
         Dim _N7 As DevComponents.AdvTree.Node

@@ -74,7 +74,6 @@ Partial Public Class frm_main
         End If
 
         If xmlDoc.Descendants(StringLookup.ln(-1050529777)).Nodes.ElementAtOrDefault(0).ToString = StringLookup.ln(-1050492643) Then
-            mnuEnableEncoding.Checked = True
             mnuEncodingOption.Checked = True
             cmb_prj_textencoding.Enabled = True
         End If
@@ -142,32 +141,32 @@ Partial Public Class frm_main
 
         Select Case xmlDoc.Descendants(StringLookup.ln(-1050529452)).Nodes.ElementAtOrDefault(0).ToString
             Case StringLookup.ln(-1050529478)
-                mnuDefaultRibbonTab_left.Checked = True
+                mnuOptions_editorTabs_left.Checked = True
                 TabStrip.TabAlignment = eTabStripAlignment.Left
             Case StringLookup.ln(-1050529488)
-                mnuDefaultRibbonTab_bottom.Checked = True
+                mnuOptions_editorTabs_bottom.Checked = True
                 TabStrip.TabAlignment = eTabStripAlignment.Bottom
             Case StringLookup.ln(-1050529524)
-                mnuDefaultRibbonTab_right.Checked = True
+                mnuOptions_editorTabs_right.Checked = True
                 TabStrip.TabAlignment = eTabStripAlignment.Right
             Case StringLookup.ln(-1050529511)
-                mnuDefaultRibbonTab_top.Checked = True
+                mnuOptions_editorTabs_top.Checked = True
                 TabStrip.TabAlignment = eTabStripAlignment.Top
         End Select
 
         If xmlDoc.Descendants(StringLookup.ln(-1050529412)).Nodes.ElementAtOrDefault(0).ToString = StringLookup.ln(-1050527102) Then
-            mnuDisableDocumentexplorer.Checked = False
+            mnuOptions_expl_rowselect.Checked = False
             explorer_tree.FullRowSelect = False
         Else
-            mnuDisableDocumentexplorer.Checked = True
+            mnuOptions_expl_rowselect.Checked = True
             explorer_tree.FullRowSelect = True
         End If
 
         If xmlDoc.Descendants(StringLookup.ln(-1050529468)).Nodes.ElementAtOrDefault(0).ToString = StringLookup.ln(-1050527102) Then
-            mnuDisableDocumentexplorerLines.Checked = False
+            mnuOptions_expl_lines.Checked = False
             explorer_tree.ShowLines = False
         Else
-            mnuDisableDocumentexplorerLines.Checked = True
+            mnuOptions_expl_lines.Checked = True
             explorer_tree.ShowLines = True
         End If
 

@@ -55,7 +55,7 @@ Partial Class frm_main
     Friend WithEvents cbo_snippets As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents txt_snippetsearch As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents conmnu_expl As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents mnuOptions_clock As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuEncodingOption As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents btn_undoredoXsyn_selectall As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents GetStopButton As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents Change_format_language As DevComponents.DotNetBar.ButtonItem
@@ -69,7 +69,6 @@ Partial Class frm_main
     Friend WithEvents mnu_expl_paste As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents btn_stop As DevComponents.DotNetBar.ButtonX
     Friend WithEvents InputTextBox As DevComponents.DotNetBar.Controls.TextBoxX
-    Friend WithEvents ButtonItem13 As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents cbo_flashtypes As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents mnuEdit_starter As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents mnuEdit_starter_asp As DevComponents.DotNetBar.ButtonItem
@@ -134,9 +133,7 @@ Partial Class frm_main
     Friend WithEvents btn_incremental_search_files_list As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents btn_file_rename As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents btn_file_delete As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents adv_entities As DevComponents.AdvTree.AdvTree
     Friend WithEvents adv_http_messages As DevComponents.AdvTree.AdvTree
-    Friend WithEvents Axml As DevComponents.AdvTree.AdvTree
     Friend WithEvents btn_color_blue As DevComponents.DotNetBar.LabelX
     Friend WithEvents btn_color_brown As DevComponents.DotNetBar.LabelX
     Friend WithEvents btn_color_cyan As DevComponents.DotNetBar.LabelX
@@ -175,9 +172,7 @@ Partial Class frm_main
     Friend WithEvents chkbox_findreplace As DevComponents.DotNetBar.Controls.CheckBoxX
     Friend WithEvents chkbox_wordmatch As DevComponents.DotNetBar.Controls.CheckBoxX
     Friend WithEvents cmb_type As DevComponents.DotNetBar.Controls.ComboBoxEx
-    Friend WithEvents Colors1 As Colors.EyeDropper
     Friend WithEvents comb_direction As DevComponents.DotNetBar.Controls.ComboBoxEx
-    Friend WithEvents ComboBoxEx1 As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents conmnu_mm_wdocs As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents conmnu_px_web_docs As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents css_bgcolor As DevComponents.DotNetBar.Controls.TextBoxX
@@ -198,7 +193,6 @@ Partial Class frm_main
     Friend WithEvents css_padding_right_text As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents css_padding_top_box As DevComponents.DotNetBar.LabelX
     Friend WithEvents css_padding_top_text As DevComponents.DotNetBar.Controls.TextBoxX
-    Friend WithEvents dgv_iso As DevComponents.AdvTree.AdvTree
     Friend WithEvents dock_box_web_docs_filesexpl As DevComponents.DotNetBar.ExpandableSplitter
     Friend WithEvents ExpandableSplitter1 As DevComponents.DotNetBar.ExpandableSplitter
     Friend WithEvents ExplorerApplyButton As DevComponents.DotNetBar.Controls.TextBoxX
@@ -220,19 +214,6 @@ Partial Class frm_main
     Friend WithEvents mnu_expl_new_folder As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents mnu_expl_open As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents mnu_expl_rename As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents mnuCnvrtWebUp As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents mnuDefaultRibbonTab_bottom As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents mnuDefaultRibbonTab_left As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents mnuDefaultRibbonTab_right As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents mnuDefaultRibbonTab_top As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents mnuDisableDocumentexplorer As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents mnuDisableDocumentexplorerLines As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents mnuDrpXMLToJson As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents mnuEnableEncoding As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents mnuEncodingOption As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents mnuOptions_lineNumbers As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents mnuOptions_markerMargin As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents nav_math As DevComponents.AdvTree.AdvTree
     Friend WithEvents newsyncdirectory As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents panel15 As DevComponents.DotNetBar.LabelX
     Friend WithEvents panel19 As DevComponents.DotNetBar.LabelX
@@ -255,7 +236,6 @@ Partial Class frm_main
     Friend WithEvents ruler_web_doc As Lyquidity.UtilityLibrary.Controls.RulerControl
     Friend WithEvents ruler_web_doc_v As Lyquidity.UtilityLibrary.Controls.RulerControl
     Friend WithEvents SmallImages As System.Windows.Forms.ImageList
-    Friend WithEvents SymbolView As DevComponents.AdvTree.AdvTree
     Friend WithEvents textBox22 As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents textBox28 As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents textBox29 As DevComponents.DotNetBar.Controls.TextBoxX
@@ -267,12 +247,10 @@ Partial Class frm_main
     Friend WithEvents textBox48 As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents textBox52 As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents TextBoxX3 As DevComponents.DotNetBar.Controls.TextBoxX
-    Friend WithEvents toolStrip_clock As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents tree_snippets As System.Windows.Forms.TreeView
     Friend WithEvents true_button As DevComponents.DotNetBar.ButtonX
     Friend WithEvents true_button_project As DevComponents.DotNetBar.ButtonX
     Friend WithEvents True_margin_text As DevComponents.DotNetBar.Controls.TextBoxX
-    Friend WithEvents tv_greek As DevComponents.AdvTree.AdvTree
     Friend WithEvents tvSelectedTable As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents tvSelectTable As System.Windows.Forms.TreeView
     Friend WithEvents txb_anchors As DevComponents.DotNetBar.Controls.TextBoxX
@@ -656,7 +634,7 @@ Partial Class frm_main
         Me.tbxFileType = New DevComponents.DotNetBar.Controls.ComboBoxEx()
         Me.txt_snippetsearch = New DevComponents.DotNetBar.Controls.TextBoxX()
         Me.conmnu_expl = New DevComponents.DotNetBar.ButtonItem()
-        Me.mnuOptions_clock = New DevComponents.DotNetBar.ButtonItem()
+        Me.mnuEncodingOption = New DevComponents.DotNetBar.ButtonItem()
         Me.btn_undoredoXsyn_selectall = New DevComponents.DotNetBar.ButtonItem()
         Me.GetStopButton = New DevComponents.DotNetBar.ButtonItem()
         Me.Change_format_language = New DevComponents.DotNetBar.ButtonItem()
@@ -669,7 +647,6 @@ Partial Class frm_main
         Me.mnu_expl_cut = New DevComponents.DotNetBar.ButtonItem()
         Me.mnu_expl_paste = New DevComponents.DotNetBar.ButtonItem()
         Me.btn_stop = New DevComponents.DotNetBar.ButtonX()
-        Me.ButtonItem13 = Me.cmb_prj_textencoding
         Me.cbo_flashtypes = New DevComponents.DotNetBar.Controls.ComboBoxEx()
         Me.barNavigationio = New DevComponents.DotNetBar.ButtonItem()
         Me.mnuRepo_CheckForUpdates = New DevComponents.DotNetBar.ButtonItem()
@@ -1384,7 +1361,7 @@ Partial Class frm_main
         Me.mnuWindow_search.Text = "Find and replace"
         Me.conmnu_xsyn_markers.Text = "Clear marks in this document"
         Me.conmnu_xsyn_markers_all.Text = "Clear marks in all documents"
-        Me.mnuOptions_clock.Text = "Text encoding option"
+        Me.mnuEncodingOption.Text = "Text encoding option"
         Me.btn_undoredoXsyn_selectall.Text = "Select all"
         Me.RulerCMToolStripMenuItem.Text = "Centimetres"
         Me.RulerCMToolStripMenuItem1.Text = "Centimetres"
@@ -1418,7 +1395,7 @@ Partial Class frm_main
         Me.mnuEditor.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.mnuEditor_line, Me.mnuEditor_linenumbers, Me.mnuEditor_indentation, Me.mnuEditor_tabs, Me.mnuEditor_wordwrap, Me.mnuEditor_glyphs, Me.mnu_cbo_font, Me.mnu_cbo_fontsize, Me.mnuEditor_lang, Me.mnuEditor_intellisense})
         Me.mnuEditor_lang.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.mnuEditor_langCSS, Me.mnuEditor_langHTML, Me.mnuEditor_langJS, Me.mnuEditor_langPHP, Me.mnuEditor_langXML})
         Me.mnuWindow.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.mnuWindow_projectmanager, Me.mnuWindow_colormanager, Me.mnuWindow_browsermanager, Me.mnuWindow_snippitmanager, Me.mnuWindow_referencelist, Me.mnuWindow_search})
-        Me.mnuOptions.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.mnuOptions_expl, Me.mnuOptions_editorTabs, Me.mnuOptions_clock, Me.mnuOptions_lang, Me.mnuOptions_proj_path})
+        Me.mnuOptions.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.mnuOptions_expl, Me.mnuOptions_editorTabs, Me.mnuEncodingOption, Me.mnuOptions_lang, Me.mnuOptions_proj_path})
         Me.mnuOptions_expl.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.mnuOptions_expl_rowselect, Me.mnuOptions_expl_lines})
         Me.mnuOptions_editorTabs.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.mnuOptions_editorTabs_top, Me.mnuOptions_editorTabs_right, Me.mnuOptions_editorTabs_bottom, Me.mnuOptions_editorTabs_left})
         Me.mnuStyle.SubItems.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.mnuStyle_blue, Me.mnuStyle_silver, Me.mnuStyle_black, Me.mnuStyle_vista, Me.mnuStyle_win7, Me.mnuStyle_darkblue})
@@ -1486,9 +1463,7 @@ Partial Class frm_main
         Me.ClientSize = New Size(1100, 720)
         Me.KeyPreview = True
         Me.Controls.Add(Me.conmnu_holder)
-        Me.adv_entities = Me.character_tree
         Me.adv_http_messages = Me.dock_refer_httpmess_tree
-        Me.Axml = Me.character_tree
         Me.btn_color_blue = Me.color_lbl_appcolor7
         Me.btn_color_brown = Me.color_lbl_appcolor10
         Me.btn_color_cyan = Me.color_lbl_appcolor3
@@ -1528,9 +1503,7 @@ Partial Class frm_main
         Me.chkbox_wordmatch = Me.search_chk_word
         Me.cmb_type = Me.snippet_cbo_type
         Me.cbo_snippets = Me.snippet_cbo_type
-        Me.Colors1 = Me.color_pick
         Me.comb_direction = Me.search_cbo_lookin
-        Me.ComboBoxEx1 = Me.cmb_prj_textencoding
         Me.css_bgcolor = Me.color_txt_appcolor1
         Me.css_bgcolor_box = Me.color_lbl_appcolor1
         Me.css_margin_bottom_box = Me.color_lbl_appcolor8
@@ -1550,7 +1523,6 @@ Partial Class frm_main
         Me.css_padding_top_box = Me.color_lbl_appcolor5
         Me.css_padding_top_text = Me.color_txt_appcolor5
         Me.DataGridView8 = Me.character_tree
-        Me.dgv_iso = Me.dock_refer_isolang_tree
         Me.dock_box_web_docs_filesexpl = Me.project_split_new
         Me.ExpandableSplitter1 = Me.project_split_new
         Me.ExplorerApplyButton = Me.project_txt_project_name
@@ -1575,19 +1547,6 @@ Partial Class frm_main
         Me.mnu_expl_new_folder = Me.conmnu_expl_folder
         Me.mnu_expl_open = Me.conmnu_expl_open
         Me.mnu_expl_rename = Me.conmnu_expl_rename
-        Me.mnuCnvrtWebUp = Me.mnuFile_project
-        Me.mnuDefaultRibbonTab_bottom = Me.mnuOptions_editorTabs_bottom
-        Me.mnuDefaultRibbonTab_left = Me.mnuOptions_editorTabs_left
-        Me.mnuDefaultRibbonTab_right = Me.mnuOptions_editorTabs_right
-        Me.mnuDefaultRibbonTab_top = Me.mnuOptions_editorTabs_top
-        Me.mnuDisableDocumentexplorer = Me.mnuOptions_expl_rowselect
-        Me.mnuDisableDocumentexplorerLines = Me.mnuOptions_expl_lines
-        Me.mnuDrpXMLToJson = Me.mnuFile_new
-        Me.mnuEnableEncoding = Me.mnuOptions_clock
-        Me.mnuEncodingOption = Me.mnuOptions_clock
-        Me.mnuOptions_lineNumbers = Me.mnuOptions_expl_rowselect
-        Me.mnuOptions_markerMargin = Me.mnuOptions_expl_lines
-        Me.nav_math = Me.character_tree
         Me.newsyncdirectory = Me.project_txt_project_path
         Me.panel15 = Me.color_lbl_appcolor10
         Me.panel19 = Me.color_lbl_appcolor1
@@ -1610,7 +1569,6 @@ Partial Class frm_main
         Me.ruler_web_doc = Me.Ruler1
         Me.ruler_web_doc_v = Me.VRuler1
         Me.SmallImages = Me.nodes_icons
-        Me.SymbolView = Me.character_tree
         Me.TabStrip = Me.document_tab
         Me.textBox22 = Me.color_txt_appcolor10
         Me.textBox28 = Me.color_txt_appcolor1
@@ -1623,12 +1581,10 @@ Partial Class frm_main
         Me.textBox48 = Me.color_txt_appcolor8
         Me.textBox52 = Me.color_txt_appcolor9
         Me.TextBoxX3 = Me.project_txt_project_path
-        Me.toolStrip_clock = Me.mnuOptions_clock
         Me.tree_snippets = Me.snippit_tree
         Me.true_button = Me.project_btn_file_ok
         Me.true_button_project = Me.project_btn_project_oksave
         Me.True_margin_text = Me.color_txt_appcolor10
-        Me.tv_greek = Me.character_tree
         Me.tvSelectedTable = Me.snippit_txt_example
         Me.tvSelectTable = Me.snippit_tree
         Me.txb_anchors = Me.color_txt_appcolor5
@@ -1807,7 +1763,7 @@ Partial Class frm_main
         AddHandler Me.mnuEditor_tabs.Click, AddressOf ToggleTabsToSpaces
         AddHandler Me.mnuEditor_wordwrap.Click, AddressOf ToggleWordWrap
         AddHandler Me.mnuEditor_glyphs.Click, AddressOf ToggleWordWrapGlyphs
-        AddHandler Me.mnuOptions_clock.Click, AddressOf ToggleEncodingOption
+        AddHandler Me.mnuEncodingOption.Click, AddressOf ToggleEncodingOption
         AddHandler Me.mnu_cbo_font.SelectedIndexChanged, AddressOf ApplyEditorFontName
         AddHandler Me.mnu_cbo_fontsize.SelectedIndexChanged, AddressOf ApplyEditorFontSize
         AddHandler Me.mnuEditor_langCSS.Click, AddressOf LoadCssLanguage

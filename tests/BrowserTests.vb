@@ -1,5 +1,5 @@
 ''' <summary>
-''' J26 and J27: the Gecko and IE previews in the browser dock and the rulers of the Gecko tab.
+''' The Gecko and IE previews in the browser dock and the rulers of the Gecko tab.
 ''' Mono's WebBrowser (the IE tab) shows nothing and raises no events here.
 ''' </summary>
 Public Class BrowserTests

@@ -1,5 +1,5 @@
 ''' <summary>
-''' J24 and J25: the eye-dropper, the colour map and the ten project colour slots.
+''' The eye-dropper, the colour map and the ten project colour slots.
 ''' Placeholders: the colour map's path is hidden (no picture); a slot's preview parses the hidden
 ''' prefix k-1050482663 plus its code and, failing that, the hidden default colour k-1050513213, which
 ''' fails too, so every change of a slot's code that is not empty ends in that error.

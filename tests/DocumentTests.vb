@@ -1,5 +1,5 @@
 ''' <summary>
-''' J4-J9: new document, open, save and save as, tabs, dropping a file, printing. The open and
+''' New document, open, save and save as, tabs, dropping a file, printing. The open and
 ''' save filters and suffixes are hidden strings; the encrypted suffix is the placeholder
 ''' k-1050492922 (a dropped file's ".con" is literal).
 ''' </summary>

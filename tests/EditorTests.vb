@@ -1,6 +1,6 @@
 ''' <summary>
-''' J2 status bar, J11 editor context menu, J12 editor view options, J13 language menu, J14 typing
-''' and J15 the HTML language, run through frm_main as the program joins them: documents are opened
+''' The status bar, the editor context menu, the editor view options, the language menu, typing
+''' and the HTML language, run through frm_main as the program joins them: documents are opened
 ''' by dropping a file on the tab strip, keys go through the editor's text box as the message loop
 ''' sends them, the context menu opens on a right click.
 ''' </summary>
@@ -157,7 +157,7 @@ Public Class EditorTests
         Dim font As String = Nothing
         Try
             Dim editors = {Open(form, "one.sql"), Open(form, "two.sql")}
-            For Each item In {form.mnuEditor_line, form.mnuEditor_linenumbers, form.mnuEditor_indentation, form.mnuEditor_tabs, form.mnuEditor_wordwrap, form.mnuEditor_glyphs, form.mnuOptions_clock}
+            For Each item In {form.mnuEditor_line, form.mnuEditor_linenumbers, form.mnuEditor_indentation, form.mnuEditor_tabs, form.mnuEditor_wordwrap, form.mnuEditor_glyphs, form.mnuEncodingOption}
                 Running.Click(item)
             Next
             Dim fonts = form.mnu_cbo_font.ComboBoxEx
@@ -179,13 +179,13 @@ Public Class EditorTests
         Try
             Assert.False(form.mnuEditor_line.Checked OrElse form.mnuEditor_linenumbers.Checked OrElse form.mnuEditor_indentation.Checked)
             Assert.True(form.mnuEditor_tabs.Checked AndAlso form.mnuEditor_wordwrap.Checked AndAlso form.mnuEditor_glyphs.Checked)
-            Assert.True(form.mnuOptions_clock.Checked AndAlso form.cmb_prj_textencoding.Enabled)
+            Assert.True(form.mnuEncodingOption.Checked AndAlso form.cmb_prj_textencoding.Enabled)
             Dim ed = Open(form, "three.sql")
             Assert.False(ed.CurrentLineHighlightingVisible OrElse ed.LineNumberMarginVisible OrElse ed.IndentationGuidesVisible)
             Assert.True(ed.Document.AutoConvertTabsToSpaces AndAlso ed.WordWrap <> ActiproSoftware.SyntaxEditor.WordWrapType.None AndAlso ed.WordWrapGlyphVisible)
             Assert.Equal(font, ed.Font.Name)
-            Running.Click(form.mnuOptions_clock)
-            Assert.False(form.mnuOptions_clock.Checked OrElse form.cmb_prj_textencoding.Enabled)
+            Running.Click(form.mnuEncodingOption)
+            Assert.False(form.mnuEncodingOption.Checked OrElse form.cmb_prj_textencoding.Enabled)
             Assert.Equal(StringLookup.ln(-1050527102), Running.Setting(-1050529777))
         Finally
             Running.Close(form)

@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' J21 and J22: the file explorer of the project folder and the file operations from its tree.
+''' The file explorer of the project folder and the file operations from its tree.
 ''' The suffixes that open, preview and move files are hidden strings, so the files carry the
 ''' placeholder suffixes (k-1050485559 opens without a language file, k-1050531489 previews as an
 ''' image, k-1050530071 as a page, k-1050529957 is the drag data's format).

@@ -1,5 +1,5 @@
 ''' <summary>
-''' J16: the find and replace dock (Window > Find and replace). "Look in" holds Current File, All
+''' The find and replace dock (Window > Find and replace). "Look in" holds Current File, All
 ''' Files (what mark and replace compare) and the hidden entry k-1050489590 (what Find next
 ''' compares before moving on to the next tab). Messages are hidden: k-1050527107 no document,
 ''' k-1050521476 blank text, k-1050521557 &amp; text not found.

@@ -1,5 +1,5 @@
 ''' <summary>
-''' J10: the Insert menu, the template tabs and starter files of the Edit menu, and the entry and
+''' The Insert menu, the template tabs and starter files of the Edit menu, and the entry and
 ''' search-results windows. Inserted texts and template paths are hidden strings, so they are
 ''' their placeholders; the starter files ship encrypted under Files\.
 ''' </summary>

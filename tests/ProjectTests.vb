@@ -1,5 +1,5 @@
 ''' <summary>
-''' J17-J20: the project database, projects and snippets. Each test chooses a copy of the shipped
+''' The project database, projects and snippets. Each test chooses a copy of the shipped
 ''' database.sdf (rows put in first where the test needs them) the way a user does when the program
 ''' finds none: File > New project, OK, the file typed into the file dialog.
 ''' Placeholders: the swatch reset (color_lbl_labels_white) parses the hidden colour k-1050513213, so

@@ -1,5 +1,5 @@
 ''' <summary>
-''' J23: the references dock's three trees, built at start, and a double-clicked character row
+''' The references dock's three trees, built at start, and a double-clicked character row
 ''' inserted into the document. Row texts are hidden (placeholders); the characters appended
 ''' with ChrW show.
 ''' </summary>

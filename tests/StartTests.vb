@@ -1,5 +1,5 @@
 ''' <summary>
-''' J1 and J33: the program starts to its main window, and the registration check refuses.
+''' The program starts to its main window, and the registration check refuses.
 ''' </summary>
 Public Class StartTests
     <Fact>

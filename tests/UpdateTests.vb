@@ -1,5 +1,5 @@
 ''' <summary>
-''' J32: Help > Check for updates connects with the registration server's setting (127.0.0.1:3306,
+''' Help > Check for updates connects with the registration server's setting (127.0.0.1:3306,
 ''' where nothing listens here) and reports the connection error; its query stays hidden.
 ''' </summary>
 Public Class UpdateTests

@@ -1,5 +1,5 @@
 ''' <summary>
-''' J3 and J28-J31: closing, styles, dock windows, the tab strip side and the explorer options (each
+''' Closing, styles, dock windows, the tab strip side and the explorer options (each
 ''' remembered at the next start), and the dialogs of the Options and Help menus.
 ''' </summary>
 Public Class WindowTests
